@@ -1,0 +1,10 @@
+''' <summary>
+''' Value type: assignment copies it; default instance has Row and Col zero.
+''' </summary>
+Friend Structure Block
+    Public Row, Col As Integer
+    Public Sub New(ByVal rowValue As Integer, ByVal colValue As Integer)
+        Me.Row = rowValue
+        Me.Col = colValue
+    End Sub
+End Structure

@@ -1,0 +1,53 @@
+Partial Class Edit
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Blank_setDataSet As Quiz.blank_setDataSet
+    Friend WithEvents QuestionsBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents QuestionsTableAdapter As Quiz.blank_setDataSetTableAdapters.questionsTableAdapter
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenSetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewSetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteSetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CopyToAnswer1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToAnswer2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToAnswer3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToExplinationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToFindToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SetsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ValidateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CompressToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents PublishToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CloseSetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents status_open As System.Windows.Forms.Label
+    Friend WithEvents status_publish As System.Windows.Forms.Label
+    Friend WithEvents status_validate As System.Windows.Forms.Label
+    Friend WithEvents status_edit As System.Windows.Forms.Label
+    Friend WithEvents status_arrow4 As System.Windows.Forms.Label
+    Friend WithEvents status_arrow2 As System.Windows.Forms.Label
+    Friend WithEvents status_arrow1 As System.Windows.Forms.Label
+    Friend WithEvents status_compress As System.Windows.Forms.Label
+    Friend WithEvents status_arrow3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportQuestionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

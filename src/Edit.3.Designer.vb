@@ -1,0 +1,50 @@
+Partial Class Edit
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents QuestionsDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents QuestionsBindingNavigator As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorCountItem As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents BindingNavigatorDeleteItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMoveFirstItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMovePreviousItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BindingNavigatorPositionItem As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BindingNavigatorMoveNextItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMoveLastItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BindingNavigatorAddNewItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripTextBox2 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents help_explain As System.Windows.Forms.PictureBox
+    Friend WithEvents help_correct_answer_number As System.Windows.Forms.PictureBox
+    Friend WithEvents help_answer3 As System.Windows.Forms.PictureBox
+    Friend WithEvents help_answer2 As System.Windows.Forms.PictureBox
+    Friend WithEvents help_answer1 As System.Windows.Forms.PictureBox
+    Friend WithEvents help_question As System.Windows.Forms.PictureBox
+    Friend WithEvents help_type As System.Windows.Forms.PictureBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents ExplainTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TypeComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents AnswerComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Q3TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Q2TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Q1TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents QuestionTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents ListBox4 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
+    Friend WithEvents SetPropertiesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AuthortableBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents AuthortableTableAdapter As Quiz.blank_setDataSetTableAdapters.authortableTableAdapter
+    Friend WithEvents [type] As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents question As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents q1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents q2 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class
