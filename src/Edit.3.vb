@@ -462,4 +462,10 @@ Partial Public Class Edit
         do_status("edit")
     End Sub
 
+    Private Sub ResizeImage(ByVal imagefile As String)
+    End Sub
+
+    Private Sub VaryQualityLevel(ByVal imagefile As String)
+    End Sub
+
 End Class

@@ -632,4 +632,13 @@ Partial Public Class Edit
     End Sub
 
 
+    Private Sub CompressToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompressToolStripMenuItem.Click
+    End Sub
+
+    Private Sub PublishToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PublishToolStripMenuItem.Click
+    End Sub
+
+    Private Sub DeleteSetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteSetToolStripMenuItem.Click
+    End Sub
+
 End Class

@@ -236,7 +236,7 @@ Public Class Start
 
                 Try
                     ' The date is reformatted as dd/MM/yyyy; if CDate fails the field stays blank.
-                    datecreateddbvar = Format(CDate(tblauth.Rows.Item(0)("datecreated").ToString), "dd/MM/yyyy")
+                    datecreateddbvar = Strings.Format(CDate(tblauth.Rows.Item(0)("datecreated").ToString), "dd/MM/yyyy")
                 Catch
                 End Try
 
@@ -435,7 +435,7 @@ Public Class Start
                 End Try
 
                 Try
-                    datecreateddbvar = Format(CDate(tblauth.Rows.Item(0)("datecreated").ToString), "dd/MM/yyyy")
+                    datecreateddbvar = Strings.Format(CDate(tblauth.Rows.Item(0)("datecreated").ToString), "dd/MM/yyyy")
                 Catch
                 End Try
 

@@ -572,4 +572,10 @@ Partial Public Class bonus
         End If
     End Sub
 
+    Private Sub loadtiles()
+    End Sub
+
+    Private Sub MoveTile(ByVal col As Integer, ByVal row As Integer)
+    End Sub
+
 End Class

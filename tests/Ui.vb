@@ -1,0 +1,75 @@
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs each test body on one WinForms thread (the program's default form instances belong to the
+''' thread that made them) and answers the message boxes the program raises, recording their texts.
+''' </summary>
+Public Module Ui
+    Private ReadOnly work As New BlockingCollection(Of Action)
+    Private ReadOnly gate As New Object
+    Private uiThread As Thread
+    Private WithEvents closer As System.Windows.Forms.Timer
+    Private ReadOnly failures As New List(Of Exception)
+
+    ''' <summary>The texts of the message boxes shown since the last Run began.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>Answers for the next Yes/No or OK/Cancel boxes, in order; OK-only boxes take OK.</summary>
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+
+    Public Sub Run(ByVal body As Action)
+        SyncLock gate
+            If uiThread Is Nothing Then
+                uiThread = New Thread(AddressOf Loop1)
+                uiThread.SetApartmentState(ApartmentState.STA)
+                uiThread.IsBackground = True
+                uiThread.Start()
+            End If
+        End SyncLock
+        Dim failure As Exception = Nothing
+        Dim done As New ManualResetEvent(False)
+        work.Add(Sub()
+                     Messages.Clear()
+                     Answers.Clear()
+                     failures.Clear()
+                     Try
+                         body()
+                         If failures.Count > 0 Then failure = failures(0)
+                     Catch ex As Exception
+                         failure = ex
+                     Finally
+                         done.Set()
+                     End Try
+                 End Sub)
+        done.WaitOne()
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    Private Sub Loop1()
+        closer = New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+        AddHandler Application.ThreadException, Sub(s, e) failures.Add(e.Exception)
+        For Each item In work.GetConsumingEnumerable()
+            item()
+        Next
+    End Sub
+
+    Private Sub closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles closer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
+                Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                Dim buttons = CType(f.GetType.GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), MessageBoxButtons)
+                f.DialogResult = If(buttons = MessageBoxButtons.OK OrElse Answers.Count = 0, DialogResult.OK, Answers.Dequeue())
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Lets the form's pending events run.</summary>
+    Public Sub Pump(Optional ByVal milliseconds As Integer = 100)
+        Dim until = DateTime.Now.AddMilliseconds(milliseconds)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While DateTime.Now < until
+    End Sub
+End Module
