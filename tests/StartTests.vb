@@ -21,4 +21,16 @@ Public Class StartTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub InstalledSetsAreListed()
+        Sets.Clear()
+        Sets.Make("History", ".qz", Sets.Q("Question", "Who?", "A", "B", "C", "1"))
+        Ui.Run(Sub()
+                   Dim f As New Start
+                   f.Show()
+                   Assert.Equal(New Object() {"History"}, f.ListBox2.Items.Cast(Of Object).ToArray())
+                   f.Close()
+               End Sub)
+    End Sub
+
 End Class
