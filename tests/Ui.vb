@@ -17,6 +17,8 @@ Public Module Ui
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Answers for the next Yes/No or OK/Cancel boxes, in order; OK-only boxes take OK.</summary>
     Public ReadOnly Answers As New Queue(Of DialogResult)
+    ''' <summary>What to do with the next modal forms (other than message boxes) that open, in order.</summary>
+    Public ReadOnly Dialogs As New Queue(Of Action(Of Form))
 
     Public Sub Run(ByVal body As Action)
         SyncLock gate
@@ -32,6 +34,7 @@ Public Module Ui
         work.Add(Sub()
                      Messages.Clear()
                      Answers.Clear()
+                     Dialogs.Clear()
                      failures.Clear()
                      Try
                          body()
@@ -60,6 +63,8 @@ Public Module Ui
                 Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 Dim buttons = CType(f.GetType.GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), MessageBoxButtons)
                 f.DialogResult = If(buttons = MessageBoxButtons.OK OrElse Answers.Count = 0, DialogResult.OK, Answers.Dequeue())
+            ElseIf f.Modal AndAlso f.Visible AndAlso Dialogs.Count > 0 Then
+                Dialogs.Dequeue()(f)
             End If
         Next
     End Sub
