@@ -343,7 +343,7 @@ Public Class Start
         Next
 
         'redim to the amount left in random question array
-        total_q = k
+        total_q = Math.Min(k, total_q) ' a loop run to its end leaves k one past the last index
 
         'shrink array size to number of questions
         ReDim Preserve RandQuestions(8, total_q)
@@ -476,10 +476,10 @@ Public Class Start
             MsgBox("Highlight Player names before pressing Remove.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "No Players Selected...")
             Exit Sub
         End If
-        ' SelectedItem is removed one at a time until nothing is selected, so no index is held
-        ' across a removal that shifts the list.
+        ' The last selected item is removed one at a time until nothing is selected, so the
+        ' other selected indexes never shift (Mono's ListBox does not move them on a removal).
         Do While ListBox1.SelectedItems.Count > 0
-            ListBox1.Items.Remove(ListBox1.SelectedItem)
+            ListBox1.Items.RemoveAt(ListBox1.SelectedIndices(ListBox1.SelectedIndices.Count - 1))
         Loop
         doquestioncount()
     End Sub
@@ -585,7 +585,7 @@ nextone:
         End If
 
         Do While ListBox3.SelectedItems.Count > 0
-            ListBox3.Items.Remove(ListBox3.SelectedItem)
+            ListBox3.Items.RemoveAt(ListBox3.SelectedIndices(ListBox3.SelectedIndices.Count - 1))
         Loop
         My.Application.DoEvents()
 

@@ -79,6 +79,10 @@ Namespace Global.AnalogClock
         Public Property Running As Boolean
         Public Property UpdateFrequency As Integer
         Public Property UtcOffset As TimeSpan
+
+        Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+        End Sub
     End Class
 
 End Namespace
