@@ -153,6 +153,8 @@ Public Class Start
         ' sp is raised before each write, so the first set with properties goes into index 0 and
         ' sp always ends as the last used index.
         sp = -1
+        ' An earlier Play trimmed setpropsarray to its sets; each set adds at most one entry.
+        ReDim setpropsarray(3, ListBox3.Items.Count - 1)
         'reset question count
         total_q = -1
 

@@ -28,6 +28,19 @@ Public Class StartTests
         Next
     End Sub
 
+    ''' <summary>Gives the set file its properties row (author Ann, 5 March 2020, notes).</summary>
+    Private Shared Sub Author(ByVal path As String)
+        Using c As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & path)
+            c.Open()
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand("INSERT INTO authortable (author, datecreated, notes) VALUES (?,?,?)", c)
+                For Each v In New Object() {"Ann", New Date(2020, 3, 5), "Kings and queens"}
+                    cmd.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter() With {.Value = v})
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
     ''' <summary>Presses the button and expects exactly one message box starting with the text.</summary>
     Private Shared Sub Says(ByVal b As Button, ByVal text As String)
         Ui.Messages.Clear()
@@ -80,15 +93,7 @@ Public Class StartTests
         Dim path = Sets.Make("History", ".qz", Sets.Q("Question", "Who?", "A", "B", "C", "1"))
         Sets.Make("Maths", ".qz")
         Sets.Make("Draft", ".qnp")
-        Using c As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & path)
-            c.Open()
-            Using cmd As New Mono.Data.Sqlite.SqliteCommand("INSERT INTO authortable (author, datecreated, notes) VALUES (?,?,?)", c)
-                For Each v In New Object() {"Ann", New Date(2020, 3, 5), "Kings and queens"}
-                    cmd.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter() With {.Value = v})
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        Author(path)
         Ui.Run(Sub()
                    Dim f = Shown()
                    Assert.Equal(New Object() {"History", "Maths"}, Items(f.ListBox2).OrderBy(Function(x) x).ToArray())
@@ -163,13 +168,18 @@ Public Class StartTests
     <Fact>
     Public Sub PlayLoadsAndShufflesTheQuestionsOfAllChosenSetsAndOpensTheQuiz()
         Sets.Clear()
-        Sets.Make("Art", ".qz", Qs("Art", 5))
+        Author(Sets.Make("Art", ".qz", Qs("Art", 5)))
         Sets.Make("Birds", ".qz", Qs("Birds", 5))
         Ui.Run(Sub()
                    Dim f = Shown()
                    AddPlayers(f, "ann", "bob")
                    f.TextBox6.Text = "5"
+                   ' Birds alone is short, so the user adds Art too and presses Play again.
+                   f.ListBox2.SelectedItem = "Birds"
+                   f.Button6.PerformClick()
+                   Says(f.Button2, "There are not enough questions")
                    f.Button3.PerformClick()
+                   Ui.Messages.Clear()
                    f.Button2.PerformClick()
                    Assert.Empty(Ui.Messages)
                    Assert.True(Global.Quiz.My.MyProject.Forms.quizmain.Visible)
