@@ -153,6 +153,8 @@ Public Class Start
         ' sp is raised before each write, so the first set with properties goes into index 0 and
         ' sp always ends as the last used index.
         sp = -1
+        ' An earlier Play trimmed setpropsarray to its sets; each set adds at most one entry.
+        ReDim setpropsarray(3, ListBox3.Items.Count - 1)
         'reset question count
         total_q = -1
 
@@ -343,7 +345,7 @@ Public Class Start
         Next
 
         'redim to the amount left in random question array
-        total_q = k
+        total_q = Math.Min(k, total_q) ' a loop run to its end leaves k one past the last index
 
         'shrink array size to number of questions
         ReDim Preserve RandQuestions(8, total_q)
@@ -476,10 +478,10 @@ Public Class Start
             MsgBox("Highlight Player names before pressing Remove.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "No Players Selected...")
             Exit Sub
         End If
-        ' SelectedItem is removed one at a time until nothing is selected, so no index is held
-        ' across a removal that shifts the list.
+        ' The last selected item is removed one at a time until nothing is selected, so the
+        ' other selected indexes never shift (Mono's ListBox does not move them on a removal).
         Do While ListBox1.SelectedItems.Count > 0
-            ListBox1.Items.Remove(ListBox1.SelectedItem)
+            ListBox1.Items.RemoveAt(ListBox1.SelectedIndices(ListBox1.SelectedIndices.Count - 1))
         Loop
         doquestioncount()
     End Sub
@@ -585,7 +587,7 @@ nextone:
         End If
 
         Do While ListBox3.SelectedItems.Count > 0
-            ListBox3.Items.Remove(ListBox3.SelectedItem)
+            ListBox3.Items.RemoveAt(ListBox3.SelectedIndices(ListBox3.SelectedIndices.Count - 1))
         Loop
         My.Application.DoEvents()
 
