@@ -38,7 +38,7 @@ Public Class websets
             Application.DoEvents()
             If My.Computer.Network.IsAvailable = True Then
 
-                If My.Computer.Network.Ping("www.syladex.org", 5000) = True Then
+                If My.Computer.Network.Ping(New Uri(My.Settings.setsserver).Host, 5000) = True Then
                     Label2.Text = "Connected"
                     Application.DoEvents()
                     Dim alreadydownloaded As Boolean = False
@@ -49,7 +49,7 @@ Public Class websets
                         Try
                             Using wb As New WebBrowser()
 
-                                wb.Url = New Uri("http://www.syladex.org/calnorex/quiz/sets/" & tmpSelected(ss) & ".html")
+                                wb.Url = New Uri(My.Settings.setsserver & tmpSelected(ss) & ".html")
                                 While wb.ReadyState <> WebBrowserReadyState.Complete
                                     System.Windows.Forms.Application.DoEvents()
                                 End While
@@ -66,7 +66,7 @@ Public Class websets
                                 GoTo nextone
                             End If
                             _Downloader = New WebFileDownloader
-                            _Downloader.DownloadFileWithProgress("http://www.syladex.org/calnorex/quiz/sets/" & tmpSelected(ss) & ".qz", _
+                            _Downloader.DownloadFileWithProgress(My.Settings.setsserver & tmpSelected(ss) & ".qz", _
                                                                 localFile)
                         Catch ex As Exception
                             downloadfailed = True
@@ -113,12 +113,12 @@ nextone:
         Application.DoEvents()
         Try
             If My.Computer.Network.IsAvailable = True Then
-                If My.Computer.Network.Ping("www.syladex.org", 3500) = True Then
+                If My.Computer.Network.Ping(New Uri(My.Settings.setsserver).Host, 3500) = True Then
                     Label2.Text = "Getting list of sets..."
                     Application.DoEvents()
                     'get list of question sets
                     Dim request As Net.HttpWebRequest
-                    request = HttpWebRequest.Create("http://www.syladex.org/calnorex/quiz/sets/websets.txt")
+                    request = HttpWebRequest.Create(My.Settings.setsserver & "websets.txt")
                     request.Timeout = 5000
                     request.ReadWriteTimeout = 5000
                     Dim response As Net.HttpWebResponse = Nothing
