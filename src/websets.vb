@@ -88,6 +88,7 @@ Public Class websets
 
                                     ListBox2.Items.Add(tmpSelected(ss).ToString)
 
+                                    Start.ListBox2.Items.Remove("No sets installed.")
                                     Start.ListBox2.Items.Add(tmpSelected(ss).ToString)
                                     If CheckBox1.Checked = True Then
                                         ListBox1.Items.Remove(tmpSelected(ss).ToString)

@@ -29,8 +29,9 @@ Public Class WebSetsTests
         Next
     End Sub
 
-    ''' <summary>Opens the program's web sets window as Start's Get More Sets does, and lets it load.</summary>
+    ''' <summary>Opens the start screen afresh, then the web sets window as its Get More Sets does, and lets it load.</summary>
     Private Function Open() As websets
+        Global.Quiz.My.MyProject.Forms.Start.Close()
         Global.Quiz.My.MyProject.Forms.Start.Show()
         Dim w = Global.Quiz.My.MyProject.Forms.websets
         w.Show()
@@ -91,8 +92,7 @@ Public Class WebSetsTests
                        Assert.Equal(File.ReadAllBytes(Path.Combine(Served, name & ".qz")), File.ReadAllBytes(Path.Combine(Sets.Folder, name & ".qz")))
                    Next
                    Assert.Equal(New Object() {"Geography", "Science"}, Items(w.ListBox2))
-                   Assert.Contains("Geography", Items(Global.Quiz.My.MyProject.Forms.Start.ListBox2))
-                   Assert.Contains("Science", Items(Global.Quiz.My.MyProject.Forms.Start.ListBox2))
+                   Assert.Equal(New Object() {"Geography", "Science"}, Items(Global.Quiz.My.MyProject.Forms.Start.ListBox2))
                    Assert.Equal("Set Download Complete", w.Label2.Text)
                    Assert.Equal(CInt(New FileInfo(Path.Combine(Served, "Science.qz")).Length), w.ProgBar.Maximum)
                End Sub)
@@ -106,7 +106,6 @@ Public Class WebSetsTests
         Ui.Run(Sub()
                    Dim w = Open()
                    Dim start = Global.Quiz.My.MyProject.Forms.Start
-                   If Not start.ListBox2.Items.Contains("History") Then start.ListBox2.Items.Add("History")
                    w.ListBox2.SetSelected(0, True)
                    Ui.Answers.Enqueue(DialogResult.No)
                    w.Button2.PerformClick()
@@ -116,7 +115,7 @@ Public Class WebSetsTests
                    Assert.Equal(2, Ui.Messages.Where(Function(m) m = "Delete History from computer permanatley?").Count())
                    Assert.False(IO.File.Exists(file))
                    Assert.Empty(w.ListBox2.Items)
-                   Assert.DoesNotContain("History", Items(start.ListBox2))
+                   Assert.Empty(start.ListBox2.Items)
                End Sub)
     End Sub
 
