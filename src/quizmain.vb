@@ -952,7 +952,7 @@ Friend Class quizmain
                         ' The channel is stopped before its pinned buffer is freed, because BASS
                         ' reads from that memory while playing.
                         BASS_ChannelStop(BassStreamDbSound)
-                        _hGCFile.Free()
+                        If _hGCFile.IsAllocated Then _hGCFile.Free()
                         If LCase(TextBox1.Text) = LCase(CorrectConundrumText) Then
                             PlayIt("right.wav", False, "BassStreamOther")
                             qpoints = 4
@@ -1331,6 +1331,7 @@ CheckEnd:
         outoftime = True
         Timer2.Enabled = False
         Button2.Visible = True
+        Button2.Enabled = True
         skip.Visible = False
         Button2_Click(Nothing, Nothing)
     End Sub

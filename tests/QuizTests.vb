@@ -1,0 +1,217 @@
+''' <summary>The quiz screen, started the way Start's Play starts it.</summary>
+Public Class QuizTests
+
+    ''' <summary>Makes set "T" of the rows, lists the players, sets the mode and presses Play.</summary>
+    Private Function Play(ByVal players As String(), ByVal perPlayer As Integer, ByVal together As Boolean, ByVal clockSecs As Integer, ParamArray ByVal rows As Object()()) As quizmain
+        For Each old In Application.OpenForms.OfType(Of quizmain).ToList()
+            old.Dispose()
+        Next
+        Sets.Clear()
+        Sets.Make("T", ".qz", rows)
+        Dim f = Global.Quiz.My.MyProject.Forms.Start
+        f.Show()
+        For Each p In players
+            f.TextBox5.Text = p
+            f.Button4.PerformClick()
+        Next
+        f.Button3.PerformClick()
+        f.TextBox6.Text = CStr(perPlayer)
+        f.playmodeFFF.Checked = together
+        f.playmodeALT.Checked = Not together
+        f.AgainstClock.Checked = clockSecs > 0
+        f.clocktime.Text = CStr(clockSecs)
+        f.Button2.PerformClick()
+        Dim q = Global.Quiz.My.MyProject.Forms.quizmain
+        Ui.Pump(300)
+        Return q
+    End Function
+
+    Private Shared Sub Raise(ByVal c As Control, ByVal name As String, ByVal args As EventArgs)
+        GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {args})
+    End Sub
+
+    Private Shared Sub Key(ByVal q As quizmain, ByVal k As Keys)
+        Raise(q, "OnKeyDown", New KeyEventArgs(k))
+    End Sub
+
+    Private Shared Function Options(ByVal q As quizmain) As RadioButton()
+        Return {q.RadioButton1, q.RadioButton2, q.RadioButton3}
+    End Function
+
+    ''' <summary>The option holding the right (or a wrong) answer to the current question.</summary>
+    Private Shared Function Pick(ByVal q As quizmain, ByVal right As Boolean) As RadioButton
+        Dim n = CInt(RandQuestions(6, CurrentQ))
+        Return Options(q)(If(right, n - 1, n Mod 3))
+    End Function
+
+    Private Shared Sub Quit(ByVal q As quizmain)
+        Ui.Answers.Enqueue(If(quizfinished, DialogResult.No, DialogResult.Yes))
+        q.Button1.PerformClick()
+    End Sub
+
+    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 5)
+        Dim until = DateTime.Now.AddSeconds(seconds)
+        Do Until done() OrElse DateTime.Now > until
+            Ui.Pump(20)
+        Loop
+        Assert.True(done(), "timed out")
+    End Sub
+
+    ''' <summary>A short silent 8 kHz mono WAV clip.</summary>
+    Private Shared Function Wav(ByVal seconds As Double) As Byte()
+        Dim data = CInt(8000 * seconds) * 2
+        Using m As New MemoryStream, w As New BinaryWriter(m)
+            w.Write("RIFF".ToCharArray) : w.Write(36 + data) : w.Write("WAVEfmt ".ToCharArray)
+            w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(16000) : w.Write(CShort(2)) : w.Write(CShort(16))
+            w.Write("data".ToCharArray) : w.Write(data) : w.Write(New Byte(data - 1) {})
+            Return m.ToArray()
+        End Using
+    End Function
+
+    Private Shared Function Png() As Byte()
+        Using b As New Drawing.Bitmap(7, 5), m As New MemoryStream
+            b.Save(m, Drawing.Imaging.ImageFormat.Png)
+            Return m.ToArray()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub TakeTurns()
+        Ui.Run(Sub()
+                   Dim q = Play({"ann", "bob"}, 2, False, 0,
+                                Sets.Q("Question", "Q1?", "a1", "b1", "c1", "1"), Sets.Q("Question", "Q2?", "a2", "b2", "c2", "2"),
+                                Sets.Q("Question", "Q3?", "a3", "b3", "c3", "3"), Sets.Q("Question", "Q4?", "a4", "b4", "c4", "1"))
+                   Assert.Equal("Ann's turn.", q.Label1.Text)
+                   q.Button2.PerformClick()
+                   Assert.Equal(RandQuestions(2, 0), q.Label3.Text)
+                   Assert.Equal({RandQuestions(3, 0), RandQuestions(4, 0), RandQuestions(5, 0)}, Options(q).Select(Function(r) r.Text).ToArray())
+                   q.Button2.PerformClick()
+                   Assert.Contains("Ann has not selected an answer!", Ui.Messages)
+                   Assert.Equal("Answer", q.Button2.Text)
+                   ' Keys 1-3 choose, Shift submits.
+                   Dim right = Pick(q, True)
+                   Raise(q, "OnKeyPress", New KeyPressEventArgs(CStr(Array.IndexOf(Options(q), right) + 1)(0)))
+                   Assert.True(right.Checked)
+                   Key(q, Keys.ShiftKey)
+                   Assert.Equal(Drawing.Color.Red, right.ForeColor)
+                   Assert.Equal("4", Team(1, 0))
+                   Assert.Equal("Bob, your turn next, click Next Question.", q.Label1.Text)
+                   q.Button2.PerformClick()
+                   Assert.Equal("Bob's turn.", q.Label1.Text)
+                   Dim wrong = Pick(q, False)
+                   right = Pick(q, True)
+                   wrong.PerformClick()
+                   q.Button2.PerformClick()
+                   Assert.Equal(Drawing.Color.Red, right.ForeColor)
+                   Assert.Equal(Drawing.Color.DarkBlue, wrong.ForeColor)
+                   Assert.Equal("0", Team(1, 1))
+                   Assert.Equal("Ann, your turn next, click Next Question.", q.Label1.Text)
+                   Quit(q)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PlayTogether()
+        Dim buzz = {New Keys() {Keys.F1, Keys.F12}, New Keys() {Keys.F1, Keys.F7, Keys.F12}, New Keys() {Keys.F1, Keys.F5, Keys.F9, Keys.F12}}
+        Dim names = {"ann", "bob", "cat", "dan"}
+        Ui.Run(Sub()
+                   For Each k In buzz
+                       Dim rows = Enumerable.Range(1, 8).Select(Function(i) Sets.Q("Question", "Q" & i, "a", "b", "c", "2")).ToArray()
+                       Dim q = Play(names.Take(k.Length).ToArray(), 2, True, 0, rows)
+                       Dim list = String.Join(vbCrLf, k.Select(Function(key, i) StrConv(names(i), VbStrConv.ProperCase) & " [" & key.ToString() & "]"))
+                       Assert.Contains(Ui.Messages, Function(m) m.EndsWith("Players, press these keys to answer:" & vbCrLf & list))
+                       q.Button2.PerformClick()
+                       Assert.False(q.Button2.Visible)
+                       ' Skip moves on without scoring anyone.
+                       q.skip.PerformClick()
+                       Assert.Equal("No points scored.", q.Label2.Text)
+                       Assert.Equal(1, CurrentQ)
+                       For p = 0 To k.Length - 1
+                           q.Button2.PerformClick()
+                           Key(q, k(p))
+                           Dim buzzer = {q.player1buzzer, q.player2buzzer, q.player3buzzer, q.player4buzzer}(p)
+                           Assert.Equal(Drawing.Color.Orange, buzzer.BackColor)
+                           Assert.Equal(p, PlayerAnswering)
+                           Key(q, k((p + 1) Mod k.Length))
+                           Assert.Equal(p, PlayerAnswering)
+                           Pick(q, False).PerformClick()
+                           q.Button2.PerformClick()
+                           Assert.Equal("-4", Team(1, p))
+                       Next
+                       Quit(q)
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AgainstTheClock()
+        Ui.Run(Sub()
+                   Dim rows = Enumerable.Range(1, 3).Select(Function(i) Sets.Q("Question", "Q" & i, "a", "b", "c", "3")).ToArray()
+                   Dim q = Play({"ann"}, 3, False, 10, rows)
+                   ' Answered at once: 4 points.
+                   q.Button2.PerformClick()
+                   WaitFor(Function() q.SmoothProgressBar1.Maximum = 100)
+                   Assert.True(q.SmoothProgressBar1.Visible)
+                   Assert.InRange(q.SmoothProgressBar1.Value, 95, 99)
+                   Pick(q, True).PerformClick()
+                   q.Button2.PerformClick()
+                   Assert.Equal(4, qpoints)
+                   ' Answered with two tenths of a second left: still 1 point.
+                   q.Button2.PerformClick()
+                   Ui.Pump(150)
+                   q.clockcount = 97
+                   WaitFor(Function() q.SmoothProgressBar1.Value <= 2)
+                   Pick(q, True).PerformClick()
+                   q.Button2.PerformClick()
+                   Assert.Equal(1, qpoints)
+                   Assert.Equal("5", Team(1, 0))
+                   ' Running out scores nothing and moves on.
+                   q.Button2.PerformClick()
+                   q.clockcount = 98
+                   Pick(q, True).PerformClick()
+                   WaitFor(Function() q.Button2.Text = "Results")
+                   Assert.Equal(0, qpoints)
+                   Assert.Equal("5", Team(1, 0))
+                   Quit(q)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PictureQuestionEnlarges()
+        Ui.Run(Sub()
+                   Dim q = Play({"ann"}, 1, False, 0, Sets.Q("Picture", "Whose face?", "a", "b", "c", "1", Png()))
+                   q.Button2.PerformClick()
+                   Assert.True(q.PictureBox1.Visible)
+                   Assert.Equal(New Drawing.Size(7, 5), q.PictureBox1.Image.Size)
+                   Dim ep = Global.Quiz.My.MyProject.Forms.EnlargePic
+                   Dim seen As Drawing.Image = Nothing, title = ""
+                   AddHandler ep.Shown, Sub()
+                                            seen = ep.PictureBox1.Image
+                                            title = ep.Text
+                                            ep.BeginInvoke(New Action(AddressOf ep.Close))
+                                        End Sub
+                   Raise(q.PictureBox1, "OnClick", EventArgs.Empty)
+                   Assert.Same(q.PictureBox1.Image, seen)
+                   Assert.Equal("Whose face?", title)
+                   Quit(q)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FaultyClipOrPictureOffersSkip()
+        Ui.Run(Sub()
+                   For Each type In {"Picture", "Sound", "Spell"}
+                       Dim q = Play({"ann"}, 1, False, 0, Sets.Q(type, "Broken?", "a", "b", "c", "1", If(type = "Picture", New Byte() {1, 2, 3}, Nothing)))
+                       q.Button2.PerformClick()
+                       Assert.Contains(Ui.Messages, Function(m) m.StartsWith("Error opening") AndAlso m.EndsWith("from question set T" & vbCrLf & "Broken?"))
+                       Assert.True(q.skip.Visible)
+                       Assert.False(q.Button2.Visible)
+                       q.skip.PerformClick()
+                       Assert.Equal("Results", q.Button2.Text)
+                       Assert.True(q.Button2.Enabled, "Next Question button enabled after " & type)
+                       Quit(q)
+                   Next
+               End Sub)
+    End Sub
+
+End Class
