@@ -1,4 +1,8 @@
-' Stand-in for the BASS audio library and its add-ons (Un4seen.Bass): the members this program calls.
+' Stand-in for the BASS audio library and its add-ons (Un4seen.Bass, Fx, Mix, Enc, Misc): the members
+' this program calls. The device is silent: it runs 44100 steps a second with the clock; on each step a
+' playing channel moves by its rate / 44100 frames (backwards when reversed), fires the position syncs
+' it passes and stops at its end (a loop starts again). Sound is decoded for real: WAV here, MP3 by
+' NLayer, OGG by NVorbis; a mixer hands what it plays to its encoder.
 
 Namespace Global.Un4seen.Bass
 
@@ -15,7 +19,6 @@ Namespace Global.Un4seen.Bass
     Public Enum BASSActive
         BASS_ACTIVE_STOPPED = 0
         BASS_ACTIVE_PLAYING = 1
-        BASS_ACTIVE_STALLED = 2
         BASS_ACTIVE_PAUSED = 3
     End Enum
 
@@ -48,28 +51,212 @@ Namespace Global.Un4seen.Bass
     End Class
 
     Public Class BassNet
+        ''' <summary>There is nothing to register with: the stand-in needs no key.</summary>
         Public Shared Sub Registration(ByVal email As String, ByVal key As String)
         End Sub
     End Class
 
+    ''' <summary>A stream, effect stream or mixer.</summary>
+    Friend Class Chan
+        Public Handle As Integer
+        Public Data As Single()              ' interleaved samples, kept by decoding channels only
+        Public Frames As Long, Chans As Integer, Rate As Integer, Bps As Integer
+        Public Pos As Double, Dir As Integer = 1, Freq As Single
+        Public Flags As BASSFlag, Playing As Boolean
+        Public Src As Chan                   ' freed with this one (BASS_FX_FREESOURCE)
+        Public Input As Chan, Mixer As Chan, IsMixer As Boolean
+        Public Syncs As New Dictionary(Of Integer, KeyValuePair(Of Long, SYNCPROC))
+        Public Damp As AddOn.Fx.BASS_BFX_DAMP
+        Public Enc As Process
+
+        Public Function AtEnd() As Boolean
+            Return If(Dir > 0, Pos >= Frames, Pos <= 0)
+        End Function
+        Public Function Block() As Integer
+            Return Chans * Bps
+        End Function
+    End Class
+
     Public Class Bass
+        Friend Shared ReadOnly Channels As New Dictionary(Of Integer, Chan)
+        Private Shared ReadOnly Clock As Stopwatch = Stopwatch.StartNew()
+        Private Shared NextHandle As Integer = 1
+        Private Shared StepsDone As Long
+        Private Shared Updating As Boolean
+        Private Shared LastError As Integer
+
+        ''' <summary>Runs the device up to now: every playing channel takes the steps that have passed.</summary>
+        Private Shared Sub Update()
+            If Updating Then Return
+            Updating = True
+            Try
+                Dim due As Long = CLng(Clock.Elapsed.TotalSeconds * 44100)
+                Dim steps As Long = due - StepsDone
+                StepsDone = due
+                For Each c In Channels.Values.Where(Function(x) x.Playing).ToList()
+                    Dim played As New List(Of Single)
+                    For i As Long = 1 To steps
+                        If Not c.Playing Then Exit For
+                        If Not c.IsMixer Then
+                            Pull(c, 44100)
+                        ElseIf c.Input Is Nothing OrElse c.Input.AtEnd() Then
+                            c.Playing = False
+                        Else
+                            Dim s As Single = Pull(c.Input, c.Rate)
+                            If c.Damp IsNot Nothing Then s = c.Damp.Apply(s)
+                            For k = 1 To c.Chans : played.Add(s) : Next
+                        End If
+                    Next
+                    If c.Enc IsNot Nothing AndAlso played.Count > 0 Then AddOn.Enc.BassEnc.Feed(c, played)
+                Next
+            Finally
+                Updating = False
+            End Try
+        End Sub
+
+        ''' <summary>One step of a channel: its sample (channels averaged), then its position moves on.</summary>
+        Private Shared Function Pull(ByVal c As Chan, ByVal outRate As Integer) As Single
+            If c.AtEnd() Then
+                If (c.Flags And BASSFlag.BASS_SAMPLE_LOOP) = 0 Then c.Playing = False : Return 0
+                c.Pos = 0
+            End If
+            Dim s As Single = 0
+            If c.Data IsNot Nothing Then
+                Dim i As Long = If(c.Dir > 0, CLng(Math.Floor(c.Pos)), CLng(Math.Ceiling(c.Pos)) - 1)
+                For k = 0 To c.Chans - 1 : s += c.Data(CInt(i * c.Chans + k)) : Next
+                s /= c.Chans
+            End If
+            Dim old As Double = c.Pos
+            c.Pos += c.Dir * If(c.Freq > 0, c.Freq, c.Rate) / outRate
+            For Each kv In c.Syncs.ToList()
+                Dim p As Double = kv.Value.Key / c.Block()
+                If (old < p AndAlso c.Pos >= p) OrElse (old > p AndAlso c.Pos <= p) Then kv.Value.Value.Invoke(kv.Key, c.Handle, 0, IntPtr.Zero)
+            Next
+            Return s
+        End Function
+
+        Friend Shared Function GetChan(ByVal handle As Integer) As Chan
+            Update()
+            Dim c As Chan = Nothing
+            LastError = If(Channels.TryGetValue(handle, c), 0, 5)
+            Return c
+        End Function
+
+        Friend Shared Function Add(ByVal c As Chan) As Integer
+            c.Handle = NextHandle
+            NextHandle += 1
+            Channels(c.Handle) = c
+            Return c.Handle
+        End Function
+
+        ''' <summary>Decodes WAV, OGG or MP3 bytes to interleaved samples; Nothing when they are none of these.</summary>
+        Friend Shared Function Decode(ByVal b As Byte()) As Chan
+            Dim c As New Chan With {.Bps = 4}
+            Dim tag As String = If(b.Length >= 4, System.Text.Encoding.ASCII.GetString(b, 0, 4), "")
+            Try
+                If tag = "RIFF" Then
+                    Dim fmt, bits, at, size As Integer
+                    Dim i As Integer = 12
+                    Do While i + 8 <= b.Length
+                        Dim id As String = System.Text.Encoding.ASCII.GetString(b, i, 4)
+                        Dim n As Integer = BitConverter.ToInt32(b, i + 4)
+                        If id = "fmt " Then
+                            fmt = BitConverter.ToInt16(b, i + 8) : c.Chans = BitConverter.ToInt16(b, i + 10)
+                            c.Rate = BitConverter.ToInt32(b, i + 12) : bits = BitConverter.ToInt16(b, i + 22)
+                        ElseIf id = "data" Then
+                            at = i + 8 : size = Math.Min(n, b.Length - at)
+                            Exit Do
+                        End If
+                        i += 8 + n + (n And 1)
+                    Loop
+                    Dim w As Integer = bits \ 8
+                    ReDim c.Data(size \ w - 1)
+                    For k = 0 To c.Data.Length - 1
+                        Dim p As Integer = at + k * w
+                        Select Case bits
+                            Case 8 : c.Data(k) = (b(p) - 128) / 128.0F
+                            Case 16 : c.Data(k) = BitConverter.ToInt16(b, p) / 32768.0F
+                            Case 24 : c.Data(k) = ((CInt(b(p)) << 8 Or CInt(b(p + 1)) << 16 Or CInt(b(p + 2)) << 24) >> 8) / 8388608.0F
+                            Case Else : c.Data(k) = If(fmt = 3, BitConverter.ToSingle(b, p), BitConverter.ToInt32(b, p) / 2147483648.0F)
+                        End Select
+                    Next
+                Else
+                    Dim read As Func(Of Single(), Integer)
+                    If tag = "OggS" Then
+                        Dim v As New NVorbis.VorbisReader(New IO.MemoryStream(b), True)
+                        c.Chans = v.Channels : c.Rate = v.SampleRate
+                        read = Function(buf) v.ReadSamples(buf, 0, buf.Length)
+                    Else
+                        Dim m As New NLayer.MpegFile(New IO.MemoryStream(b))
+                        c.Chans = m.Channels : c.Rate = m.SampleRate
+                        read = Function(buf) m.ReadSamples(buf, 0, buf.Length)
+                    End If
+                    Dim all As New List(Of Single), chunk(65535) As Single, got As Integer
+                    Do
+                        got = read(chunk)
+                        all.AddRange(chunk.Take(got))
+                    Loop While got > 0
+                    c.Data = all.ToArray()
+                End If
+            Catch
+                Return Nothing
+            End Try
+            If c.Chans <= 0 OrElse c.Rate <= 0 OrElse c.Data.Length = 0 Then Return Nothing
+            c.Frames = c.Data.Length \ c.Chans
+            Return c
+        End Function
+
+        Private Shared Function Create(ByVal b As Byte(), ByVal flags As BASSFlag) As Integer
+            Dim c As Chan = Decode(b)
+            If c Is Nothing Then LastError = 41 : Return 0
+            c.Flags = flags
+            If (flags And BASSFlag.BASS_SAMPLE_FLOAT) = 0 Then c.Bps = 2
+            If (flags And BASSFlag.BASS_STREAM_DECODE) = 0 Then c.Data = Nothing ' a played stream needs only its length
+            Return Add(c)
+        End Function
+
         Public Shared Function BASS_Init(ByVal device As Integer, ByVal freq As Integer, ByVal flags As BASSInit, ByVal win As IntPtr) As Boolean
             Return True
         End Function
         Public Shared Function BASS_StreamCreateFile(ByVal memory As IntPtr, ByVal offset As Long, ByVal length As Long, ByVal flags As BASSFlag) As Integer
-            Return 0
+            Dim b(CInt(length) - 1) As Byte
+            Runtime.InteropServices.Marshal.Copy(New IntPtr(memory.ToInt64() + offset), b, 0, b.Length)
+            Return Create(b, flags)
         End Function
         Public Shared Function BASS_StreamCreateFile(ByVal file As String, ByVal offset As Long, ByVal length As Long, ByVal flags As BASSFlag) As Integer
-            Return 0
+            Dim b As Byte()
+            Try
+                b = IO.File.ReadAllBytes(file)
+            Catch
+                LastError = 2
+                Return 0
+            End Try
+            Return Create(b, flags)
         End Function
         Public Shared Function BASS_ChannelPlay(ByVal handle As Integer, ByVal restart As Boolean) As Boolean
-            Return False
+            Dim c As Chan = GetChan(handle)
+            If c Is Nothing OrElse (c.Flags And BASSFlag.BASS_STREAM_DECODE) <> 0 Then Return False
+            If restart Then c.Pos = 0
+            c.Playing = True
+            Return True
         End Function
         Public Shared Function BASS_ChannelStop(ByVal handle As Integer) As Boolean
-            Return False
+            Dim c As Chan = GetChan(handle)
+            If c Is Nothing Then Return False
+            c.Playing = False
+            Return True
         End Function
+        ''' <summary>A channel in a mixer plays while its mixer does; another decoding channel until its end.</summary>
         Public Shared Function BASS_ChannelIsActive(ByVal handle As Integer) As BASSActive
-            Return BASSActive.BASS_ACTIVE_STOPPED
+            Dim c As Chan = GetChan(handle)
+            If c Is Nothing Then Return BASSActive.BASS_ACTIVE_STOPPED
+            Dim playing As Boolean = c.Playing
+            If c.Mixer IsNot Nothing Then
+                playing = c.Mixer.Playing AndAlso Not c.AtEnd()
+            ElseIf (c.Flags And BASSFlag.BASS_STREAM_DECODE) <> 0 Then
+                playing = Not c.AtEnd()
+            End If
+            Return If(playing, BASSActive.BASS_ACTIVE_PLAYING, BASSActive.BASS_ACTIVE_STOPPED)
         End Function
         Public Shared Function BASS_ChannelGetLength(ByVal handle As Integer) As Long
             Return 0
@@ -164,6 +351,9 @@ Namespace Global.Un4seen.Bass.AddOn.Fx
     Public Class BASS_BFX_DAMP
         Public Sub Preset_Medium()
         End Sub
+        Friend Function Apply(ByVal s As Single) As Single
+            Return s
+        End Function
     End Class
 End Namespace
 
@@ -194,6 +384,8 @@ Namespace Global.Un4seen.Bass.AddOn.Enc
             Return False
         End Function
         Public Shared Sub FreeMe()
+        End Sub
+        Friend Shared Sub Feed(ByVal c As Chan, ByVal played As List(Of Single))
         End Sub
     End Class
 End Namespace
