@@ -259,80 +259,127 @@ Namespace Global.Un4seen.Bass
             Return If(playing, BASSActive.BASS_ACTIVE_PLAYING, BASSActive.BASS_ACTIVE_STOPPED)
         End Function
         Public Shared Function BASS_ChannelGetLength(ByVal handle As Integer) As Long
-            Return 0
+            Dim c As Chan = GetChan(handle)
+            Return If(c Is Nothing, -1, c.Frames * c.Block())
         End Function
         Public Shared Function BASS_ChannelGetPosition(ByVal handle As Integer) As Long
-            Return 0
+            Dim c As Chan = GetChan(handle)
+            Return If(c Is Nothing, -1, CLng(Math.Floor(c.Pos)) * c.Block())
         End Function
         Public Shared Function BASS_ChannelGetPosition(ByVal handle As Integer, ByVal mode As BASSMode) As Long
-            Return 0
+            Return BASS_ChannelGetPosition(handle)
         End Function
+        ''' <summary>Moves a stream to a byte position; a mixer has no position of its own to move.</summary>
         Public Shared Function BASS_ChannelSetPosition(ByVal handle As Integer, ByVal pos As Long) As Boolean
-            Return False
+            Dim c As Chan = GetChan(handle)
+            If c Is Nothing OrElse pos < 0 OrElse pos > c.Frames * c.Block() Then Return False
+            If Not c.IsMixer Then c.Pos = pos \ c.Block()
+            Return True
         End Function
         Public Shared Function BASS_ChannelSetPosition(ByVal handle As Integer, ByVal seconds As Double) As Boolean
-            Return False
+            Return BASS_ChannelSetPosition(handle, BASS_ChannelSeconds2Bytes(handle, seconds))
         End Function
         Public Shared Function BASS_ChannelBytes2Seconds(ByVal handle As Integer, ByVal pos As Long) As Double
-            Return 0
+            Dim c As Chan = GetChan(handle)
+            Return If(c Is Nothing, -1, pos / CDbl(c.Rate * c.Block()))
         End Function
         Public Shared Function BASS_ChannelSeconds2Bytes(ByVal handle As Integer, ByVal seconds As Double) As Long
-            Return 0
+            Dim c As Chan = GetChan(handle)
+            Return If(c Is Nothing, -1, CLng(seconds * c.Rate) * c.Block())
         End Function
+        ''' <summary>FREQ: the rate the channel is read at (0 = its own); REVERSE_DIR: -1 backwards, 1 forwards.</summary>
         Public Shared Function BASS_ChannelSetAttribute(ByVal handle As Integer, ByVal attrib As BASSAttribute, ByVal value As Single) As Boolean
-            Return False
+            Dim c As Chan = GetChan(handle)
+            If c Is Nothing Then Return False
+            If attrib = BASSAttribute.BASS_ATTRIB_FREQ Then c.Freq = value Else c.Dir = If(value < 0, -1, 1)
+            Return True
         End Function
         Public Shared Function BASS_ChannelSetSync(ByVal handle As Integer, ByVal type As BASSSync, ByVal param As Long, ByVal proc As SYNCPROC, ByVal user As IntPtr) As Integer
-            Return 0
+            Dim c As Chan = GetChan(handle)
+            If c Is Nothing Then Return 0
+            Dim id As Integer = NextHandle
+            NextHandle += 1
+            c.Syncs(id) = New KeyValuePair(Of Long, SYNCPROC)(param, proc)
+            Return id
         End Function
         Public Shared Function BASS_ChannelRemoveSync(ByVal handle As Integer, ByVal sync As Integer) As Boolean
-            Return False
+            Dim c As Chan = GetChan(handle)
+            Return c IsNot Nothing AndAlso c.Syncs.Remove(sync)
         End Function
+        ''' <summary>Brings the channel up to the clock now.</summary>
         Public Shared Function BASS_ChannelUpdate(ByVal handle As Integer, ByVal length As Integer) As Boolean
-            Return False
+            Return GetChan(handle) IsNot Nothing
         End Function
         Public Shared Function BASS_ChannelSetFX(ByVal handle As Integer, ByVal type As BASSFXType, ByVal priority As Integer) As Integer
-            Return 0
+            Dim c As Chan = GetChan(handle)
+            If c Is Nothing Then Return 0
+            c.Damp = New AddOn.Fx.BASS_BFX_DAMP
+            Return handle
         End Function
         Public Shared Function BASS_FXGetParameters(ByVal handle As Integer, ByVal par As Object) As Boolean
-            Return False
+            Dim c As Chan = GetChan(handle)
+            If c Is Nothing OrElse c.Damp Is Nothing Then Return False
+            c.Damp.CopyTo(par)
+            Return True
         End Function
         Public Shared Function BASS_FXSetParameters(ByVal handle As Integer, ByVal par As Object) As Boolean
-            Return False
+            Dim c As Chan = GetChan(handle)
+            If c Is Nothing OrElse c.Damp Is Nothing Then Return False
+            CType(par, AddOn.Fx.BASS_BFX_DAMP).CopyTo(c.Damp)
+            Return True
         End Function
+        ''' <summary>Frees a channel, and with BASS_FX_FREESOURCE the channels below it.</summary>
         Public Shared Function BASS_StreamFree(ByVal handle As Integer) As Boolean
-            Return False
+            Dim c As Chan = GetChan(handle)
+            If c Is Nothing Then Return False
+            Channels.Remove(handle)
+            If c.Src IsNot Nothing AndAlso (c.Flags And BASSFlag.BASS_FX_FREESOURCE) <> 0 Then BASS_StreamFree(c.Src.Handle)
+            Return True
         End Function
+        ''' <summary>The stand-in mixes and runs its effects in floating point always.</summary>
         Public Shared Function BASS_SetConfig(ByVal opt As BASSConfig, ByVal value As Boolean) As Boolean
-            Return False
+            Return True
         End Function
         Public Shared Function BASS_GetInfo(ByVal info As BASS_INFO) As Boolean
-            Return False
+            Return True
         End Function
+        ''' <summary>No plugins: the decoders are built in.</summary>
         Public Shared Function BASS_PluginFree(ByVal handle As Integer) As Boolean
-            Return False
+            Return True
         End Function
         Public Shared Function BASS_ErrorGetCode() As Integer
-            Return 0
+            Return LastError
         End Function
     End Class
 
+    ''' <summary>Raises Tick every interval on the thread that made it (a Windows Forms timer).</summary>
     Public Class BASSTimer
         Implements IDisposable
+        Private WithEvents T As Timer
         Public Event Tick As EventHandler
         Public Sub New(ByVal interval As Integer)
+            T = New Timer With {.Interval = interval}
+        End Sub
+        Private Sub T_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles T.Tick
+            RaiseEvent Tick(Me, e)
         End Sub
         Public Sub Start()
+            T.Start()
         End Sub
         Public Sub [Stop]()
+            T.Stop()
         End Sub
         Public Sub Dispose() Implements IDisposable.Dispose
+            T.Dispose()
         End Sub
     End Class
 
     Public Class Utils
+        ''' <summary>"MMSSF": minutes and seconds with tenths, "01:05.3".</summary>
         Public Shared Function FixTimespan(ByVal seconds As Double, ByVal format As String) As String
-            Return ""
+            If seconds < 0 Then Return "-" & FixTimespan(-seconds, format)
+            Dim tenths As Long = CLng(Math.Floor(seconds * 10 + 0.000001))
+            Return String.Format("{0:00}:{1:00}.{2}", tenths \ 600, tenths \ 10 Mod 60, tenths Mod 10)
         End Function
     End Class
 
@@ -340,19 +387,36 @@ End Namespace
 
 Namespace Global.Un4seen.Bass.AddOn.Fx
     Public Class BassFx
+        ''' <summary>A stream reading the channel's samples at the rate its FREQ attribute sets.</summary>
         Public Shared Function BASS_FX_TempoCreate(ByVal channel As Integer, ByVal flags As BASSFlag) As Integer
-            Return 0
+            Dim s As Chan = Bass.GetChan(channel)
+            If s Is Nothing Then Return 0
+            Return Bass.Add(New Chan With {.Data = s.Data, .Frames = s.Frames, .Chans = s.Chans, .Rate = s.Rate, .Bps = s.Bps, .Flags = flags, .Src = s})
         End Function
+        ''' <summary>Like TempoCreate, reading the channel backwards from its end until REVERSE_DIR turns it.</summary>
         Public Shared Function BASS_FX_ReverseCreate(ByVal channel As Integer, ByVal decodeBlock As Single, ByVal flags As BASSFlag) As Integer
-            Return 0
+            Dim h As Integer = BASS_FX_TempoCreate(channel, flags)
+            If h <> 0 Then Bass.Channels(h).Dir = -1 : Bass.Channels(h).Pos = Bass.Channels(h).Frames
+            Return h
         End Function
     End Class
 
+    ''' <summary>
+    ''' Dynamic amplification: the gain rises by Rate each sample while the sound is above Quiet and
+    ''' below Target, and falls at once to keep the sound at Target.
+    ''' </summary>
     Public Class BASS_BFX_DAMP
+        Public fTarget As Single = 1, fQuiet As Single = 0, fRate As Single = 0, fGain As Single = 1
         Public Sub Preset_Medium()
+            fTarget = 0.9F : fQuiet = 0.05F : fRate = 0.00002F : fGain = 1
+        End Sub
+        Friend Sub CopyTo(ByVal o As BASS_BFX_DAMP)
+            o.fTarget = fTarget : o.fQuiet = fQuiet : o.fRate = fRate : o.fGain = fGain
         End Sub
         Friend Function Apply(ByVal s As Single) As Single
-            Return s
+            Dim a As Single = Math.Abs(s)
+            If a > fQuiet Then fGain = If(a * fGain > fTarget, fTarget / a, fGain + fRate)
+            Return s * fGain
         End Function
     End Class
 End Namespace
@@ -360,10 +424,15 @@ End Namespace
 Namespace Global.Un4seen.Bass.AddOn.Mix
     Public Class BassMix
         Public Shared Function BASS_Mixer_StreamCreate(ByVal freq As Integer, ByVal chans As Integer, ByVal flags As BASSFlag) As Integer
-            Return 0
+            Return Bass.Add(New Chan With {.IsMixer = True, .Rate = freq, .Chans = chans, .Bps = 4, .Flags = flags})
         End Function
+        ''' <summary>The mixer plays the channel: its samples, down to the mixer's rate and channels, until its end.</summary>
         Public Shared Function BASS_Mixer_StreamAddChannel(ByVal handle As Integer, ByVal channel As Integer, ByVal flags As BASSFlag) As Boolean
-            Return False
+            Dim m As Chan = Bass.GetChan(handle), c As Chan = Bass.GetChan(channel)
+            If m Is Nothing OrElse c Is Nothing Then Return False
+            m.Input = c
+            c.Mixer = m
+            Return True
         End Function
     End Class
 End Namespace
@@ -372,20 +441,58 @@ Namespace Global.Un4seen.Bass.AddOn.Enc
     Public Delegate Sub ENCODEPROC(ByVal handle As Integer, ByVal channel As Integer, ByVal buffer As IntPtr, ByVal length As Integer, ByVal user As IntPtr)
 
     <Flags()> Public Enum BASSEncode
-        BASS_ENCODE_DEFAULT = 0
         BASS_ENCODE_FP_32BIT = 6
     End Enum
 
     Public Class BassEnc
+        ''' <summary>
+        ''' Runs the command line (its program looked for in the program's folder) and writes to its
+        ''' input a WAV header and then, as the channel plays, its samples as 32-bit integers.
+        ''' </summary>
         Public Shared Function BASS_Encode_Start(ByVal handle As Integer, ByVal cmdline As String, ByVal flags As BASSEncode, ByVal proc As ENCODEPROC, ByVal user As IntPtr, ByVal limit As Integer) As Integer
-            Return 0
+            Dim c As Chan = Bass.GetChan(handle)
+            If c Is Nothing Then Return 0
+            Dim exe As String = cmdline.Split(" "c)(0)
+            Dim info As New ProcessStartInfo(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(BassEnc).Assembly.Location), exe), cmdline.Substring(exe.Length).Trim().Replace("\", "/")) With {.UseShellExecute = False, .RedirectStandardInput = True}
+            Try
+                c.Enc = Process.Start(info)
+            Catch
+                Return 0
+            End Try
+            Dim w As New IO.BinaryWriter(c.Enc.StandardInput.BaseStream)
+            w.Write(System.Text.Encoding.ASCII.GetBytes("RIFF")) : w.Write(-1) : w.Write(System.Text.Encoding.ASCII.GetBytes("WAVEfmt "))
+            w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(c.Chans)) : w.Write(c.Rate) : w.Write(c.Rate * c.Chans * 4)
+            w.Write(CShort(c.Chans * 4)) : w.Write(CShort(32)) : w.Write(System.Text.Encoding.ASCII.GetBytes("data")) : w.Write(-1)
+            w.Flush()
+            Return handle
         End Function
-        Public Shared Function BASS_Encode_Stop(ByVal handle As Integer) As Boolean
-            Return False
-        End Function
-        Public Shared Sub FreeMe()
-        End Sub
         Friend Shared Sub Feed(ByVal c As Chan, ByVal played As List(Of Single))
+            Dim b(played.Count * 4 - 1) As Byte
+            For i = 0 To played.Count - 1
+                BitConverter.GetBytes(CInt(Math.Max(-1, Math.Min(1, played(i))) * Integer.MaxValue)).CopyTo(b, i * 4)
+            Next
+            Try
+                c.Enc.StandardInput.BaseStream.Write(b, 0, b.Length)
+            Catch
+            End Try
+        End Sub
+        ''' <summary>Ends the encoder's input and waits for it to finish its file.</summary>
+        Public Shared Function BASS_Encode_Stop(ByVal handle As Integer) As Boolean
+            Dim c As Chan = Bass.GetChan(handle)
+            If c Is Nothing OrElse c.Enc Is Nothing Then Return False
+            Try
+                c.Enc.StandardInput.Close()
+            Catch
+            End Try
+            c.Enc.WaitForExit()
+            c.Enc = Nothing
+            Return True
+        End Function
+        ''' <summary>Stops every encoder still running.</summary>
+        Public Shared Sub FreeMe()
+            For Each c In Bass.Channels.Values.Where(Function(x) x.Enc IsNot Nothing).ToList()
+                BASS_Encode_Stop(c.Handle)
+            Next
         End Sub
     End Class
 End Namespace
@@ -393,18 +500,21 @@ End Namespace
 Namespace Global.Un4seen.Bass.Misc
     Public Delegate Sub WAVEFORMPROC(ByVal framesDone As Integer, ByVal framesTotal As Integer, ByVal elapsedTime As TimeSpan, ByVal finished As Boolean)
 
+    ''' <summary>The program makes one and uses it for nothing.</summary>
     Public Class EncoderWAV
         Public Sub New(ByVal channel As Integer)
         End Sub
     End Class
 
+    ''' <summary>
+    ''' The waveform of a sound file: one peak per frame of FrameResolution seconds, rendered from the
+    ''' decoded file, drawn with named byte-position markers.
+    ''' </summary>
     Public Class WaveForm
         Public Enum WAVEFORMDRAWTYPE
-            Stereo = 0
             Mono = 1
         End Enum
         <Flags()> Public Enum MARKERDRAWTYPE
-            None = 0
             Line = 1
             Name = 2
         End Enum
@@ -425,39 +535,111 @@ Namespace Global.Un4seen.Bass.Misc
         Public DrawMarker As MARKERDRAWTYPE
         Public Wave As New WaveBuffer
 
+        Private ReadOnly _file As String, _proc As WAVEFORMPROC, _win As Control
+        Private _peaks As Single(), _perFrame As Integer, _block As Integer
+        Private _thread As Threading.Thread, _stop As Boolean
+
         Public Sub New(ByVal fileName As String, ByVal proc As WAVEFORMPROC, ByVal win As Control)
+            _file = fileName : _proc = proc : _win = win
         End Sub
+        ''' <summary>There is no cache format of its own: the file it caches is rendered instead, now.</summary>
         Public Function WaveFormLoadFromFile(ByVal fileName As String) As Boolean
-            Return False
+            Return RenderStart(False, BASSFlag.BASS_SAMPLE_FLOAT)
         End Function
         Public Function RenderStart(ByVal background As Boolean, ByVal flags As BASSFlag) As Boolean
-            Return False
+            Dim c As Chan = Bass.Decode(IO.File.ReadAllBytes(_file))
+            If c Is Nothing Then Return False
+            _perFrame = Math.Max(1, CInt(c.Rate * FrameResolution))
+            If _block = 0 Then _block = c.Block()
+            _peaks = New Single(CInt((c.Frames - 1) \ _perFrame)) {}
+            _stop = False
+            _thread = New Threading.Thread(Sub() Render(c)) With {.IsBackground = True}
+            If background Then _thread.Start() Else Render(c)
+            Return True
         End Function
+        Private Sub Render(ByVal c As Chan)
+            Dim started As DateTime = DateTime.Now
+            For f = 0 To _peaks.Length - 1
+                If _stop Then Return
+                Dim top As Long = Math.Min(c.Data.Length, (f + 1L) * _perFrame * c.Chans)
+                For i As Long = f * CLng(_perFrame) * c.Chans To top - 1
+                    _peaks(f) = Math.Max(_peaks(f), Math.Abs(c.Data(CInt(i))))
+                Next
+                If (f + 1) Mod Math.Max(1, CallbackFrequency) = 0 Then Report(f + 1, DateTime.Now - started, False)
+            Next
+            Report(_peaks.Length, DateTime.Now - started, True)
+        End Sub
+        ''' <summary>Calls back on the window's thread.</summary>
+        Private Sub Report(ByVal done As Integer, ByVal elapsed As TimeSpan, ByVal finished As Boolean)
+            If Not _win.InvokeRequired Then _proc(done, _peaks.Length, elapsed, finished) : Return
+            Try
+                _win.BeginInvoke(_proc, done, _peaks.Length, elapsed, finished)
+            Catch
+            End Try
+        End Sub
         Public Sub RenderStop()
+            _stop = True
+            If _thread.IsAlive Then _thread.Join()
         End Sub
         Public ReadOnly Property IsRenderingInProgress() As Boolean
             Get
-                Return False
+                Return _thread IsNot Nothing AndAlso _thread.IsAlive
             End Get
         End Property
+        ''' <summary>Marker and click positions are given in the bytes of this channel from now on.</summary>
         Public Sub SyncPlayback(ByVal channel As Integer)
+            Dim c As Chan = Bass.GetChan(channel)
+            If c IsNot Nothing Then _block = c.Block()
         End Sub
+        ''' <summary>The peaks of frames frameStart to frameEnd (-1: all) over the width, mirrored about the middle, with the markers.</summary>
         Public Function CreateBitmap(ByVal width As Integer, ByVal height As Integer, ByVal frameStart As Integer, ByVal frameEnd As Integer, ByVal highQuality As Boolean) As Bitmap
-            Return Nothing
+            Dim bmp As New Bitmap(Math.Max(1, width), Math.Max(1, height))
+            Using g As Graphics = Graphics.FromImage(bmp), left As New Pen(ColorLeft), right As New Pen(ColorRight), le As New SolidBrush(ColorLeftEnvelope), re As New SolidBrush(ColorRightEnvelope), mk As New Pen(ColorMarker), mb As New SolidBrush(ColorMarker)
+                g.Clear(ColorBackground)
+                If _peaks Is Nothing Then Return bmp
+                If highQuality Then g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
+                If frameStart < 0 Then frameStart = 0
+                If frameEnd < 0 Then frameEnd = _peaks.Length - 1
+                Dim span As Integer = frameEnd - frameStart + 1, mid As Integer = height \ 2
+                For x = 0 To width - 1
+                    Dim a As Integer = frameStart + CInt(Math.Floor(x * CDbl(span) / width))
+                    Dim peak As Single = 0
+                    For f = a To Math.Max(a, frameStart + CInt(Math.Floor((x + 1) * CDbl(span) / width)) - 1)
+                        If f < _peaks.Length Then peak = Math.Max(peak, _peaks(f))
+                    Next
+                    Dim y As Integer = CInt(Math.Min(1, peak) * (mid - 1))
+                    g.DrawLine(left, x, mid - y, x, mid)
+                    g.DrawLine(right, x, mid, x, mid + y)
+                    g.FillRectangle(le, x, mid - y, 1, 1)
+                    g.FillRectangle(re, x, mid + y, 1, 1)
+                Next
+                For Each m In Wave.marker
+                    Dim x As Integer = CInt((m.Value / CDbl(_block * _perFrame) - frameStart) * width / span)
+                    If (DrawMarker And MARKERDRAWTYPE.Line) <> 0 Then g.DrawLine(mk, x, 0, x, height - 1)
+                    If (DrawMarker And MARKERDRAWTYPE.Name) <> 0 Then g.DrawString(m.Key, _win.Font, mb, x + 1, 1)
+                Next
+            End Using
+            Return bmp
         End Function
         Public Function GetBytePositionFromX(ByVal x As Integer, ByVal graphicsWidth As Integer, ByVal frameStart As Integer, ByVal frameEnd As Integer) As Long
-            Return 0
+            If _peaks Is Nothing Then Return 0
+            If frameStart < 0 Then frameStart = 0
+            If frameEnd < 0 Then frameEnd = _peaks.Length - 1
+            x = Math.Max(0, Math.Min(graphicsWidth, x))
+            Return CLng((frameStart + x * CDbl(frameEnd - frameStart + 1) / graphicsWidth) * _perFrame) * _block
         End Function
         Public Function AddMarker(ByVal name As String, ByVal position As Long) As Boolean
-            Return False
+            Wave.marker(name) = position
+            Return True
         End Function
         Public Function GetMarker(ByVal name As String) As Long
-            Return -1
+            Return If(Wave.marker.ContainsKey(name), Wave.marker(name), -1)
         End Function
         Public Function RemoveMarker(ByVal name As String) As Boolean
-            Return False
+            Return Wave.marker.Remove(name)
         End Function
         Public Sub ClearAllMarker()
+            Wave.marker.Clear()
         End Sub
     End Class
 End Namespace
