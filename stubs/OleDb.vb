@@ -30,10 +30,13 @@ Namespace Global.System.Data.OleDb
                     Dim kv() As String = part.Split(New Char() {"="c}, 2)
                     If kv.Length = 2 AndAlso kv(0).Trim.ToLower = "data source" Then file = kv(1).Trim
                 Next
-                file = file.Replace("|DataDirectory|", AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)).Replace("\", "/")
-                Inner.ConnectionString = "Data Source=" & file & ";FailIfMissing=True"
+                DataSource = file.Replace("|DataDirectory|", AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)).Replace("\", "/")
+                Inner.ConnectionString = "Data Source=" & DataSource & ";FailIfMissing=True"
             End Set
         End Property
+
+        ''' <summary>The file that the connection string names, resolved as above.</summary>
+        Public Property DataSource As String = ""
 
         Public ReadOnly Property State() As ConnectionState
             Get

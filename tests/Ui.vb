@@ -17,6 +17,8 @@ Public Module Ui
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Answers for the next Yes/No or OK/Cancel boxes, in order; OK-only boxes take OK.</summary>
     Public ReadOnly Answers As New Queue(Of DialogResult)
+    ''' <summary>Answers for the next file dialogs (a path) and input boxes (a text), in order; "" or none cancels.</summary>
+    Public ReadOnly Inputs As New Queue(Of String)
 
     Public Sub Run(ByVal body As Action)
         SyncLock gate
@@ -32,6 +34,7 @@ Public Module Ui
         work.Add(Sub()
                      Messages.Clear()
                      Answers.Clear()
+                     Inputs.Clear()
                      failures.Clear()
                      Try
                          body()
@@ -60,6 +63,17 @@ Public Module Ui
                 Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 Dim buttons = CType(f.GetType.GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), MessageBoxButtons)
                 f.DialogResult = If(buttons = MessageBoxButtons.OK OrElse Answers.Count = 0, DialogResult.OK, Answers.Dequeue())
+            ElseIf f.Visible AndAlso (f.GetType.Name = "DialogForm" OrElse f.GetType Is GetType(Form) AndAlso f.Controls.OfType(Of TextBox).Any) Then
+                Dim text = If(Inputs.Count = 0, "", Inputs.Dequeue())
+                Dim owner = f.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
+                If f.GetType Is GetType(Form) Then ' an input box
+                    f.Controls.OfType(Of TextBox).First.Text = text
+                    f.Controls.OfType(Of Button).First(Function(b) b.Text = If(text = "", "Cancel", "OK")).PerformClick()
+                Else ' a file dialog
+                    Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner.GetValue(f))
+                    CType(field("fileNameComboBox"), ComboBox).Text = text
+                    CType(field(If(text = "", "cancelButton", "openSaveButton")), Button).PerformClick()
+                End If
             End If
         Next
     End Sub
