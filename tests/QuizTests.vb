@@ -3,9 +3,8 @@ Public Class QuizTests
 
     ''' <summary>Makes set "T" of the rows, lists the players, sets the mode and presses Play.</summary>
     Private Function Play(ByVal players As String(), ByVal perPlayer As Integer, ByVal together As Boolean, ByVal clockSecs As Integer, ParamArray ByVal rows As Object()()) As quizmain
-        For Each old In Application.OpenForms.OfType(Of quizmain).ToList()
-            old.Dispose()
-        Next
+        Global.Quiz.My.MyProject.Forms.quizmain = Nothing
+        Global.Quiz.My.MyProject.Forms.Start = Nothing
         Sets.Clear()
         Sets.Make("T", ".qz", rows)
         Dim f = Global.Quiz.My.MyProject.Forms.Start
@@ -74,6 +73,143 @@ Public Class QuizTests
             Return m.ToArray()
         End Using
     End Function
+
+    ''' <summary>Runs the action and returns the results dialog it shows: its title, then its lines.</summary>
+    Private Shared Function Results(ByVal action As Action) As String()
+        Dim w = Global.Quiz.My.MyProject.Forms.winners
+        Dim seen As String() = Nothing
+        Dim look As EventHandler = Sub()
+                                       If Not w.Visible OrElse seen IsNot Nothing Then Return
+                                       seen = {w.Text}.Concat(w.ListBox1.Items.Cast(Of String)).ToArray()
+                                       w.BeginInvoke(New Action(AddressOf w.Close))
+                                   End Sub
+        AddHandler w.VisibleChanged, look
+        action()
+        RemoveHandler w.VisibleChanged, look
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub SoundQuestionPlaysItsClip()
+        Ui.Run(Sub()
+                   Dim q = Play({"ann"}, 1, False, 0, Sets.Q("Sound", "Which tune?", "a", "b", "c", "2", Wav(0.5)))
+                   q.Button2.PerformClick()
+                   Assert.Equal("T - Music Question.", q.Label2.Text)
+                   Assert.Equal(0.5, Un4seen.Bass.Bass.BASS_ChannelBytes2Seconds(q.BassStreamDbSound, Un4seen.Bass.Bass.BASS_ChannelGetLength(q.BassStreamDbSound)), 2)
+                   Assert.Equal(Un4seen.Bass.BASSActive.BASS_ACTIVE_PLAYING, Un4seen.Bass.Bass.BASS_ChannelIsActive(q.BassStreamDbSound))
+                   WaitFor(Function() Un4seen.Bass.Bass.BASS_ChannelIsActive(q.BassStreamDbSound) = Un4seen.Bass.BASSActive.BASS_ACTIVE_STOPPED)
+                   Quit(q)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConundrumIsJumbledAndTimed()
+        Ui.Run(Sub()
+                   Dim q = Play({"ann"}, 2, False, 0, Sets.Q("Conundrum", "Landmark?", "Big Ben", "", "", "1"), Sets.Q("Conundrum", "City?", "Rome", "", "", "1"))
+                   q.Button2.PerformClick()
+                   Dim answer = RandQuestions(3, CurrentQ).ToUpper()
+                   Dim sorted = Function(t As String) String.Join(" ", t.Split(" "c).Select(Function(w) New String(w.OrderBy(Function(ch) ch).ToArray())))
+                   Assert.Equal(sorted(answer), sorted(q.conundrumtext.Text))
+                   WaitFor(Function() q.Clock1.Running)
+                   Assert.True(q.Clock1.SmallMarkers(0).Visible)
+                   Assert.False(q.Clock1.SmallMarkers(2).Visible)
+                   WaitFor(Function() q.Clock1.SmallMarkers(1).Visible)
+                   q.TextBox1.Text = answer.ToLower()
+                   q.Button2.PerformClick()
+                   Assert.Equal(4, qpoints)
+                   Assert.False(q.Clock1.Running)
+                   ' After 30 seconds the answer goes in as it stands.
+                   q.Button2.PerformClick()
+                   WaitFor(Function() q.Clock1.Running)
+                   q.mysecs = 29
+                   WaitFor(Function() q.Button2.Text = "Results")
+                   Assert.Equal("Wrong, the answer was " & RandQuestions(3, 1).ToUpper(), q.Label3.Text)
+                   Assert.Equal("4", Team(1, 0))
+                   Quit(q)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SpellPlaysOffersReplayAndChecksTheWord()
+        Ui.Run(Sub()
+                   Dim q = Play({"ann"}, 1, False, 0, Sets.Q("Spell", "Spell it", "Necessary", "", "", "1", Wav(0.4)))
+                   q.Button2.PerformClick()
+                   Assert.Equal(Un4seen.Bass.BASSActive.BASS_ACTIVE_PLAYING, Un4seen.Bass.Bass.BASS_ChannelIsActive(q.BassStreamDbSound))
+                   Assert.False(q.playagain.Visible)
+                   WaitFor(Function() q.playagain.Visible)
+                   Assert.True(q.Clock1.Running)
+                   q.playagain.PerformClick()
+                   q.TextBox1.Text = "nECESSARY"
+                   Raise(q.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   Assert.Equal(4, qpoints)
+                   Assert.Equal("NECESSARY", q.conundrumtext.Text)
+                   Quit(q)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EndRanksShowsResultsAndPlaysAnotherRound()
+        Ui.Run(Sub()
+                   Dim rows = Enumerable.Range(1, 3).Select(Function(i) Sets.Q("Question", "Q" & i, "a", "b", "c", "1")).ToArray()
+                   Dim q = Play({"ann", "bob", "cat"}, 1, False, 0, rows)
+                   For Each ok In {True, True, False}
+                       q.Button2.PerformClick()
+                       Pick(q, ok).PerformClick()
+                       q.Button2.PerformClick()
+                   Next
+                   Assert.Equal("End of Quiz - Press Results", q.Label1.Text)
+                   Dim seen = Results(AddressOf q.Button2.PerformClick)
+                   Assert.Equal("Mega Quiz Results [Out of a maximum of 4 points]", seen(0))
+                   Assert.Matches("^1st (Ann|Bob) with 4 points\. 100%$", seen(1))
+                   Assert.Matches("^Joint 1st (Ann|Bob) with 4 points\. 100%$", seen(2))
+                   Assert.Equal("2nd Cat with 0 points.", seen(3))
+                   Assert.True(resultsshown)
+                   q.Button4.PerformClick()
+                   Assert.Empty(Ui.Messages)
+                   Dim f = Global.Quiz.My.MyProject.Forms.Start
+                   Assert.True(f.Visible)
+                   Assert.Equal(New Object() {"Ann", "Bob", "Cat"}, f.ListBox1.Items.Cast(Of Object).ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RanksInPlayTogetherCountEveryPlayersQuestionsAndBonuses()
+        Ui.Run(Sub()
+                   Dim rows = Enumerable.Range(1, 4).Select(Function(i) Sets.Q("Question", "Q" & i, "a", "b", "c", "1")).ToArray()
+                   Dim q = Play({"ann", "bob", "cat", "dan"}, 1, True, 0, rows)
+                   For Each turn In {(Keys.F1, True), (Keys.F1, True), (Keys.F5, True), (Keys.F12, False)}
+                       q.Button2.PerformClick()
+                       Key(q, turn.Item1)
+                       Pick(q, turn.Item2).PerformClick()
+                       q.Button2.PerformClick()
+                   Next
+                   Dim seen = Results(AddressOf q.Button2.PerformClick)
+                   Assert.Equal({"Mega Quiz Results [Out of a maximum of 28 points]", "1st Ann with 8 points. 29%", "2nd Bob with 4 points. 14%", "3rd Cat with 0 points.", "4th Dan with -4 points."}, seen)
+                   Quit(q)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub QuitAsksWhenUnfinishedAndOffersUnseenResults()
+        Ui.Run(Sub()
+                   Dim q = Play({"ann"}, 1, False, 0, Sets.Q("Question", "Q", "a", "b", "c", "1"))
+                   Ui.Answers.Enqueue(DialogResult.No)
+                   q.Button1.PerformClick()
+                   Assert.Equal({"Are you sure you wish to end the quiz?"}, Ui.Messages)
+                   Assert.True(q.Visible)
+                   q.Button2.PerformClick()
+                   Pick(q, True).PerformClick()
+                   q.Button2.PerformClick()
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   Dim seen = Results(AddressOf q.Button1.PerformClick)
+                   Assert.Equal("Show the results before exiting?", Ui.Messages.Last())
+                   Assert.Equal({"Mega Quiz Results [Out of a maximum of 4 points]", "1st Ann with 4 points. 100%"}, seen)
+                   Assert.True(q.Visible)
+                   q.Button1.PerformClick()
+                   Assert.Equal(2, Ui.Messages.Count)
+                   Assert.True(q.IsDisposed)
+               End Sub)
+    End Sub
 
     <Fact>
     Public Sub TakeTurns()
