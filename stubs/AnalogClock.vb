@@ -106,7 +106,7 @@ Namespace Global.AnalogClock
             SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint, True)
         End Sub
 
-        ''' <summary>While running the hands follow the UTC time plus UtcOffset; stopped, they stay.</summary>
+        ''' <summary>While running the hands follow the UTC time plus UtcOffset; stopped, they show the time when it stopped or the offset was last set.</summary>
         Public Property Running As Boolean
             Get
                 Return isRunning
@@ -123,6 +123,7 @@ Namespace Global.AnalogClock
                 Return offset
             End Get
             Set(ByVal value As TimeSpan)
+                If Not isRunning Then shownUtc = Date.UtcNow
                 offset = value
                 Invalidate()
             End Set

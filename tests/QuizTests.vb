@@ -1,13 +1,18 @@
 ''' <summary>The quiz screen, started the way Start's Play starts it.</summary>
 Public Class QuizTests
+    Private Shared ReadOnly Property Forms As Global.Quiz.My.MyProject.MyForms
+        Get
+            Return Global.Quiz.My.MyProject.Forms ' one set of default forms per thread: the UI thread's
+        End Get
+    End Property
 
     ''' <summary>Makes set "T" of the rows, lists the players, sets the mode and presses Play.</summary>
     Private Function Play(ByVal players As String(), ByVal perPlayer As Integer, ByVal together As Boolean, ByVal clockSecs As Integer, ParamArray ByVal rows As Object()()) As quizmain
-        Global.Quiz.My.MyProject.Forms.quizmain = Nothing
-        Global.Quiz.My.MyProject.Forms.Start = Nothing
+        Forms.quizmain = Nothing
+        Forms.Start = Nothing
         Sets.Clear()
         Sets.Make("T", ".qz", rows)
-        Dim f = Global.Quiz.My.MyProject.Forms.Start
+        Dim f = Forms.Start
         f.Show()
         For Each p In players
             f.TextBox5.Text = p
@@ -20,9 +25,8 @@ Public Class QuizTests
         f.AgainstClock.Checked = clockSecs > 0
         f.clocktime.Text = CStr(clockSecs)
         f.Button2.PerformClick()
-        Dim q = Global.Quiz.My.MyProject.Forms.quizmain
         Ui.Pump(300)
-        Return q
+        Return Forms.quizmain
     End Function
 
     Private Shared Sub Raise(ByVal c As Control, ByVal name As String, ByVal args As EventArgs)
@@ -33,14 +37,14 @@ Public Class QuizTests
         Raise(q, "OnKeyDown", New KeyEventArgs(k))
     End Sub
 
-    Private Shared Function Options(ByVal q As quizmain) As RadioButton()
-        Return {q.RadioButton1, q.RadioButton2, q.RadioButton3}
-    End Function
-
     ''' <summary>The option holding the right (or a wrong) answer to the current question.</summary>
     Private Shared Function Pick(ByVal q As quizmain, ByVal right As Boolean) As RadioButton
         Dim n = CInt(RandQuestions(6, CurrentQ))
-        Return Options(q)(If(right, n - 1, n Mod 3))
+        Return {q.RadioButton1, q.RadioButton2, q.RadioButton3}(If(right, n - 1, n Mod 3))
+    End Function
+
+    Private Shared Function Active(ByVal q As quizmain) As Boolean
+        Return Un4seen.Bass.Bass.BASS_ChannelIsActive(q.BassStreamDbSound) = Un4seen.Bass.BASSActive.BASS_ACTIVE_PLAYING
     End Function
 
     Private Shared Sub Quit(ByVal q As quizmain)
@@ -76,7 +80,7 @@ Public Class QuizTests
 
     ''' <summary>Runs the action and returns the results dialog it shows: its title, then its lines.</summary>
     Private Shared Function Results(ByVal action As Action) As String()
-        Dim w = Global.Quiz.My.MyProject.Forms.winners
+        Dim w = Forms.winners
         Dim seen As String() = Nothing
         Dim look As EventHandler = Sub()
                                        If Not w.Visible OrElse seen IsNot Nothing Then Return
@@ -96,8 +100,8 @@ Public Class QuizTests
                    q.Button2.PerformClick()
                    Assert.Equal("T - Music Question.", q.Label2.Text)
                    Assert.Equal(0.5, Un4seen.Bass.Bass.BASS_ChannelBytes2Seconds(q.BassStreamDbSound, Un4seen.Bass.Bass.BASS_ChannelGetLength(q.BassStreamDbSound)), 2)
-                   Assert.Equal(Un4seen.Bass.BASSActive.BASS_ACTIVE_PLAYING, Un4seen.Bass.Bass.BASS_ChannelIsActive(q.BassStreamDbSound))
-                   WaitFor(Function() Un4seen.Bass.Bass.BASS_ChannelIsActive(q.BassStreamDbSound) = Un4seen.Bass.BASSActive.BASS_ACTIVE_STOPPED)
+                   Assert.True(Active(q))
+                   WaitFor(Function() Not Active(q))
                    Quit(q)
                End Sub)
     End Sub
@@ -134,7 +138,7 @@ Public Class QuizTests
         Ui.Run(Sub()
                    Dim q = Play({"ann"}, 1, False, 0, Sets.Q("Spell", "Spell it", "Necessary", "", "", "1", Wav(0.4)))
                    q.Button2.PerformClick()
-                   Assert.Equal(Un4seen.Bass.BASSActive.BASS_ACTIVE_PLAYING, Un4seen.Bass.Bass.BASS_ChannelIsActive(q.BassStreamDbSound))
+                   Assert.True(Active(q))
                    Assert.False(q.playagain.Visible)
                    WaitFor(Function() q.playagain.Visible)
                    Assert.True(q.Clock1.Running)
@@ -148,27 +152,32 @@ Public Class QuizTests
     End Sub
 
     <Fact>
-    Public Sub EndRanksShowsResultsAndPlaysAnotherRound()
+    Public Sub EndRanksOffersResultsAndPlaysAnotherRound()
         Ui.Run(Sub()
                    Dim rows = Enumerable.Range(1, 3).Select(Function(i) Sets.Q("Question", "Q" & i, "a", "b", "c", "1")).ToArray()
                    Dim q = Play({"ann", "bob", "cat"}, 1, False, 0, rows)
+                   Ui.Answers.Enqueue(DialogResult.No)
+                   q.Button1.PerformClick()
+                   Assert.Equal({"Are you sure you wish to end the quiz?"}, Ui.Messages)
                    For Each ok In {True, True, False}
                        q.Button2.PerformClick()
                        Pick(q, ok).PerformClick()
                        q.Button2.PerformClick()
                    Next
                    Assert.Equal("End of Quiz - Press Results", q.Label1.Text)
-                   Dim seen = Results(AddressOf q.Button2.PerformClick)
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   Dim seen = Results(AddressOf q.Button1.PerformClick)
+                   Assert.Equal("Show the results before exiting?", Ui.Messages(1))
                    Assert.Equal("Mega Quiz Results [Out of a maximum of 4 points]", seen(0))
                    Assert.Matches("^1st (Ann|Bob) with 4 points\. 100%$", seen(1))
                    Assert.Matches("^Joint 1st (Ann|Bob) with 4 points\. 100%$", seen(2))
                    Assert.Equal("2nd Cat with 0 points.", seen(3))
-                   Assert.True(resultsshown)
+                   Assert.True(q.Visible)
+                   Assert.Equal(seen, Results(AddressOf q.Button2.PerformClick))
                    q.Button4.PerformClick()
-                   Assert.Empty(Ui.Messages)
-                   Dim f = Global.Quiz.My.MyProject.Forms.Start
-                   Assert.True(f.Visible)
-                   Assert.Equal(New Object() {"Ann", "Bob", "Cat"}, f.ListBox1.Items.Cast(Of Object).ToArray())
+                   Assert.Equal(2, Ui.Messages.Count)
+                   Assert.True(q.IsDisposed)
+                   Assert.Equal(New Object() {"Ann", "Bob", "Cat"}, Forms.Start.ListBox1.Items.Cast(Of Object).ToArray())
                End Sub)
     End Sub
 
@@ -190,28 +199,6 @@ Public Class QuizTests
     End Sub
 
     <Fact>
-    Public Sub QuitAsksWhenUnfinishedAndOffersUnseenResults()
-        Ui.Run(Sub()
-                   Dim q = Play({"ann"}, 1, False, 0, Sets.Q("Question", "Q", "a", "b", "c", "1"))
-                   Ui.Answers.Enqueue(DialogResult.No)
-                   q.Button1.PerformClick()
-                   Assert.Equal({"Are you sure you wish to end the quiz?"}, Ui.Messages)
-                   Assert.True(q.Visible)
-                   q.Button2.PerformClick()
-                   Pick(q, True).PerformClick()
-                   q.Button2.PerformClick()
-                   Ui.Answers.Enqueue(DialogResult.Yes)
-                   Dim seen = Results(AddressOf q.Button1.PerformClick)
-                   Assert.Equal("Show the results before exiting?", Ui.Messages.Last())
-                   Assert.Equal({"Mega Quiz Results [Out of a maximum of 4 points]", "1st Ann with 4 points. 100%"}, seen)
-                   Assert.True(q.Visible)
-                   q.Button1.PerformClick()
-                   Assert.Equal(2, Ui.Messages.Count)
-                   Assert.True(q.IsDisposed)
-               End Sub)
-    End Sub
-
-    <Fact>
     Public Sub TakeTurns()
         Ui.Run(Sub()
                    Dim q = Play({"ann", "bob"}, 2, False, 0,
@@ -220,13 +207,13 @@ Public Class QuizTests
                    Assert.Equal("Ann's turn.", q.Label1.Text)
                    q.Button2.PerformClick()
                    Assert.Equal(RandQuestions(2, 0), q.Label3.Text)
-                   Assert.Equal({RandQuestions(3, 0), RandQuestions(4, 0), RandQuestions(5, 0)}, Options(q).Select(Function(r) r.Text).ToArray())
+                   Assert.Equal({RandQuestions(3, 0), RandQuestions(4, 0), RandQuestions(5, 0)}, {q.RadioButton1.Text, q.RadioButton2.Text, q.RadioButton3.Text})
                    q.Button2.PerformClick()
                    Assert.Contains("Ann has not selected an answer!", Ui.Messages)
                    Assert.Equal("Answer", q.Button2.Text)
                    ' Keys 1-3 choose, Shift submits.
                    Dim right = Pick(q, True)
-                   Raise(q, "OnKeyPress", New KeyPressEventArgs(CStr(Array.IndexOf(Options(q), right) + 1)(0)))
+                   Raise(q, "OnKeyPress", New KeyPressEventArgs(RandQuestions(6, 0)(0)))
                    Assert.True(right.Checked)
                    Key(q, Keys.ShiftKey)
                    Assert.Equal(Drawing.Color.Red, right.ForeColor)
@@ -319,7 +306,7 @@ Public Class QuizTests
                    q.Button2.PerformClick()
                    Assert.True(q.PictureBox1.Visible)
                    Assert.Equal(New Drawing.Size(7, 5), q.PictureBox1.Image.Size)
-                   Dim ep = Global.Quiz.My.MyProject.Forms.EnlargePic
+                   Dim ep = Forms.EnlargePic
                    Dim seen As Drawing.Image = Nothing, title = ""
                    AddHandler ep.Shown, Sub()
                                             seen = ep.PictureBox1.Image
@@ -344,7 +331,7 @@ Public Class QuizTests
                        Assert.False(q.Button2.Visible)
                        q.skip.PerformClick()
                        Assert.Equal("Results", q.Button2.Text)
-                       Assert.True(q.Button2.Enabled, "Next Question button enabled after " & type)
+                       Assert.True(q.Button2.Enabled)
                        Quit(q)
                    Next
                End Sub)
