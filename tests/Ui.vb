@@ -19,6 +19,8 @@ Public Module Ui
     Public ReadOnly Answers As New Queue(Of DialogResult)
     ''' <summary>What to do with the next modal forms (other than message boxes) that open, in order.</summary>
     Public ReadOnly Dialogs As New Queue(Of Action(Of Form))
+    ''' <summary>Answers for the next file dialogs (a path) and input boxes (a text), in order; "" or none cancels.</summary>
+    Public ReadOnly Inputs As New Queue(Of String)
 
     Public Sub Run(ByVal body As Action)
         SyncLock gate
@@ -35,6 +37,7 @@ Public Module Ui
                      Messages.Clear()
                      Answers.Clear()
                      Dialogs.Clear()
+                     Inputs.Clear()
                      failures.Clear()
                      Try
                          body()
@@ -63,6 +66,17 @@ Public Module Ui
                 Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 Dim buttons = CType(f.GetType.GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), MessageBoxButtons)
                 f.DialogResult = If(buttons = MessageBoxButtons.OK OrElse Answers.Count = 0, DialogResult.OK, Answers.Dequeue())
+            ElseIf f.Visible AndAlso (f.GetType.Name = "DialogForm" OrElse f.GetType Is GetType(Form) AndAlso f.Controls.OfType(Of TextBox).Any) Then
+                Dim text = If(Inputs.Count = 0, "", Inputs.Dequeue())
+                Dim owner = f.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
+                If f.GetType Is GetType(Form) Then ' an input box
+                    f.Controls.OfType(Of TextBox).First.Text = text
+                    f.Controls.OfType(Of Button).First(Function(b) b.Text = If(text = "", "Cancel", "OK")).PerformClick()
+                Else ' a file dialog
+                    Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner.GetValue(f))
+                    CType(field("fileNameComboBox"), ComboBox).Text = text
+                    CType(field(If(text = "", "cancelButton", "openSaveButton")), Button).PerformClick()
+                End If
             ElseIf f.Modal AndAlso f.Visible AndAlso Dialogs.Count > 0 Then
                 Dialogs.Dequeue()(f)
             End If
