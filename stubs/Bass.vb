@@ -291,7 +291,12 @@ Namespace Global.Un4seen.Bass
         Public Shared Function BASS_ChannelSetAttribute(ByVal handle As Integer, ByVal attrib As BASSAttribute, ByVal value As Single) As Boolean
             Dim c As Chan = GetChan(handle)
             If c Is Nothing Then Return False
-            If attrib = BASSAttribute.BASS_ATTRIB_FREQ Then c.Freq = value Else c.Dir = If(value < 0, -1, 1)
+            If attrib = BASSAttribute.BASS_ATTRIB_FREQ Then
+                c.Freq = value
+            Else
+                c.Dir = If(value < 0, -1, 1)
+                If c.AtEnd() Then c.Pos = If(c.Dir > 0, 0, c.Frames) ' at its end that way: from the other end
+            End If
             Return True
         End Function
         Public Shared Function BASS_ChannelSetSync(ByVal handle As Integer, ByVal type As BASSSync, ByVal param As Long, ByVal proc As SYNCPROC, ByVal user As IntPtr) As Integer
