@@ -204,16 +204,17 @@ Public Class SoundTests
             Mark(f, MouseButtons.Right, 19.5, 20)
             f.ToolStripButton_encode.PerformClick()
             Assert.Contains("Maximum 16 seconds, your clip 19", Ui.Messages.Last())
-            f.ToolStripComboBox2.Text = "Fast" ' 19 s at 100000 Hz from 8000 Hz: 1.5 s
+            Mark(f, MouseButtons.Right, 10, 20)
+            f.ToolStripComboBox2.Text = "Fast" ' 9.5 s at 100000 Hz from 8000 Hz: 0.76 s
             f.ToolStripButton_encode.PerformClick()
         End Sub, Sub()
             Assert.Equal(File.ReadAllBytes(Clip), Stored("Sound"))
             Assert.Equal("long", CType(Ed.QuestionsBindingSource.Current, DataRowView)("question"))
             Dim rate As Integer
-            Assert.InRange(Decoded("Sound", rate).Count / rate, 1.45, 1.7)
+            Assert.InRange(Decoded("Sound", rate).Count / rate, 0.75, 0.95)
             Ed.Button2.PerformClick()
             Assert.Equal(BASSActive.BASS_ACTIVE_PLAYING, Bass.BASS_ChannelIsActive(Ed.BassStream))
-            Ui.Pump(1800)
+            Ui.Pump(1000)
             Assert.Equal(BASSActive.BASS_ACTIVE_STOPPED, Bass.BASS_ChannelIsActive(Ed.BassStream))
         End Sub)
     End Sub
