@@ -236,7 +236,7 @@ Namespace Global.Un4seen.Bass
         Public Shared Function BASS_ChannelPlay(ByVal handle As Integer, ByVal restart As Boolean) As Boolean
             Dim c As Chan = GetChan(handle)
             If c Is Nothing OrElse (c.Flags And BASSFlag.BASS_STREAM_DECODE) <> 0 Then Return False
-            If restart Then c.Pos = 0
+            If restart OrElse (Not c.IsMixer AndAlso c.AtEnd()) Then c.Pos = 0 ' an ended stream plays again from its start
             c.Playing = True
             Return True
         End Function

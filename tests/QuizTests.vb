@@ -143,6 +143,7 @@ Public Class QuizTests
             WaitFor(Function() q.playagain.Visible)
             Assert.True(q.Clock1.Running)
             q.playagain.PerformClick()
+            Assert.True(Active(q))
             q.TextBox1.Text = "nECESSARY"
             Raise(q.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal(4, qpoints)
