@@ -125,7 +125,7 @@ Partial Public Class Edit
         QuestionsTableAdapter.Fill(Blank_setDataSet.questions)
 
         QuestionsBindingNavigator.BindingSource = QuestionsBindingSource
-        QuestionsDataGridView.Sort(QuestionsDataGridView.Columns(0), System.ComponentModel.ListSortDirection.Descending) ' seq starts with Zero at the end of the sort order
+        QuestionsDataGridView.Sort(QuestionsDataGridView.Columns("seq"), System.ComponentModel.ListSortDirection.Descending) ' seq starts with Zero at the end of the sort order
 
         setopen = System.IO.Path.GetFileName(newname) ' show open set file name globally
         Text = "Quiz Editor - " & setopen

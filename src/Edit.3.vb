@@ -311,7 +311,7 @@ Partial Public Class Edit
             Me.QuestionsTableAdapter.Connection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\" & SetName & ".qnp"
             Me.QuestionsTableAdapter.Fill(Me.Blank_setDataSet.questions)
             Me.QuestionsBindingNavigator.BindingSource = QuestionsBindingSource
-            Me.QuestionsDataGridView.Sort(QuestionsDataGridView.Columns(0), System.ComponentModel.ListSortDirection.Descending)
+            Me.QuestionsDataGridView.Sort(QuestionsDataGridView.Columns("seq"), System.ComponentModel.ListSortDirection.Descending)
             setopen = SetName & ".qnp"
             Me.Text = "Quiz Editor" & " - " & setopen
 

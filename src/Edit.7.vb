@@ -60,7 +60,9 @@ Partial Public Class Edit
         If setopen = "" Then Exit Sub
 
         For Each row As Windows.Forms.DataGridViewRow In Me.QuestionsDataGridView.SelectedRows
-            Me.QuestionsDataGridView.Rows.Remove(row)
+            ' Removed through the binding source, so that the row is deleted from the table (and
+            ' the set on saving) and not only from the grid, which is all Mono's Rows.Remove does.
+            Me.QuestionsBindingSource.Remove(row.DataBoundItem)
         Next
 
         Label1.Text = ""
@@ -632,13 +634,68 @@ Partial Public Class Edit
     End Sub
 
 
+    ''' <summary>
+    ''' Compacts the open set into a temp file, which then replaces it. Only a set that passed
+    ''' validation is compacted.
+    ''' </summary>
     Private Sub CompressToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompressToolStripMenuItem.Click
+        If setopen = "" Then Exit Sub
+        If hasvalidationerror Then
+            MsgBox("Validate the set without errors before compacting it.", MsgBoxStyle.Information, "Compact...")
+            Exit Sub
+        End If
+
+        SaveDb()
+        Dim setfile As String = My.Application.Info.DirectoryPath & "\" & setopen
+        Dim tempfile As String = Path.GetTempPath() & "MQ_compact.qnp"
+        Try
+            If My.Computer.FileSystem.FileExists(tempfile) Then My.Computer.FileSystem.DeleteFile(tempfile)
+            CreateObject("JRO.JetEngine").CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & setfile, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & tempfile)
+            My.Computer.FileSystem.MoveFile(tempfile, setfile, True)
+        Catch ex As Exception
+            MsgBox("Error compacting set." & ControlChars.CrLf & ex.Message, MsgBoxStyle.Information, "Compact...")
+            Exit Sub
+        End Try
+
+        compresseddone = True
+        do_status("compacted")
+        displayDBsize()
     End Sub
 
+    ''' <summary>
+    ''' Renames the compacted set from .qnp to .qz, which makes it playable, and closes it.
+    ''' </summary>
     Private Sub PublishToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PublishToolStripMenuItem.Click
+        If setopen = "" Then Exit Sub
+        If Not compresseddone Then
+            MsgBox("Validate and compact the set before publishing it.", MsgBoxStyle.Information, "Publish...")
+            Exit Sub
+        End If
+
+        SaveDb()
+        Dim setname As String = Path.GetFileNameWithoutExtension(setopen)
+        Try
+            My.Computer.FileSystem.MoveFile(My.Application.Info.DirectoryPath & "\" & setopen, My.Application.Info.DirectoryPath & "\" & setname & ".qz", True)
+        Catch ex As Exception
+            MsgBox("Error publishing set." & ControlChars.CrLf & ex.Message, MsgBoxStyle.Information, "Publish...")
+            Exit Sub
+        End Try
+
+        CloseSetToolStripMenuItem_Click(Nothing, Nothing)
+        do_status("published")
+        MsgBox("Set '" & setname & "' is published and can be played.", MsgBoxStyle.Information, "Publish...")
     End Sub
 
+    ''' <summary>
+    ''' After a Yes, closes the open set and deletes its file.
+    ''' </summary>
     Private Sub DeleteSetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteSetToolStripMenuItem.Click
+        If setopen = "" Then Exit Sub
+        If MsgBox("Delete the set '" & setopen & "'?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Delete Set...") <> MsgBoxResult.Yes Then Exit Sub
+
+        Dim setfile As String = My.Application.Info.DirectoryPath & "\" & setopen
+        CloseSetToolStripMenuItem_Click(Nothing, Nothing)
+        My.Computer.FileSystem.DeleteFile(setfile)
     End Sub
 
 End Class

@@ -467,7 +467,7 @@ Partial Class Edit
         Me.ExplainTextBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ExplainTextBox.BackColor = System.Drawing.Color.White
         Me.ExplainTextBox.ContextMenuStrip = Me.ContextMenuStrip6
-        Me.ExplainTextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "explain", True))
+        Me.ExplainTextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "explain", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ExplainTextBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ExplainTextBox.ForeColor = System.Drawing.Color.Black
         Me.ExplainTextBox.Location = New System.Drawing.Point(59, 198)
@@ -524,7 +524,7 @@ Partial Class Edit
         Me.TypeComboBox.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Append
         Me.TypeComboBox.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
         Me.TypeComboBox.BackColor = System.Drawing.Color.White
-        Me.TypeComboBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "type", True))
+        Me.TypeComboBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "type", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.TypeComboBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TypeComboBox.ForeColor = System.Drawing.Color.Black
         Me.TypeComboBox.FormattingEnabled = True
@@ -538,7 +538,7 @@ Partial Class Edit
         '
         Me.AnswerComboBox.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.AnswerComboBox.BackColor = System.Drawing.Color.White
-        Me.AnswerComboBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "answer", True))
+        Me.AnswerComboBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "answer", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.AnswerComboBox.DropDownWidth = 30
         Me.AnswerComboBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.AnswerComboBox.ForeColor = System.Drawing.Color.Black
@@ -556,7 +556,7 @@ Partial Class Edit
         Me.Q3TextBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Q3TextBox.BackColor = System.Drawing.Color.White
         Me.Q3TextBox.ContextMenuStrip = Me.ContextMenuStrip5
-        Me.Q3TextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "q3", True))
+        Me.Q3TextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "q3", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.Q3TextBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Q3TextBox.ForeColor = System.Drawing.Color.Black
         Me.Q3TextBox.Location = New System.Drawing.Point(59, 143)
@@ -602,7 +602,7 @@ Partial Class Edit
         Me.Q2TextBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Q2TextBox.BackColor = System.Drawing.Color.White
         Me.Q2TextBox.ContextMenuStrip = Me.ContextMenuStrip4
-        Me.Q2TextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "q2", True))
+        Me.Q2TextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "q2", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.Q2TextBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Q2TextBox.ForeColor = System.Drawing.Color.Black
         Me.Q2TextBox.Location = New System.Drawing.Point(59, 116)
@@ -648,7 +648,7 @@ Partial Class Edit
         Me.Q1TextBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Q1TextBox.BackColor = System.Drawing.Color.White
         Me.Q1TextBox.ContextMenuStrip = Me.ContextMenuStrip3
-        Me.Q1TextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "q1", True))
+        Me.Q1TextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "q1", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.Q1TextBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Q1TextBox.ForeColor = System.Drawing.Color.Black
         Me.Q1TextBox.Location = New System.Drawing.Point(59, 89)
@@ -695,7 +695,7 @@ Partial Class Edit
         Me.QuestionTextBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.QuestionTextBox.BackColor = System.Drawing.Color.White
         Me.QuestionTextBox.ContextMenuStrip = Me.ContextMenuStrip2
-        Me.QuestionTextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "question", True))
+        Me.QuestionTextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.QuestionsBindingSource, "question", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.QuestionTextBox.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.QuestionTextBox.ForeColor = System.Drawing.Color.Black
         Me.QuestionTextBox.Location = New System.Drawing.Point(59, 44)
