@@ -223,6 +223,8 @@ Partial Public Class Edit
 
 
         BindingNavigatorPositionItem.Text = rowpos
+        ' Mono's BindingNavigator does not act on a typed position, so the row is also moved here.
+        QuestionsBindingSource.Position = CInt(rowpos) - 1
 
         ' Tab moves focus off the navigator position box so the typed number is applied. DoEvents
         ' and the pause let the move happen before focus goes to the question box.
