@@ -462,10 +462,70 @@ Partial Public Class Edit
         do_status("edit")
     End Sub
 
+    Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
+        'Add a picture to the selected question
+        If setopen = "" Or QuestionsBindingSource.Count = 0 Then
+            MsgBox("You must have a set opened with a question to add a picture to.", MsgBoxStyle.Information, "Error no set...")
+            Exit Sub
+        End If
+        If Not (QuestionsDataGridView.Item("type", QuestionsDataGridView.CurrentRow.Index).Value = "Picture") Then
+            MsgBox("Change Type to Picture before adding a picture.", MsgBoxStyle.Information, "Wrong type...")
+            Exit Sub
+        End If
+
+        Dim ofd As New OpenFileDialog
+        ofd.Filter = "JPG Images|*.jpg"
+        ofd.Title = "Select Picture"
+        ofd.FileName = ""
+        ofd.ShowDialog()
+        If ofd.FileName = "" Then Exit Sub
+
+        ' Shrunk as dropped pictures are: fitted to 238 x 182 if larger, then one lower quality
+        ' pass, and refused if still over 13 KB.
+        Dim picfile As String = ofd.FileName
+        Dim bytes As Byte() = File.ReadAllBytes(picfile)
+        If Math.Round(bytes.Length / 1024) > 13 Then
+            Dim big As Boolean
+            Using img As Image = Image.FromFile(picfile)
+                big = img.Width > 238 Or img.Height > 182
+            End Using
+            If big Then ResizeImage(picfile) : picfile = Path.GetTempPath & "MQ_tmp" & resizecnt : bytes = File.ReadAllBytes(picfile)
+        End If
+        If Math.Round(bytes.Length / 1024) > 13 Then VaryQualityLevel(picfile) : bytes = File.ReadAllBytes(Path.GetTempPath & "MQ_tmp" & resizecnt)
+        If Math.Round(bytes.Length / 1024) > 13 Then
+            MsgBox("The picture is too large, size " & FormatNumber(Math.Round(bytes.Length / 1024), 0) & " KB, limit 13 KB", MsgBoxStyle.Information, "File to large...")
+            Exit Sub
+        End If
+
+        QuestionsDataGridView.Item("clip", QuestionsDataGridView.CurrentRow.Index).Value = bytes
+        SaveDb()
+        myposition = -9
+        QuestionsDataGridView_CurrentCellChanged(Nothing, Nothing)
+        do_status("edit")
+        displayDBsize()
+        ToolTip1.Hide(Button3)
+        Label2.Text = "Next type the correct and alternative answers for the picture"
+    End Sub
+
     Private Sub ResizeImage(ByVal imagefile As String)
+        ' Fits the picture within 238 x 182, keeping its proportions, in the next temp file.
+        resizecnt = resizecnt + 1
+        Using img As Image = Image.FromFile(imagefile)
+            Dim scale As Double = Math.Min(238 / img.Width, 182 / img.Height)
+            Using small As New Bitmap(img, Math.Max(1, CInt(img.Width * scale)), Math.Max(1, CInt(img.Height * scale)))
+                small.Save(Path.GetTempPath & "MQ_tmp" & resizecnt, Imaging.ImageFormat.Jpeg)
+            End Using
+        End Using
     End Sub
 
     Private Sub VaryQualityLevel(ByVal imagefile As String)
+        ' Saves the picture again at a lower JPEG quality in the next temp file.
+        resizecnt = resizecnt + 1
+        Dim params As New Imaging.EncoderParameters(1)
+        params.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, 50L)
+        Using img As Image = Image.FromFile(imagefile)
+            img.Save(Path.GetTempPath & "MQ_tmp" & resizecnt, Imaging.ImageCodecInfo.GetImageEncoders().First(Function(c) c.FormatID = Imaging.ImageFormat.Jpeg.Guid), params)
+        End Using
     End Sub
 
 End Class
