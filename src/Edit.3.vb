@@ -35,7 +35,7 @@ Partial Public Class Edit
                 cmPix.Parameters.AddWithValue("?", QuestionsDataGridView("seq", Me.QuestionsDataGridView.CurrentRow.Index).Value)
                 rdrPix = cmPix.ExecuteReader
 
-                If rdrPix.Read Then
+                If rdrPix.Read AndAlso Not IsDBNull(rdrPix(0)) Then
                     bytes = CType(rdrPix(0), Byte())
                     Dim s As New MemoryStream(bytes)
                     myimg = New Bitmap(s)
@@ -46,8 +46,9 @@ Partial Public Class Edit
                     cnPix.Close()
                     cmPix.Dispose()
                     cnPix.Dispose()
-                    ' No saved row for this seq: leave before myposition is updated, so the next
-                    ' cell change tries again.
+                    ' No saved row or no picture for this seq: close the reader (an open one keeps
+                    ' the set file from being saved) and leave before myposition is updated, so the
+                    ' next cell change tries again.
                     Exit Sub
                 End If
 

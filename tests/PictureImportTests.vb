@@ -92,19 +92,21 @@ Public Class PictureImportTests
     End Sub
 
     Private Shared Sub SelectRow(ByVal ed As Edit, ByVal question As String)
-        Dim row = ed.QuestionsDataGridView.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("question").Value) = question)
-        ed.QuestionsDataGridView.CurrentCell = row.Cells("question")
+        ed.QuestionsBindingSource.Position = ed.QuestionsDataGridView.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("question").Value) = question).Index
     End Sub
 
     <Fact>
     Public Sub AddPictureShrinksTheChosenJpegStoresAndShowsIt()
         Sets.Clear()
         Dim setfile = Sets.Make("pics", ".qnp", Sets.Q("Picture", "Which animal?", "Cat", "Dog", "Cow", "1"), Sets.Q("Question", "Who?", "A", "B", "C", "1"))
-        Dim big = Picture("big.jpg", 1600, 1200)
+        Dim small = Picture("small.jpg", 200, 150), big = Picture("big.jpg", 1600, 1200)
         Assert.True(New FileInfo(big).Length > 13 * 1024)
         Ui.Run(Sub()
                    Dim ed = OpenEditor(setfile)
                    SelectRow(ed, "Which animal?")
+                   Ui.Inputs.Enqueue(small)
+                   ed.Button3.PerformClick()
+                   Assert.Equal(New FileInfo(small).Length, CLng(Rows(setfile)(0)(6)))
                    Ui.Inputs.Enqueue(big)
                    ed.Button3.PerformClick()
                    Dim clip = Rows(setfile)(0)(6)
