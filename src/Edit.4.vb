@@ -404,8 +404,7 @@ Partial Public Class Edit
             ExplainTextBox.Text = Replace(mytext, ".", "")
         End If
         ' Commits the text box values to the bound row. Other row type numbers only do this
-        ' commit. Mono's EndEdit does not take the boxes' text itself, so it is written first.
-        For Each box As Control In {QuestionTextBox, Q1TextBox, Q2TextBox, Q3TextBox, AnswerComboBox, ExplainTextBox} : box.DataBindings("Text").WriteValue() : Next
+        ' commit.
         QuestionsBindingSource.EndEdit()
         My.Application.DoEvents()
 
