@@ -32,7 +32,7 @@ Public Class StartTests
     Private Shared Sub Author(ByVal path As String)
         Using c As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & path)
             c.Open()
-            Using cmd As New Mono.Data.Sqlite.SqliteCommand("INSERT INTO authortable (author, datecreated, notes) VALUES (?,?,?)", c)
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand("UPDATE authortable SET author = ?, datecreated = ?, notes = ?", c)
                 For Each v In New Object() {"Ann", New Date(2020, 3, 5), "Kings and queens"}
                     cmd.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter() With {.Value = v})
                 Next
