@@ -573,9 +573,32 @@ Partial Public Class bonus
     End Sub
 
     Private Sub loadtiles()
+        ' Each tile shows its nRows x nCols share of Pic, scaled into the tImageW square; the blank
+        ' starts at the bottom-right.
+        Dim w As Single = Pic.Width / nCols
+        Dim h As Single = Pic.Height / nRows
+        For j As Integer = 0 To nRows - 1
+            For i As Integer = 0 To nCols - 1
+                Dim part As New Bitmap(tImageW, tImageW)
+                Using g As Graphics = Graphics.FromImage(part)
+                    g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+                    g.DrawImage(Pic, New Rectangle(0, 0, tImageW, tImageW), New RectangleF(i * w, j * h, w, h), GraphicsUnit.Pixel)
+                End Using
+                tile(j, i).Image = part
+            Next i
+        Next j
+        blankTile = New Block(nRows - 1, nCols - 1)
+        PictureLoaded = True
     End Sub
 
     Private Sub MoveTile(ByVal col As Integer, ByVal row As Integer)
+        ' Swaps the tile with the hidden one in the blank cell, so the blank moves to col,row.
+        Dim moving As slidePuzzle.ctlTile = tile(row, col)
+        tile(row, col) = tile(blankTile.Row, blankTile.Col)
+        tile(blankTile.Row, blankTile.Col) = moving
+        moving.Location = New Point(blankTile.Col * tSquare, blankTile.Row * tSquare)
+        tile(row, col).Location = New Point(col * tSquare, row * tSquare)
+        blankTile = New Block(row, col)
     End Sub
 
 End Class
