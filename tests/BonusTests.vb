@@ -25,6 +25,14 @@ Public Class BonusTests
         PLAYMODE = "ALT"
         CurrentTeam = 0
         qpoints = 4
+        Global.Quiz.My.MyProject.Forms.quizmain.App = GetType(Global.Quiz.bonus).Assembly ' as quizmain's Load does, for its sounds
+    End Sub
+
+    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean))
+        Dim until = DateTime.Now.AddSeconds(20)
+        Do Until done() OrElse DateTime.Now > until
+            Ui.Pump(50)
+        Loop
     End Sub
 
     Private Shared Function Png() As Byte()
@@ -50,15 +58,12 @@ Public Class BonusTests
         LoadSets("Pics", "Words")
         Dim b = Global.Quiz.My.MyProject.Forms.bonus
         b.Show()
-        Ui.Pump(300)
+        WaitFor(Function() b.Pic IsNot Nothing)
         Invoke(b, "bonus_KeyPress", b, New KeyPressEventArgs("1"c))
         b.Button1.PerformClick()
         Assert.StartsWith("Memorise Picture", b.Label1.Text)
         b.countdowncnt = 1
-        Dim until = DateTime.Now.AddSeconds(20)
-        Do Until b.okay2start OrElse DateTime.Now > until
-            Ui.Pump(50)
-        Loop
+        WaitFor(Function() b.okay2start)
         Assert.True(b.Timer1.Enabled)
         Return b
     End Function
@@ -71,7 +76,7 @@ Public Class BonusTests
     Private Shared Function Layout(ByVal b As Global.Quiz.bonus) As String
         Dim s(8) As Char
         For Each t As Global.Quiz.slidePuzzle.ctlTile In Panel(b).Controls
-            s(t.Top \ 64 * 3 + t.Left \ 64) = ChrW(48 + t.tIndex)
+            s((t.Top \ 64) * 3 + t.Left \ 64) = ChrW(48 + t.tIndex)
         Next
         Return New String(s)
     End Function
@@ -101,7 +106,7 @@ Public Class BonusTests
     End Function
 
     Private Shared Sub Click(ByVal b As Global.Quiz.bonus, ByVal cell As Integer)
-        Invoke(b, "tilesPanel_MouseDown", Panel(b), New MouseEventArgs(MouseButtons.Left, 1, cell Mod 3 * 64 + 30, cell \ 3 * 64 + 30, 0))
+        Invoke(b, "tilesPanel_MouseDown", Panel(b), New MouseEventArgs(MouseButtons.Left, 1, (cell Mod 3) * 64 + 30, (cell \ 3) * 64 + 30, 0))
     End Sub
 
     <Fact>
@@ -135,7 +140,7 @@ Public Class BonusTests
                    LoadSets("Pics")
                    Dim b = Global.Quiz.My.MyProject.Forms.bonus
                    b.Show()
-                   Ui.Pump(300)
+                   WaitFor(Function() b.Pic IsNot Nothing)
                    b.Button1.PerformClick()
                    Assert.Contains("Select Difficulty!", Ui.Messages)
                    For Each c In {New With {.Key = "2"c, .Tiles = 16, .Points = 8, .Time = 120},
@@ -159,9 +164,9 @@ Public Class BonusTests
         Ui.Run(Sub()
                    Dim b = Shuffled()
                    Dim before = Layout(b), blank = before.IndexOf("8"c)
-                   Click(b, (blank \ 3 + 1) Mod 3 * 3 + (blank + 1) Mod 3)
+                   Click(b, ((blank \ 3 + 1) Mod 3) * 3 + (blank + 1) Mod 3)
                    Assert.Equal(before, Layout(b))
-                   Dim target = blank \ 3 * 3 + If(blank Mod 3 = 0, 2, 0)
+                   Dim target = (blank \ 3) * 3 + If(blank Mod 3 = 0, 2, 0)
                    Click(b, target)
                    Dim want = before.ToCharArray(), stp = Math.Sign(target - blank)
                    For c = blank + stp To target Step stp
@@ -186,7 +191,7 @@ Public Class BonusTests
         LoadSets("Pics", "Words")
         Dim h = Global.Quiz.My.MyProject.Forms.bonus2
         h.Show()
-        Ui.Pump(300)
+        WaitFor(Function() h.Timer1.Enabled)
         Return h
     End Function
 
@@ -257,7 +262,7 @@ Public Class BonusTests
                    Dim forms As Form() = {Global.Quiz.My.MyProject.Forms.bonus, Global.Quiz.My.MyProject.Forms.bonus2}
                    For Each f In forms
                        f.Show()
-                       Ui.Pump(300)
+                       WaitFor(Function() Not f.Visible)
                        Assert.False(f.Visible)
                    Next
                    Assert.Equal({"Sorry, No more bonus questions in selected set/s.", "Sorry, No more bonus questions in selected set/s."}, Ui.Messages)
