@@ -585,6 +585,8 @@ Partial Public Class bonus
                     g.DrawImage(Pic, New Rectangle(0, 0, tImageW, tImageW), New RectangleF(i * w, j * h, w, h), GraphicsUnit.Pixel)
                 End Using
                 tile(j, i).Image = part
+                ' A click on a tile reaches the panel's handler at the panel's coordinates.
+                AddHandler tile(j, i).MouseDown, Sub(s As Object, e As MouseEventArgs) tilesPanel_MouseDown(s, New MouseEventArgs(e.Button, e.Clicks, e.X + s.Left, e.Y + s.Top, e.Delta))
             Next i
         Next j
         blankTile = New Block(nRows - 1, nCols - 1)

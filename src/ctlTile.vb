@@ -12,8 +12,6 @@ Namespace slidePuzzle
         Public Sub New(ByVal tWidth As Integer, ByVal tHeight As Integer, ByVal index As Integer)
             Me.Size = New Size(tWidth, tHeight)
             tIndex = index
-            ' Disabled, so a click on the tile goes to the panel below, which moves the tiles.
-            Enabled = False
         End Sub
     End Class
 

@@ -106,7 +106,8 @@ Public Class BonusTests
     End Function
 
     Private Shared Sub Click(ByVal b As Global.Quiz.bonus, ByVal cell As Integer)
-        Invoke(b, "tilesPanel_MouseDown", Panel(b), New MouseEventArgs(MouseButtons.Left, 1, (cell Mod 3) * 64 + 30, (cell \ 3) * 64 + 30, 0))
+        Dim t = Panel(b).GetChildAtPoint(New System.Drawing.Point((cell Mod 3) * 64 + 30, (cell \ 3) * 64 + 30))
+        GetType(Control).GetMethod("OnMouseDown", Hidden).Invoke(t, {New MouseEventArgs(MouseButtons.Left, 1, 30, 30, 0)})
     End Sub
 
     <Fact>
