@@ -23,14 +23,15 @@ Partial Public Class bonus
 
     ''' <summary>
     ''' Timers and the tic-toc loop are stopped before Dispose, so no tick touches disposed controls
-    ''' and the sound does not outlive the form.
+    ''' and the sound does not outlive the form. Dispose is posted, so a close from Shown does not
+    ''' dispose the form while ShowDialog is still opening it.
     ''' </summary>
     Private Sub bonus_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Timer1.Enabled = False
         Timer2.Enabled = False
         tRandom.Enabled = False
         Bass.BASS_ChannelStop(quizmain.BassStreamTicToc)
-        Dispose()
+        BeginInvoke(New MethodInvoker(AddressOf Dispose))
     End Sub
 
     ''' <summary>

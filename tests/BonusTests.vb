@@ -262,8 +262,7 @@ Public Class BonusTests
                    LoadSets("Plain")
                    Dim forms As Form() = {Global.Quiz.My.MyProject.Forms.bonus, Global.Quiz.My.MyProject.Forms.bonus2}
                    For Each f In forms
-                       f.Show()
-                       WaitFor(Function() Not f.Visible)
+                       f.ShowDialog()
                        Assert.False(f.Visible)
                    Next
                    Assert.Equal({"Sorry, No more bonus questions in selected set/s.", "Sorry, No more bonus questions in selected set/s."}, Ui.Messages)
