@@ -23,14 +23,15 @@ Partial Public Class bonus
 
     ''' <summary>
     ''' Timers and the tic-toc loop are stopped before Dispose, so no tick touches disposed controls
-    ''' and the sound does not outlive the form.
+    ''' and the sound does not outlive the form. Dispose is posted, so a close from Shown does not
+    ''' dispose the form while ShowDialog is still opening it.
     ''' </summary>
     Private Sub bonus_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Timer1.Enabled = False
         Timer2.Enabled = False
         tRandom.Enabled = False
         Bass.BASS_ChannelStop(quizmain.BassStreamTicToc)
-        Dispose()
+        BeginInvoke(New MethodInvoker(AddressOf Dispose))
     End Sub
 
     ''' <summary>
@@ -573,9 +574,34 @@ Partial Public Class bonus
     End Sub
 
     Private Sub loadtiles()
+        ' Each tile shows its nRows x nCols share of Pic, scaled into the tImageW square; the blank
+        ' starts at the bottom-right.
+        Dim w As Single = Pic.Width / nCols
+        Dim h As Single = Pic.Height / nRows
+        For j As Integer = 0 To nRows - 1
+            For i As Integer = 0 To nCols - 1
+                Dim part As New Bitmap(tImageW, tImageW)
+                Using g As Graphics = Graphics.FromImage(part)
+                    g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+                    g.DrawImage(Pic, New Rectangle(0, 0, tImageW, tImageW), New RectangleF(i * w, j * h, w, h), GraphicsUnit.Pixel)
+                End Using
+                tile(j, i).Image = part
+                ' A click on a tile reaches the panel's handler at the panel's coordinates.
+                AddHandler tile(j, i).MouseDown, Sub(s As Object, e As MouseEventArgs) tilesPanel_MouseDown(s, New MouseEventArgs(e.Button, e.Clicks, e.X + s.Left, e.Y + s.Top, e.Delta))
+            Next i
+        Next j
+        blankTile = New Block(nRows - 1, nCols - 1)
+        PictureLoaded = True
     End Sub
 
     Private Sub MoveTile(ByVal col As Integer, ByVal row As Integer)
+        ' Swaps the tile with the hidden one in the blank cell, so the blank moves to col,row.
+        Dim moving As slidePuzzle.ctlTile = tile(row, col)
+        tile(row, col) = tile(blankTile.Row, blankTile.Col)
+        tile(blankTile.Row, blankTile.Col) = moving
+        moving.Location = New Point(blankTile.Col * tSquare, blankTile.Row * tSquare)
+        tile(row, col).Location = New Point(col * tSquare, row * tSquare)
+        blankTile = New Block(row, col)
     End Sub
 
 End Class
