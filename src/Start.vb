@@ -687,6 +687,9 @@ nextone:
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         websets.ShowDialog()
+        ' The list is read again, so that the tooltip also knows the sets downloaded there.
+        loadsets()
+        doquestioncount()
     End Sub
 
     Private Sub TextBox6_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox6.TextChanged

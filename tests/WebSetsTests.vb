@@ -95,6 +95,14 @@ Public Class WebSetsTests
                    Assert.Equal(New Object() {"Geography", "Science"}, Items(Global.Quiz.My.MyProject.Forms.Start.ListBox2))
                    Assert.Equal("Set Download Complete", w.Label2.Text)
                    Assert.Equal(CInt(New FileInfo(Path.Combine(Served, "Science.qz")).Length), w.ProgBar.Maximum)
+                   ' Back on the start screen the new sets show their properties when hovered.
+                   w.Close()
+                   Dim f = Global.Quiz.My.MyProject.Forms.Start
+                   Ui.Dialogs.Enqueue(Sub(d) d.Close())
+                   f.Button8.PerformClick()
+                   Dim r = f.ListBox2.GetItemRectangle(1)
+                   GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ListBox2, {New MouseEventArgs(MouseButtons.None, 0, r.X + 2, r.Y + 2, 0)})
+                   Assert.StartsWith("Author: ", f.ToolTip1.GetToolTip(f.ListBox2))
                End Sub)
     End Sub
 
