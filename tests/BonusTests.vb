@@ -107,7 +107,7 @@ Public Class BonusTests
 
     Private Shared Sub Click(ByVal b As Global.Quiz.bonus, ByVal cell As Integer)
         Dim t = Panel(b).GetChildAtPoint(New System.Drawing.Point((cell Mod 3) * 64 + 30, (cell \ 3) * 64 + 30))
-        GetType(Control).GetMethod("OnMouseDown", Hidden).Invoke(t, {New MouseEventArgs(MouseButtons.Left, 1, 30, 30, 0)})
+        Ui.Raise(t, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 30, 30, 0))
     End Sub
 
     <Fact>

@@ -253,7 +253,7 @@ Public Class EditorTests
 
             Dim target = errors.First(Function(s) s.EndsWith("Has Type Picture but no image data"))
             Ed.ListBox4.SelectedItem = target
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ed.ListBox4, {EventArgs.Empty})
+            Ui.Raise(Ed.ListBox4, "OnClick", EventArgs.Empty)
             Ui.Pump(300)
             Assert.Equal("p", Ed.QuestionTextBox.Text)
         End Sub)
@@ -338,7 +338,7 @@ Public Class EditorTests
             s.Show()
             s.ListBox2.SelectedItem = "theta"
             Dim r = s.ListBox2.GetItemRectangle(s.ListBox2.SelectedIndex)
-            GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(s.ListBox2, {New MouseEventArgs(MouseButtons.None, 0, r.X + 2, r.Y + 2, 0)})
+            Ui.Raise(s.ListBox2, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, r.X + 2, r.Y + 2, 0))
             Assert.Equal("Author: Ann" & vbCrLf & "Created: 17/05/2020" & vbCrLf & "Capitals", s.ToolTip1.GetToolTip(s.ListBox2))
             s.Close()
 

@@ -74,11 +74,11 @@ Public Class PictureImportTests
     Private Shared Sub Drop(ByVal target As Control, ParamArray ByVal files As String())
         Dim data As New DataObject(DataFormats.FileDrop, files)
         Dim e As New DragEventArgs(data, 0, 0, 0, DragDropEffects.All, DragDropEffects.All)
-        GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {e})
+        Ui.Raise(target, "OnDragDrop", e)
     End Sub
 
     Private Shared Sub Click(ByVal target As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {EventArgs.Empty})
+        Ui.Raise(target, "OnClick", EventArgs.Empty)
     End Sub
 
     ''' <summary>Clicks the chosen label of the layout window once it shows.</summary>

@@ -29,10 +29,6 @@ Public Class QuizTests
         Return Forms.quizmain
     End Function
 
-    Private Shared Sub Raise(ByVal c As Control, ByVal name As String, ByVal args As EventArgs)
-        GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {args})
-    End Sub
-
     Private Shared Sub Key(ByVal q As quizmain, ByVal k As Keys)
         Raise(q, "OnKeyDown", New KeyEventArgs(k))
     End Sub

@@ -8,11 +8,6 @@ Public Class StartTests
         Return f
     End Function
 
-    ''' <summary>Raises a protected event method of a control, as the user's key or mouse would.</summary>
-    Private Shared Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(method, System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).Invoke(c, New Object() {e})
-    End Sub
-
     Private Shared Function Items(ByVal lb As ListBox) As Object()
         Return lb.Items.Cast(Of Object).ToArray()
     End Function

@@ -83,6 +83,11 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary>Raises a protected event method of a control (OnClick, OnKeyDown...), as the user's key or mouse would.</summary>
+    Public Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
     ''' <summary>Lets the form's pending events run.</summary>
     Public Sub Pump(Optional ByVal milliseconds As Integer = 100)
         Dim until = DateTime.Now.AddMilliseconds(milliseconds)

@@ -101,7 +101,7 @@ Public Class WebSetsTests
                    Ui.Dialogs.Enqueue(Sub(d) d.Close())
                    f.Button8.PerformClick()
                    Dim r = f.ListBox2.GetItemRectangle(1)
-                   GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ListBox2, {New MouseEventArgs(MouseButtons.None, 0, r.X + 2, r.Y + 2, 0)})
+                   Ui.Raise(f.ListBox2, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, r.X + 2, r.Y + 2, 0))
                    Assert.StartsWith("Author: ", f.ToolTip1.GetToolTip(f.ListBox2))
                End Sub)
     End Sub
