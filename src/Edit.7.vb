@@ -275,10 +275,10 @@ Partial Public Class Edit
                 CWW += 1
 
                 ' Text up to and including the first '.' in the first five characters is dropped,
-                ' e.g. '12. Paris' becomes ' Paris'.
+                ' e.g. '12. Paris' becomes ' Paris', unless that '.' ends the line, as in 'Rome.'.
                 CWX = Strings.Left(temp, 5)
                 POS1 = InStr(CWX, ".", CompareMethod.Text)
-                If POS1 > 0 Then currentline = Mid(temp, POS1 + 1) Else currentline = temp
+                If POS1 > 0 And POS1 < temp.Length Then currentline = Mid(temp, POS1 + 1) Else currentline = temp
 
                 ' INTcountseq wraps from ImportFormat + 1 back to 1 and is not reset by blank
                 ' lines. It stays in step only because an incomplete block stops the import.

@@ -181,22 +181,32 @@ Public Class PictureImportTests
     <Fact>
     Public Sub ImportTurnsTextBlocksIntoQuestionsWithTheAnswerInTurn()
         Sets.Clear()
-        Dim setfile = Sets.Make("imported", ".qnp")
+        Dim setfile = Sets.Make("imported", ".qnp"), twolines = Sets.Make("twolines", ".qnp")
         Directory.CreateDirectory(Work)
-        Dim txt = IO.Path.Combine(Work, "questions.txt")
+        Dim txt = IO.Path.Combine(Work, "questions.txt"), q1 = IO.Path.Combine(Work, "q1.txt")
         File.WriteAllLines(txt, {"1. What is the capital of France", "a) Paris.", "b) Lyon", "c) Nice", "",
                                  "2) Which planet is red!", "Mars", "Venus", "Jupiter", "", "",
                                  "3 - Largest ocean", "Pacific", "Atlantic", "Indian"})
+        File.WriteAllLines(q1, {"1. What is the capital of Italy", "Rome.", "", "2. How many legs has a spider", "Eight", "",
+                                "3. Largest ocean", "Pacific"})
         Ui.Run(Sub()
-                   Dim ed = OpenEditor(setfile)
-                   ChooseLayout(Function(f) f.Label6)
-                   Ui.Inputs.Enqueue(txt)
-                   ed.ImportQuestionsToolStripMenuItem.PerformClick()
-                   ed.SaveDb()
-                   Assert.Equal({"What is the capital of France?|Paris|Lyon|Nice|1",
-                                 "Which planet is red?|Venus|Mars|Jupiter|2",
-                                 "Largest ocean?|Atlantic|Indian|Pacific|3"},
-                                Rows(setfile).Select(Function(r) String.Join("|", r.Skip(1).Take(5))))
+                   Dim ed = OpenEditor()
+                   Dim import = Sub(target As String, pick As Func(Of format, Control), questions As String, expected As String())
+                                    Ui.Inputs.Enqueue(target)
+                                    ed.OpenSetToolStripMenuItem.PerformClick()
+                                    ChooseLayout(pick)
+                                    Ui.Inputs.Enqueue(questions)
+                                    ed.ImportQuestionsToolStripMenuItem.PerformClick()
+                                    ed.SaveDb()
+                                    Assert.Equal(expected, Rows(target).Select(Function(r) String.Join("|", r.Skip(1).Take(5))))
+                                End Sub
+                   import(setfile, Function(f) f.Label6, txt, {"What is the capital of France?|Paris|Lyon|Nice|1",
+                                                              "Which planet is red?|Venus|Mars|Jupiter|2",
+                                                              "Largest ocean?|Atlantic|Indian|Pacific|3"})
+                   ' Layout 1; 'Rome.' is a short answer whose '.' falls in the first five characters.
+                   import(twolines, Function(f) f.Label2, q1, {"What is the capital of Italy?|Rome|||1",
+                                                              "How many legs has a spider?||Eight||2",
+                                                              "Largest ocean?|||Pacific|3"})
                    CloseEditor(ed)
                End Sub)
     End Sub
