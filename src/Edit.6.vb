@@ -226,11 +226,8 @@ Partial Public Class Edit
             Else
                 Label1.Text = "Explain Length " & ExplainTextBox.Text.Length & "  [" & 142 - ExplainTextBox.Text.Length & " remaining]"
             End If
+            do_status("edit")
         End If
-
-        ' This call sits outside the focus check, so any change to this text, including one made
-        ' when a record is loaded, marks the set as being edited.
-        do_status("edit")
 
     End Sub
 
@@ -260,7 +257,8 @@ Partial Public Class Edit
         Else
         End If
 
-        do_status("edit")
+        ' Only a choice made in the box is an edit; moving to another question refills it too.
+        If AnswerComboBox.Focused Then do_status("edit")
     End Sub
 
 #End Region

@@ -375,7 +375,7 @@ Partial Public Class Edit
         filecontents.Close()
         filecontents.Dispose()
 
-        do_status("open")
+        do_status("edit")
 
         Me.ListBox2.Visible = False
 

@@ -295,9 +295,10 @@ Friend Class quizmain
             End If
         End If
 
-        ' Shift submits the answer in both modes whenever the answer button is showing.
+        ' Shift submits the answer in both modes whenever the answer button is showing, but not
+        ' while a typed answer is being written, where Shift makes a capital.
         If e.KeyCode = Keys.ShiftKey Then
-            If Button2.Visible = True Then
+            If Button2.Visible = True And Not TextBox1.Focused Then
                 Button2_Click(Nothing, Nothing)
             End If
         End If

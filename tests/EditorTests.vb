@@ -262,7 +262,7 @@ Public Class EditorTests
     <Fact>
     Public Sub CompactAfterValidationThenPublishAndPlay()
         Sets.Clear()
-        Dim rows = Enumerable.Range(1, 6).Select(Function(i) Sets.Q("Question", "Q" & i & "?", "A", "B", "C", "2")).ToList()
+        Dim rows = Enumerable.Range(1, 6).Select(Function(i) Sets.Q("Question", "Q" & i & "?", "A", "B", "C", "2", Nothing, "Fact " & i)).ToList()
         rows.Add(Sets.Q("Picture", "Whose?", "A", "B", "C", "1", Jpeg()))
         rows.Add(Sets.Q("Question", "Jumble", "Word", "B", "C", "1"))
         Dim path = Sets.Make("zeta", ".qnp", rows.ToArray())
@@ -292,6 +292,9 @@ Public Class EditorTests
             Assert.False(Ed.status_publish.Enabled)
             Assert.True(New FileInfo(path).Length < before - 50000)
             Assert.Equal("Quiz Editor - zeta.qnp    [" & Math.Round(New FileInfo(path).Length / 1024) & " KB]", Ed.Text)
+            For Each question In {"Q1?", "Q2?", "Whose?"} ' looking through the questions edits nothing
+                MoveTo(question)
+            Next
             Ed.PublishToolStripMenuItem.PerformClick()
             Assert.False(File.Exists(path))
             Assert.True(File.Exists(At("zeta.qz")))

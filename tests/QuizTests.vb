@@ -140,6 +140,9 @@ Public Class QuizTests
             Assert.True(q.Clock1.Running)
             q.playagain.PerformClick()
             Assert.True(Active(q))
+            q.TextBox1.Text = "n"
+            Key(q, Keys.ShiftKey) ' a capital letter next, not the answer
+            Assert.Equal("Answer", q.Button2.Text)
             q.TextBox1.Text = "nECESSARY"
             Raise(q.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal(4, qpoints)
