@@ -67,7 +67,8 @@ Partial Public Class Edit
             Me.Validate()
             Me.QuestionsBindingSource.EndEdit()
             Me.QuestionsTableAdapter.Update(Me.Blank_setDataSet.questions)
-        Catch
+        Catch ex As Exception
+            MsgBox("An error has occured saving the set." & vbCrLf & ex.Message, MsgBoxStyle.Information, "Error saving set...")
         End Try
         ' AuthorTableOK is False when the open set's author table could not be filled, so only the
         ' questions are saved for such sets.
@@ -75,7 +76,8 @@ Partial Public Class Edit
             Try
                 Me.AuthortableBindingSource.EndEdit()
                 Me.AuthortableTableAdapter.Update(Me.Blank_setDataSet.authortable)
-            Catch
+            Catch ex As Exception
+                MsgBox("An error has occured saving the set properties." & vbCrLf & ex.Message, MsgBoxStyle.Information, "Error saving set...")
             End Try
         End If
     End Sub

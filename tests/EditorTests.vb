@@ -174,6 +174,13 @@ Public Class EditorTests
 
             Assert.True(Global.Quiz.My.MyProject.Forms.Start.Visible)
             Assert.Equal({"Conundrum|New?|Paris|||1|Because"}, Query(path, "SELECT type||'|'||question||'|'||q1||'|'||q2||'|'||q3||'|'||answer||'|'||explain FROM questions"))
+
+            OpenSet(path) ' a save that fails says so
+            Ed.QuestionTextBox.Focus()
+            Ed.QuestionTextBox.Text = "Lost?"
+            File.Delete(path)
+            Ed.Close()
+            Assert.StartsWith("An error has occured saving the set.", Ui.Messages.Last)
         End Sub)
     End Sub
 

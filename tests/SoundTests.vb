@@ -200,7 +200,10 @@ Public Class SoundTests
             Open(f, wave)
             f.ToolStripButton_encode.PerformClick()
             Assert.Contains("No selection made. Left and Right click on the wave display to select a region.", Ui.Messages)
+            Mark(f, MouseButtons.Right, 0.2, 20) ' left of START: no selection either
             Mark(f, MouseButtons.Left, 0.5, 20)
+            f.ToolStripButton_encode.PerformClick()
+            Assert.Equal(2, Ui.Messages.Where(Function(m) m.StartsWith("No selection made.")).Count())
             Mark(f, MouseButtons.Right, 19.5, 20)
             f.ToolStripButton_encode.PerformClick()
             Assert.Contains("Maximum 16 seconds, your clip 19", Ui.Messages.Last())
