@@ -224,7 +224,7 @@ Partial Public Class Edit
             QuestionsDataGridView_CurrentCellChanged(Nothing, Nothing)
 
             Application.DoEvents()
-            QuestionsDataGridView.CurrentCell = QuestionsDataGridView.Item(1, 0)
+            If QuestionsDataGridView.RowCount > 0 Then QuestionsDataGridView.CurrentCell = QuestionsDataGridView.Item(1, 0)
             Me.Cursor = Cursors.Default
 
             drag_results.Show()

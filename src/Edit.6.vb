@@ -412,8 +412,9 @@ Partial Public Class Edit
             ' Lets pending window messages from the save and the cell change run before the
             ' current cell is moved.
             Application.DoEvents()
-            ' Moves to column 1 of the first row, which needs the grid to hold at least one row.
-            QuestionsDataGridView.CurrentCell = QuestionsDataGridView(1, 0)
+            ' Moves to column 1 of the first row, if any: files that were all skipped leave an
+            ' empty set empty.
+            If QuestionsDataGridView.RowCount > 0 Then QuestionsDataGridView.CurrentCell = QuestionsDataGridView(1, 0)
             Cursor = Cursors.Default
             drag_results.Show()
             ' The results window is shown first and its text set afterwards, so it is created
@@ -464,7 +465,7 @@ Partial Public Class Edit
             GroupBox1.Enabled = True
             QuestionsDataGridView_CurrentCellChanged(Nothing, Nothing)
             Application.DoEvents()
-            QuestionsDataGridView.CurrentCell = QuestionsDataGridView(1, 0)
+            If QuestionsDataGridView.RowCount > 0 Then QuestionsDataGridView.CurrentCell = QuestionsDataGridView(1, 0)
             Cursor = Cursors.Default
             drag_results.Show()
             drag_results.RichTextBox1.Text = imagemodtext
@@ -516,7 +517,7 @@ Partial Public Class Edit
             GroupBox1.Enabled = True
             QuestionsDataGridView_CurrentCellChanged(Nothing, Nothing)
             Application.DoEvents()
-            QuestionsDataGridView.CurrentCell = QuestionsDataGridView(1, 0)
+            If QuestionsDataGridView.RowCount > 0 Then QuestionsDataGridView.CurrentCell = QuestionsDataGridView(1, 0)
             Cursor = Cursors.Default
             drag_results.Show()
             drag_results.RichTextBox1.Text = imagemodtext
@@ -555,7 +556,7 @@ Partial Public Class Edit
             GroupBox1.Enabled = True
             QuestionsDataGridView_CurrentCellChanged(Nothing, Nothing)
             Application.DoEvents()
-            QuestionsDataGridView.CurrentCell = QuestionsDataGridView(1, 0)
+            If QuestionsDataGridView.RowCount > 0 Then QuestionsDataGridView.CurrentCell = QuestionsDataGridView(1, 0)
             Cursor = Cursors.Default
             drag_results.Show()
             drag_results.RichTextBox1.Text = imagemodtext

@@ -473,7 +473,7 @@ Partial Public Class bonus
         End If
 
         Dim r0 As New Random()
-        Dim tmp As Integer = r0.Next(0, cnt - 1)
+        Dim tmp As Integer = r0.Next(0, cnt)
         Dim dim2 As String = ""
 
         dim1 = ""
@@ -504,7 +504,7 @@ Partial Public Class bonus
         Next
 
         ReDim Preserve tmpstring(8, cnt - 1)
-        Array.Clear(AllQuestions, 0, (cnt - 1))
+        Array.Clear(AllQuestions, 0, AllQuestions.Length)
 
         Row2 = 0
         cnt = 0
@@ -524,7 +524,7 @@ Partial Public Class bonus
         Next
 
         ReDim Preserve AllQuestions(8, cnt - 1)
-        Array.Clear(tmpstring, 0, (cnt - 1))
+        Array.Clear(tmpstring, 0, tmpstring.Length)
 
 
         Dim oc As System.Data.OleDb.OleDbConnection

@@ -241,7 +241,7 @@ Public Class bonus2
         tCategory = BONUSARRAY(1, bonusques)
         tID = BONUSARRAY(0, bonusques)
         hangmanclue = BONUSARRAY(2, bonusques)
-        hangmanquestion = BONUSARRAY(3, bonusques)
+        hangmanquestion = Trim(BONUSARRAY(3, bonusques))
         Dim rem_ctr As Integer = 0
         Dim ctr1 As Integer = 0
         ' The second bound is the element count, nine times the row count, so this is oversized
@@ -267,7 +267,7 @@ Public Class bonus2
         'garbage collect
         ReDim Preserve TempQuestions(8, ctr1 - 1)
         'resize Allquestions()
-        Array.Clear(AllQuestions, 0, ctr1 - 1)
+        Array.Clear(AllQuestions, 0, AllQuestions.Length)
         Dim ctr3 As Integer = 0
         Dim ctr4 As Integer = 0
         'rebuild allquestions() with non chosen bonus from those not chosen above
@@ -286,7 +286,7 @@ Public Class bonus2
         'garbage collect
         ReDim Preserve AllQuestions(8, ctr4 - 1)
         'resize Allquestions()
-        Array.Clear(TempQuestions, 0, ctr4 - 1)
+        Array.Clear(TempQuestions, 0, TempQuestions.Length)
         LabelClue.Text = StrConv(tID, VbStrConv.ProperCase) + ": " + hangmanclue
         ' This sets the number of WordArray slots. Characters are read back by 1-based position
         ' with Mid.

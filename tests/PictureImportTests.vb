@@ -139,6 +139,8 @@ Public Class PictureImportTests
                      Blob("long.mp3", 200 * 1024), Blob("horn.mp3", 30000), Blob("drum.ogg", 30000), Blob("notes.txt", 10)}
         Ui.Run(Sub()
                    Dim ed = OpenEditor(setfile)
+                   Drop(ed.QuestionsDataGridView, files(6)) ' only a skipped file: the set stays empty
+                   Assert.Equal(Cursors.Default, ed.Cursor)
                    Drop(ed.QuestionsDataGridView, files)
                    Dim got = Rows(setfile)
                    Assert.Equal({"Picture big cat", "Sound bell", "Sound horn", "Sound drum"}, got.Select(Function(r) r(0) & " " & r(1)))
