@@ -37,9 +37,10 @@ Partial Public Class Edit
 
                 If rdrPix.Read AndAlso Not IsDBNull(rdrPix(0)) Then
                     bytes = CType(rdrPix(0), Byte())
+                    rdrPix.Close() : cnPix.Close() ' a picture that fails to load below leaves the set file free
                     Dim s As New MemoryStream(bytes)
                     myimg = New Bitmap(s)
-                    s.Close()
+                    ' s stays open: the bitmap reads from it for as long as it is shown.
                     PictureBox1.Image = myimg
                 Else
                     rdrPix.Close()
@@ -135,12 +136,15 @@ Partial Public Class Edit
             ' The limit test uses whole rounded KB, so a 13,823 byte file (13.499 KB) counts as 13
             ' and passes.
             picsize = Math.Round(filebyte.Length / 1024)
+            filebyte.Close()
             If extfile <> ".jpg" Then Exit Do 'sounds are not resized
+            If myimage IsNot Nothing Then myimage.Dispose()
             myimage = Image.FromFile(dropfile)
             If resized = False And brightened = False Then tempimagetext = "Fixed resolution " & myimage.Width & " x " & myimage.Height & ", size " & FormatNumber(picsize, 0) & " KB. "
             If picsize <= 13 Then Exit Do 'image size ok, it's within the limit
             If resized = True And brightened = True Then
                 imagemodtext = imagemodtext & "Skipped image '" & My.Computer.FileSystem.GetName(filein) & "' " & myimage.Width & " x " & myimage.Height & ", size " & FormatNumber(picsize, 0) & " KB" & ControlChars.CrLf
+                myimage.Dispose()
                 Exit Sub 'image still too big
             End If
             If resized = False Then
@@ -163,6 +167,7 @@ Partial Public Class Edit
             ' The original resolution line is only reported when the image was changed.
             If resized = True Or brightened = True Then imagemodtext = imagemodtext & tempimagetext
             imagemodtext = imagemodtext & "Added image '" & My.Computer.FileSystem.GetName(filein) & "' " & myimage.Width & " x " & myimage.Height & ", size " & FormatNumber(picsize, 0) & " KB" & ControlChars.CrLf
+            myimage.Dispose()
         End If
         'finished process on each selected file so now add to database
         If extfile = ".wav" Or extfile = ".mp3" Or extfile = ".ogg" Then
@@ -406,7 +411,8 @@ Partial Public Class Edit
 
                         stream.Read(temp, 0, lenfile)
                         stream.Close()
-                        ' pin the byte array in memory
+                        ' the last clip played is let go first, then the byte array is pinned in memory
+                        Bass.BASS_StreamFree(BassStream) : If _hGCFile.IsAllocated Then _hGCFile.Free()
                         _hGCFile = GCHandle.Alloc(temp, GCHandleType.Pinned)
                         ' BASS reads the clip straight from this memory address while it plays, so
                         ' the copied array is pinned to stop the garbage collector moving it

@@ -182,13 +182,13 @@ Partial Public Class Edit
 
             If hasimage < Math.Round(QuestionsDataGridView.Rows.Count / 8, 0) Then
                 hasvalidationerror = True
-                ListBox4.Items.Add(Math.Round((QuestionsDataGridView.Rows.Count / 8) - hasimage, 0) & " more pictures required")
+                ListBox4.Items.Add(Math.Round(QuestionsDataGridView.Rows.Count / 8, 0) - hasimage & " more pictures required")
             End If
 
             ' Conundrums use the same one-in-eight minimum as pictures, so 16 rows need 2.
             If conundrum < Math.Round(QuestionsDataGridView.Rows.Count / 8, 0) Then
                 hasvalidationerror = True
-                ListBox4.Items.Add(Math.Round((QuestionsDataGridView.Rows.Count / 8) - conundrum, 0) & " more conundrums required")
+                ListBox4.Items.Add(Math.Round(QuestionsDataGridView.Rows.Count / 8, 0) - conundrum & " more conundrums required")
             End If
 
 

@@ -29,6 +29,7 @@ Partial Public Class Edit
             MsgBox("A vital file is missing or has been deleted!" & vbNewLine & _
                   "Repair or reinstall Mega Quiz in 'Windows Control Panel / Add Remove Programs', to fix!", _
                   MsgBoxStyle.Information, "Error, no decoder...")
+            Exit Sub
         End If
 
         ' Any earlier clip is deleted first, so that the existence check after the dialog only

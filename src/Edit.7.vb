@@ -228,7 +228,7 @@ Partial Public Class Edit
                     ' INTcountseq holds the last field read, so the message names the one after
                     ' it.
                     If INTcountseq = 1 Then tempstring += " the Answer"
-                    If INTcountseq = 2 Then tempstring += " Alternative Answer1"
+                    If INTcountseq = 2 Then tempstring += If(ImportFormat = 2, " the Explanation", " Alternative Answer1")
                     If INTcountseq = 3 Then tempstring += " Alternative Answer2"
                     If INTcountseq = 4 Then tempstring += " the Explanation"
                     tempstring += ", but line was blank."

@@ -253,7 +253,7 @@ Public Class Start
                     'no set properties to load
                 Else
                     sp = sp + 1
-                    setpropsarray(0, sp) = "Set name: '" & ListBox2.SelectedItem & "'"
+                    setpropsarray(0, sp) = "Set name: '" & ListBox3.Items.Item(s) & "'"
                     If authordbvar <> "" Then
                         setpropsarray(1, sp) = "Authored by: " & authordbvar
                     End If

@@ -801,7 +801,7 @@ Friend Class quizmain
                             imageresult = CType(reader(0), Byte())
                             stream = New System.IO.MemoryStream(imageresult)
                             bit = New Bitmap(stream)
-                            stream.Close()
+                            ' stream stays open: the bitmap reads from it for as long as it is shown.
                             PictureBox1.Image = bit
                         End If
                     Catch
@@ -1039,6 +1039,7 @@ Friend Class quizmain
 
                         If RandQuestions(1, CurrentQ) = "Sound" Then
                             BASS_ChannelStop(BassStreamDbSound)
+                            If _hGCFile.IsAllocated Then _hGCFile.Free()
                         End If
 
                         ' Column 6 holds the number (1 to 3) of the correct option. That option is
@@ -1237,7 +1238,7 @@ CheckEnd:
 
                         ReDim Preserve winnertextarray(Team.Length / 3 - 1)
                     Next
-                    Label2.Text = Team(0, bonusflag) & " scored " & qpoints & " points (total " & Team(1, bonusflag) & ")"
+                    If PLAYMODE = "FFF" And pressed = False Then Label2.Text = "No points scored." Else Label2.Text = Team(0, bonusflag) & " scored " & qpoints & " points (total " & Team(1, bonusflag) & ")"
 
                     Button2.Text = "Results"
                     Button4.Visible = True

@@ -257,7 +257,9 @@ nextone:
                 Try
                     Dim filey As New FileInfo((My.Application.Info.DirectoryPath & "\") & ListBox2.SelectedItem & ".qz")
                     filey.Delete()
-                Catch
+                Catch ex As Exception
+                    MsgBox("An error has occured deleting the set: " & vbCrLf & ex.Message, vbInformation, "Delete Error...")
+                    Exit Sub
                 End Try
 
                 Start.ListBox2.Items.Remove(ListBox2.SelectedItem)

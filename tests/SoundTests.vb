@@ -103,8 +103,9 @@ Public Class SoundTests
         Finally
             File.Move(lame & ".away", lame)
         End Try
+        Assert.Equal(1, Ui.Messages.Count)
         Assert.StartsWith("A vital file is missing or has been deleted!", Ui.Messages(0))
-        Assert.Equal(1, opened)
+        Assert.Equal(0, opened)
     End Sub
 
     <Fact>
