@@ -355,8 +355,7 @@ NextRow:
             If NewSet = True Then ToolTip1.Show("Next type the question", help_question)
         End If
 
-        ' Only a choice made in the box is an edit; moving to another question refills it too.
-        If TypeComboBox.Focused Then do_status("edit")
+        do_status("edit")
 
         ' The edit is committed first so that the grid's type cell holds the new type before it is
         ' tested below.

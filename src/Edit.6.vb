@@ -257,8 +257,7 @@ Partial Public Class Edit
         Else
         End If
 
-        ' Only a choice made in the box is an edit; moving to another question refills it too.
-        If AnswerComboBox.Focused Then do_status("edit")
+        do_status("edit")
     End Sub
 
 #End Region

@@ -375,7 +375,7 @@ Partial Public Class Edit
         filecontents.Close()
         filecontents.Dispose()
 
-        do_status("edit")
+        do_status("open")
 
         Me.ListBox2.Visible = False
 

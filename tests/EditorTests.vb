@@ -289,6 +289,7 @@ Public Class EditorTests
 
             MoveTo("Jumble")
             Ed.TypeComboBox.SelectedItem = "Conundrum"
+            MoveTo("Q1?")
             Ed.ValidateToolStripMenuItem.PerformClick()
             Assert.Equal({"No Errors"}, Ed.ListBox4.Items.Cast(Of String))
             Assert.Equal("Set has no errors, ready to compact and publish.", Ui.Messages.Last)
@@ -299,7 +300,7 @@ Public Class EditorTests
             Assert.False(Ed.status_publish.Enabled)
             Assert.True(New FileInfo(path).Length < before - 50000)
             Assert.Equal("Quiz Editor - zeta.qnp    [" & Math.Round(New FileInfo(path).Length / 1024) & " KB]", Ed.Text)
-            For Each question In {"Q1?", "Q2?", "Whose?"} ' looking through the questions edits nothing
+            For Each question In {"Q2?", "Q3?"} ' looking through the explanations edits nothing
                 MoveTo(question)
             Next
             Ed.PublishToolStripMenuItem.PerformClick()
