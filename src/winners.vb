@@ -2,7 +2,6 @@
 ''' Results dialog: lists the ranking lines that the end of the quiz writes into winnertextarray.
 ''' </summary>
 Public Class winners
-    Inherits System.Windows.Forms.Form
 
     Private Sub winners_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Not Visible Then Exit Sub

@@ -1,5 +1,4 @@
 Partial Public Class Edit
-    Inherits System.Windows.Forms.Form
 
     Private Sub CopyToExplinationToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyToExplinationToolStripMenuItem.Click
 

@@ -4,7 +4,6 @@ Imports Un4seen.Bass.AddOn.Fx
 Imports System.IO
 
 Partial Public Class Edit
-    Inherits System.Windows.Forms.Form
 
     Private Sub Edit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Changes are written on every close, then control returns to the Start form.

@@ -1,5 +1,4 @@
 Partial Class Edit
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents Blank_setDataSet As Quiz.blank_setDataSet
     Friend WithEvents QuestionsBindingSource As System.Windows.Forms.BindingSource

@@ -1,5 +1,4 @@
 Partial Class Edit
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents QuestionsDataGridView As System.Windows.Forms.DataGridView
     Friend WithEvents QuestionsBindingNavigator As System.Windows.Forms.BindingNavigator

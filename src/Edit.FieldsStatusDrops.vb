@@ -4,7 +4,6 @@ Imports System.Drawing.Imaging
 Imports System.Drawing.Drawing2D
 
 Partial Public Class Edit
-    Inherits System.Windows.Forms.Form
 
 #Region "TEXT CHANGED"
 

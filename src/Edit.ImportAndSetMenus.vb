@@ -2,7 +2,6 @@ Imports System
 Imports System.IO
 Imports System.Media
 Partial Public Class Edit
-    Inherits System.Windows.Forms.Form
 
 #Region " Edit Question Group Fill Triggers "
 

@@ -7,7 +7,6 @@ Imports System.Data.OleDb
 Imports System.Runtime.InteropServices
 Imports Un4seen.Bass
 Partial Public Class Edit
-    Inherits System.Windows.Forms.Form
 
     Private Sub QuestionsDataGridView_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles QuestionsDataGridView.CurrentCellChanged
         'display image/play sound 

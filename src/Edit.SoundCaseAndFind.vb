@@ -1,6 +1,5 @@
 Imports System.IO
 Partial Public Class Edit
-    Inherits System.Windows.Forms.Form
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         'Add a sound clip to the selected question
