@@ -1,6 +1,3 @@
-''' <summary>
-''' Value type: assignment copies it; default instance has Row and Col zero.
-''' </summary>
 Friend Structure Block
     Public Row, Col As Integer
     Public Sub New(ByVal rowValue As Integer, ByVal colValue As Integer)

@@ -75,9 +75,6 @@ Public Class Start
             Team(1, i) = "0"
             Team(2, i) = "0"
         Next
-        ' Preserve may only change the last dimension, so this trims the team slots to the entered
-        ' count. With 3 teams Team.Length is 9 and winnertextarray gets 9 / 3 - 1 = 2 as its upper
-        ' bound.
         ReDim Preserve Team(2, ListBox1.Items.Count - 1)
 
         'redim winner text
@@ -137,11 +134,11 @@ Public Class Start
         Dim dbAdapter As New OleDb.OleDbDataAdapter
         Dim i As Integer
         Dim c As Integer
-        Dim iseq As String
+        Dim setfilename As String
         Dim rRow As DataRow
         Dim dt As New DataTable
         Dim AdaptAuth As New OleDb.OleDbDataAdapter
-        Dim dataerror As Boolean = True
+        Dim authortablefound As Boolean = True
         Dim DR As DataRowCollection
         Dim Rnd As System.Random
         Dim m As Integer
@@ -161,8 +158,8 @@ Public Class Start
 #Region "Get questions from db"
         For s = 0 To ListBox3.Items.Count - 1
 
-            iseq = ListBox3.Items.Item(s) & ".qz"
-            conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\" & iseq
+            setfilename = ListBox3.Items.Item(s) & ".qz"
+            conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\" & setfilename
             'set a select statement to extract ALL rows from questions table
             dbAdapter.SelectCommand = New OleDb.OleDbCommand("SELECT * FROM[questions]")
             'there has to be a connection between the data adapter and our db
@@ -206,7 +203,7 @@ Public Class Start
             notesdbvar = ""
 
             'update set properties array
-            dataerror = True
+            authortablefound = True
             'does the authortable presently exist
             'fill the db adapter with the table if it is there
             'tblauth is a datatable which holds the db data
@@ -221,13 +218,11 @@ Public Class Start
 
                 ' A set without an authortable makes Fill throw. Its questions are still loaded;
                 ' only its properties are skipped.
-                dataerror = False
+                authortablefound = False
 
             End Try
 
-            'if dataerror false then table missing
-            'if dataerror true then table exists
-            If dataerror = True Then
+            If authortablefound = True Then
 
                 ' Each field is read in its own Try, so an empty table, a missing column or an
                 ' unparsable date leaves only that field blank.
@@ -318,8 +313,7 @@ Public Class Start
         'use random number to select number from array (and remove)
         Rnd = New System.Random
         ' Each pass takes one remaining index at random and removes it, so randomarray ends as a
-        ' permutation of 0..total_q with no repeats. The upper bound of Next is exclusive, so c
-        ' always falls within al.
+        ' permutation of 0..total_q with no repeats.
         For m = 0 To total_q
             c = Rnd.Next(0, al.Count)
             randomarray(m) = al(c)
@@ -387,14 +381,14 @@ Public Class Start
 
         'connection to database
         Dim conn As New OleDb.OleDbConnection
-        Dim iseq As String
+        Dim setfilename As String
         Dim dbAdapter As New OleDb.OleDbDataAdapter
 
-        Dim setnamevar As String
+        Dim authordbvar As String
         Dim datecreateddbvar As String
         Dim notesdbvar As String
-        Dim dataerror As Boolean
-        dataerror = True
+        Dim authortablefound As Boolean
+        authortablefound = True
 
         Dim i As Integer
 
@@ -403,15 +397,15 @@ Public Class Start
 
         For i = 0 To ListBox2.Items.Count - 1
 
-            iseq = ListBox2.Items.Item(i) & ".qz"
-            conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\" & iseq
+            setfilename = ListBox2.Items.Item(i) & ".qz"
+            conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\" & setfilename
 
-            setnamevar = ""
+            authordbvar = ""
             datecreateddbvar = ""
             notesdbvar = ""
 
 
-            dataerror = True
+            authortablefound = True
             'does the authortable presently exist
             'fill the db adapter with the table if it is there
             'tblauth is a datatable which holds the db data
@@ -421,18 +415,16 @@ Public Class Start
             Try
                 dbAdapter.Fill(tblauth)
             Catch
-                dataerror = False
+                authortablefound = False
                 ' "No set properties" is a marker string also compared in ListBox2_MouseMove; both
                 ' must stay identical.
                 proparray(0, i) = "No set properties"
 
             End Try
 
-            'if dataerror false then table missing
-            'if dataerror true then table exists
-            If dataerror = True Then
+            If authortablefound = True Then
                 Try
-                    setnamevar = tblauth.Rows.Item(0)("author").ToString
+                    authordbvar = tblauth.Rows.Item(0)("author").ToString
                 Catch
                 End Try
 
@@ -446,11 +438,11 @@ Public Class Start
                 Catch
                 End Try
 
-                If setnamevar = "" And datecreateddbvar = "" And notesdbvar = "" Then
+                If authordbvar = "" And datecreateddbvar = "" And notesdbvar = "" Then
                     proparray(0, i) = "No set properties"
                     'no set properties to load
                 Else
-                    proparray(0, i) = "Author: " & setnamevar
+                    proparray(0, i) = "Author: " & authordbvar
                     proparray(1, i) = "Created: " & datecreateddbvar
                     proparray(2, i) = notesdbvar
                     'saved setproperty properties
@@ -512,7 +504,7 @@ Public Class Start
             For i = 0 To ListBox1.Items.Count - 1
                 ' Names are compared in proper case, the same form they are stored in, so names
                 ' differing only in letter case count as duplicates.
-                If ListBox1.Items.Item(i.ToString) = StrConv(TextBox5.Text, vbProperCase) Then
+                If ListBox1.Items.Item(i) = StrConv(TextBox5.Text, vbProperCase) Then
                     MsgBox("Player or Team " & StrConv(TextBox5.Text, vbProperCase) & " already in use!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Duplicate Player / Team Name")
                     TextBox5.Text = ""
                     TextBox5.Focus()
@@ -529,16 +521,16 @@ Public Class Start
 
     Private Sub TextBox6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox6.KeyPress
 
-        If Asc(e.KeyChar) = 8 Then Exit Sub
+        If Asc(e.KeyChar) = Keys.Back Then Exit Sub
 
         'comma
         If Asc(e.KeyChar) = 44 Then
             e.Handled = True
         End If
 
-        ' Only backspace (8) and the digits 0 to 9 (48 to 57) reach the box; every other typed
+        ' Only backspace and the digits 0 to 9 reach the box; every other typed
         ' character is swallowed.
-        If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
+        If Asc(e.KeyChar) < Keys.D0 Or Asc(e.KeyChar) > Keys.D9 Then
             e.Handled = True
         End If
 
@@ -565,7 +557,7 @@ Public Class Start
         For x = 0 To ListBox2.SelectedItems.Count - 1
             For c = 0 To ListBox3.Items.Count - 1
                 ' A set already in ListBox3 is skipped, so adding it again never lists it twice.
-                If ListBox3.Items.Item(c.ToString) = selectedsets.Item(x).ToString Then
+                If ListBox3.Items.Item(c) = selectedsets.Item(x).ToString Then
                     GoTo nextone
                 End If
             Next
@@ -624,7 +616,7 @@ nextone:
 
         'connection to database
         Dim conn As New OleDb.OleDbConnection
-        Dim iseq As String
+        Dim setfilename As String
         Dim ev As Integer
 
         Dim dbAdapter As New OleDb.OleDbDataAdapter
@@ -638,8 +630,8 @@ nextone:
         'get total number of questions
         For i = 0 To ListBox3.Items.Count - 1
             Try
-                iseq = ListBox3.Items.Item(i) & ".qz"
-                conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\" & iseq
+                setfilename = ListBox3.Items.Item(i) & ".qz"
+                conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\" & setfilename
                 dbAdapter.SelectCommand = New OleDb.OleDbCommand("SELECT * FROM[questions]")
                 dbAdapter.SelectCommand.Connection = conn
                 conn.Open()
@@ -661,17 +653,12 @@ nextone:
 
         'remove errored files from listbox
         ReDim Preserve errorsets(errorsetcounter - 1)
-        ' With no failed sets errorsets was resized to (-1), an empty array, so this loop does
-        ' nothing.
         For ev = 0 To errorsets.Length - 1
             ListBox3.Items.Remove(errorsets(ev))
         Next
 
         'required number of questions
         If required_q_s = "" Then
-            ' required_q_s stays Nothing when no requirement was computed, and VB string
-            ' comparison treats Nothing as equal to "", so this branch shows the available count
-            ' alone.
             Label5.Text = numberofrows & " questions in selected sets"
         Else
             Label5.Text = required_q_s & numberofrows & " in selected sets"
@@ -707,7 +694,7 @@ nextone:
         For i = 0 To ListBox2.Items.Count - 1
             If ListBox2.Items.Item(i) = "No sets installed." Then Exit Sub
             For x = 0 To ListBox3.Items.Count - 1
-                If ListBox3.Items.Item(x.ToString) = ListBox2.Items.Item(i) Then
+                If ListBox3.Items.Item(x) = ListBox2.Items.Item(i) Then
                     GoTo nextone
                 End If
             Next
@@ -733,14 +720,14 @@ nextone:
 
     Private Sub clocktime_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles clocktime.KeyPress
 
-        If Asc(e.KeyChar) = 8 Then Exit Sub
+        If Asc(e.KeyChar) = Keys.Back Then Exit Sub
 
         'comma
         If Asc(e.KeyChar) = 44 Then
             e.Handled = True
         End If
 
-        If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
+        If Asc(e.KeyChar) < Keys.D0 Or Asc(e.KeyChar) > Keys.D9 Then
             e.Handled = True
         End If
 
@@ -748,9 +735,8 @@ nextone:
 
     Private Sub TextBox5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox5.KeyPress
 
-        ' Enter is already handled in KeyDown to add the player. Marking the KeyPress handled
-        ' keeps the character out of the TextBox.
-        If e.KeyChar = Chr(13) Then e.Handled = True
+        ' Enter is already handled in KeyDown to add the player.
+        If e.KeyChar = ControlChars.Cr Then e.Handled = True
 
     End Sub
 
@@ -762,12 +748,9 @@ nextone:
 
         'cleanup temp folder
         Dim files = IO.Directory.GetFiles(IO.Path.GetTempPath, "MQ_tmp*")
-        Dim file As Object
-        Dim fi As IO.FileInfo
-        For Each file In files
+        For Each file As String In files
             Try
-                fi = New IO.FileInfo(file.ToString)
-                fi.Delete()
+                IO.File.Delete(file)
             Catch
             End Try
         Next

@@ -4,9 +4,6 @@
 ''' </summary>
 Public Class format
 
-    ''' <summary>
-    ''' This only fires while a child label has focus because KeyPreview is switched on in Load.
-    ''' </summary>
     Private Sub format_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F1 Then
             ' Same help file and topic as the help icon. The file is expected beside the

@@ -1,10 +1,7 @@
 ''' <summary>
-''' Shared quiz state. Every member is Public, so any form can read or change it.
+''' Shared quiz state.
 ''' </summary>
 Module Module1
-    ''' <summary>
-    ''' VB upper bounds are inclusive, so this holds 3 x 100 entries.
-    ''' </summary>
     Public Team(2, 99) As String
     Public AGAINSTTHECLOCK As Boolean
     Public PLAYMODE As String
@@ -44,27 +41,21 @@ Module Module1
     Public RandQuestions(8, 100000) As String
     'show the eMail link if a set is saved in company mode
     Public Sub sendussets()
-        ' MessageBox.Show returns a DialogResult. The vbCancel test works because both enums give
-        ' Cancel the value 2.
-        Dim options As MsgBoxResult 'exit action option
+        Dim options As DialogResult 'exit action option
         options = MessageBox.Show("Sets are held in your folder: " & _
             vbNewLine & My.Application.Info.DirectoryPath & vbNewLine & vbNewLine & _
             "Send us your own completed (published) and tested question sets to make them availble on the Mega Quiz web server. Continue?", _
             "eMail us your Sets...", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
         ' Cancel does nothing; only OK goes on to open mail.
-        If options = vbCancel Then 'the person wishes to contine without saving
+        If options = DialogResult.Cancel Then 'the person wishes to contine without saving
         Else
             Try
                 Dim appdir As String = "'" & My.Application.Info.DirectoryPath & "'"
                 ' %0D%0A is an encoded line break in the mailto body, giving a blank line, the
                 ' quoted folder path, a blank line, then the instruction.
                 Dim instruct As String = "%0D%0A" & appdir & "%0D%0A%0D%0A" & " IMPORTANT, attach your new quiz set from the folder name displayed above using the attach file to eMail option." & "%0D%0A"
-                Dim thisemail As String
                 'opens the default mail client with a prepared message
-                thisemail = "mailto:quizsets@mail.example?Subject=Mega Quiz New Set" & "&Body=" & instruct
-                ' Any failure opening the mailto link, such as having no mail handler, is caught
-                ' below.
-                Process.Start(thisemail)
+                Process.Start("mailto:quizsets@mail.example?Subject=Mega Quiz New Set" & "&Body=" & instruct)
             Catch
                 MsgBox("Unable to locate mail client.", MsgBoxStyle.Information, "Error...")
             End Try

@@ -19,8 +19,7 @@ Public Class websets
         For Each foundfile As String In My.Computer.FileSystem.GetFiles( _
             My.Application.Info.DirectoryPath & "\", FileIO.SearchOption.SearchTopLevelOnly, "*.qz")
 
-            Dim file As String = Path.GetFileNameWithoutExtension(foundfile)
-            ListBox2.Items.Add(file)
+            ListBox2.Items.Add(Path.GetFileNameWithoutExtension(foundfile))
         Next foundfile
     End Sub
 
@@ -60,7 +59,7 @@ Public Class websets
                         End Try
 
                         Try
-                            Dim localFile As String = (My.Application.Info.DirectoryPath & "\") & tmpSelected(ss) & ".qz"
+                            Dim localFile As String = My.Application.Info.DirectoryPath & "\" & tmpSelected(ss) & ".qz"
                             If Not IsInsideAppFolder(localFile) Then
                                 downloadfailed = True
                                 GoTo nextone
@@ -76,11 +75,11 @@ Public Class websets
 
 
                         If downloadfailed = False Then
-                            If My.Computer.FileSystem.FileExists((My.Application.Info.DirectoryPath & "\") & tmpSelected(ss) & ".qz") = True Then
+                            If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\" & tmpSelected(ss) & ".qz") = True Then
                                 'check set not already in websets list
                                 alreadydownloaded = False
                                 For ii = 0 To ListBox2.Items.Count - 1
-                                    If ListBox2.Items.Item(ii.ToString) = tmpSelected(ss).ToString Then
+                                    If ListBox2.Items.Item(ii) = tmpSelected(ss).ToString Then
                                         alreadydownloaded = True
                                     End If
                                 Next
@@ -136,22 +135,20 @@ nextone:
                         Exit Sub
                     End Try
 
-                    Dim test As Integer
-                    Dim data As String
+                    Dim commapos As Integer
                     Dim chopper As String
                     ListBox1.Items.Clear()
                     Dim reader As New StreamReader(response.GetResponseStream, System.Text.Encoding.UTF8, False)
 
-                    data = reader.ReadToEnd
-                    chopper = Trim(data)
+                    chopper = Trim(reader.ReadToEnd)
                     While Len(chopper) <> 0
-                        test = InStr(1, chopper.Trim, ",")
-                        If test = 0 Then
+                        commapos = InStr(1, chopper.Trim, ",")
+                        If commapos = 0 Then
                             ListBox1.Items.Add(Replace(chopper.Trim, ",", ""))
                             chopper = ""
                         Else
-                            ListBox1.Items.Add(Strings.Left(Replace(chopper.Trim, ",", ""), test - 1))
-                            chopper = Mid(chopper.Trim, test + 2)
+                            ListBox1.Items.Add(Strings.Left(Replace(chopper.Trim, ",", ""), commapos - 1))
+                            chopper = Mid(chopper.Trim, commapos + 2)
                         End If
                     End While
 
@@ -248,14 +245,14 @@ nextone:
             MsgBox("No installed sets selected for deletion.", vbInformation, "Delete Error...")
             Exit Sub
         Else
-            If My.Computer.FileSystem.FileExists((My.Application.Info.DirectoryPath & "\") & ListBox2.SelectedItem & ".qz") = True Then
-                Dim resy As MsgBoxResult
+            If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\" & ListBox2.SelectedItem & ".qz") = True Then
+                Dim resy As DialogResult
                 resy = MessageBox.Show("Delete " & ListBox2.SelectedItem & " from computer permanatley?", "Confirm Delete...", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-                If resy = MsgBoxResult.No Then
+                If resy = DialogResult.No Then
                     Exit Sub
                 End If
                 Try
-                    Dim filey As New FileInfo((My.Application.Info.DirectoryPath & "\") & ListBox2.SelectedItem & ".qz")
+                    Dim filey As New FileInfo(My.Application.Info.DirectoryPath & "\" & ListBox2.SelectedItem & ".qz")
                     filey.Delete()
                 Catch ex As Exception
                     MsgBox("An error has occured deleting the set: " & vbCrLf & ex.Message, vbInformation, "Delete Error...")
