@@ -5,7 +5,7 @@ Partial Public Class bonus
     'Constant to set size of individual squares
     Const tSquare As Integer = 64
     'Constant to define area where the image is drawn (tSquare-2)
-    Const tImageW As Integer = 62
+    Const tImageW As Integer = tSquare - 2
 
     ' Data:
     Private nRows As Integer = 3          'Number of rows initially
@@ -72,11 +72,11 @@ Partial Public Class bonus
 
 
     Private Sub bonus_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' The digit keys 1, 2 and 3 (character codes 49 to 51) switch the matching difficulty, but
+        ' The digit keys 1, 2 and 3 switch the matching difficulty, but
         ' only before play has started. Checking a button fires its CheckedChanged handler, which
         ' rebuilds the grid.
         If okay2start = True Then Exit Sub
-        If Asc(e.KeyChar) = 49 Then
+        If Asc(e.KeyChar) = Keys.D1 Then
             If RadioButton1.Checked = True Then
                 RadioButton1.Checked = False
                 Exit Sub
@@ -84,7 +84,7 @@ Partial Public Class bonus
                 RadioButton1.Checked = True
                 Exit Sub
             End If
-        ElseIf Asc(e.KeyChar) = 50 Then
+        ElseIf Asc(e.KeyChar) = Keys.D2 Then
             If RadioButton2.Checked = True Then
                 RadioButton2.Checked = False
                 Exit Sub
@@ -92,7 +92,7 @@ Partial Public Class bonus
                 RadioButton2.Checked = True
                 Exit Sub
             End If
-        ElseIf Asc(e.KeyChar) = 51 Then
+        ElseIf Asc(e.KeyChar) = Keys.D3 Then
             If RadioButton3.Checked = True Then
                 RadioButton3.Checked = False
                 Exit Sub
@@ -119,14 +119,11 @@ Partial Public Class bonus
     End Sub
 
     Private Function CreateThumbnail(ByVal PageImageBytes() As Byte) As System.Drawing.Bitmap
-        ' An empty array is rejected here. A Nothing array fails on the Length access instead.
         If PageImageBytes.Length = 0 Then Throw New ArgumentNullException("PageImage is required.")
         Dim ThumbnailWidth As Integer = 187   ' tip width
-        Dim ThumbnailHeight As Double = 0.0   ' tip height
         Dim resizefactor As Double = 0.0
         Dim PageImage As System.Drawing.Bitmap = Nothing
         Dim Thumbnail As System.Drawing.Bitmap = Nothing
-        Dim tmpThumbnail As System.Drawing.Bitmap = Nothing
         Dim msIn As System.IO.MemoryStream = Nothing
         Dim msOut As System.IO.MemoryStream = Nothing
         Dim DestRect As System.Drawing.Rectangle = Nothing
@@ -136,7 +133,6 @@ Partial Public Class bonus
         Dim parameters As System.Drawing.Imaging.EncoderParameters = Nothing
         Dim myEncoders() As System.Drawing.Imaging.ImageCodecInfo = Nothing
         Dim CodecInfo As System.Drawing.Imaging.ImageCodecInfo = Nothing
-        Dim NumEncoders As Integer = 0
 
         Try
             msIn = New System.IO.MemoryStream(PageImageBytes)
@@ -175,10 +171,6 @@ Partial Public Class bonus
             If Not PageImageGraphics Is Nothing Then
                 PageImageGraphics.Dispose()
                 PageImageGraphics = Nothing
-            End If
-            If Not tmpThumbnail Is Nothing Then
-                tmpThumbnail.Dispose()
-                tmpThumbnail = Nothing
             End If
             msIn = Nothing
             msOut = Nothing
@@ -233,17 +225,15 @@ Partial Public Class bonus
 
     Public Sub MakeTiles(ByVal Rows As Integer, ByVal Cols As Integer)
         Dim iTile As Integer = 0
-        ' The bounds are upper indices, so this allocates one extra row and column. Only 0 to
-        ' Rows-1 and 0 to Cols-1 are filled below.
         ReDim tile(Rows, Cols)
 
         ' There is 4 pixels extra for the Fixed3D border. For example, 3x3 gives a 196x196 panel.
-        tilesPanel.Size() = New Size((tSquare * Rows) + 4, (tSquare * Cols) + 4)
+        tilesPanel.Size = New Size((tSquare * Rows) + 4, (tSquare * Cols) + 4)
         tilesPanel.Location = New System.Drawing.Point(4, 4)
 
         ' For example, 3x3 with the 160-wide group box gives 196+6+160+12 = 374 wide and 196+14+12
         ' = 222 high.
-        Me.ClientSize() = New System.Drawing.Size(tilesPanel.Size.Width + 6 + GroupBox1.Width + 12, tilesPanel.Size.Height + SmoothProgressBar1.Height + 12)
+        Me.ClientSize = New System.Drawing.Size(tilesPanel.Size.Width + 6 + GroupBox1.Width + 12, tilesPanel.Size.Height + SmoothProgressBar1.Height + 12)
 
         GroupBox1.Left = tilesPanel.Size.Width + 12
         GroupBox1.Top = tilesPanel.Top
@@ -278,8 +268,6 @@ Partial Public Class bonus
         ' the clicked cell, nearest first. A click elsewhere moves nothing.
         If colFrom = blankTile.Col Then
             If rowFrom < blankTile.Row Then
-                ' The loop bounds are read once at the start, so later changes to blankTile do not
-                ' change the range.
                 For rowTile As Integer = blankTile.Row - 1 To rowFrom Step -1
                     quizmain.PlayIt("click.wav", False, "BassStreamOther")
                     MoveTile(colFrom, rowTile)
@@ -444,10 +432,7 @@ Partial Public Class bonus
     End Sub
 
     Private Sub bonus_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        Dim RandomQuestion(1, 9999) As Object
-        Dim dim1 As String = ""
-
-        Dim Row1 As Integer = 0
+        Dim PictureQuestions(1, 9999) As Object
         Dim Row2 As Integer = 0
         Dim bytes() As Byte
         Dim seq As Integer = 0
@@ -458,13 +443,13 @@ Partial Public Class bonus
             ' Only questions whose field 1 is "Picture" can be used. Field 0 is kept as the set
             ' name and field 7 as seq.
             If AllQuestions(1, i) = "Picture" Then
-                RandomQuestion(0, cnt) = AllQuestions(0, i)
-                RandomQuestion(1, cnt) = AllQuestions(7, i)
+                PictureQuestions(0, cnt) = AllQuestions(0, i)
+                PictureQuestions(1, cnt) = AllQuestions(7, i)
                 cnt = cnt + 1
             End If
         Next
 
-        ReDim Preserve RandomQuestion(1, cnt - 1)
+        ReDim Preserve PictureQuestions(1, cnt - 1)
 
         If cnt = 0 Then
             MsgBox("Sorry, No more bonus questions in selected set/s.", MsgBoxStyle.Information, "Ooops..")
@@ -473,58 +458,54 @@ Partial Public Class bonus
         End If
 
         Dim r0 As New Random()
-        Dim tmp As Integer = r0.Next(0, cnt)
-        Dim dim2 As String = ""
+        Dim chosen As Integer = r0.Next(0, cnt)
+        Dim setname As String = ""
 
-        dim1 = ""
-        seq = 0
+        seq = PictureQuestions(1, chosen)
+        setname = PictureQuestions(0, chosen)
 
-        seq = RandomQuestion(1, tmp)
-        dim2 = RandomQuestion(0, tmp)
-
-        Row1 = 0
         cnt = 0
 
         ' Copies every question except the chosen picture. A row is kept when either its seq or
         ' its set differs, so the same seq in another set survives.
-        Dim tmpstring(8, AllQuestions.Length - 1) As Object
+        Dim remaining(8, AllQuestions.Length - 1) As Object
         For i As Integer = 0 To ((AllQuestions.Length / 9) - 1)
-            If (Not AllQuestions(7, i) = seq) Or (Not AllQuestions(0, i) = dim2) Then
-                tmpstring(0, cnt) = AllQuestions(0, i)
-                tmpstring(1, cnt) = AllQuestions(1, i)
-                tmpstring(2, cnt) = AllQuestions(2, i)
-                tmpstring(3, cnt) = AllQuestions(3, i)
-                tmpstring(4, cnt) = AllQuestions(4, i)
-                tmpstring(5, cnt) = AllQuestions(5, i)
-                tmpstring(6, cnt) = AllQuestions(6, i)
-                tmpstring(7, cnt) = AllQuestions(7, i)
-                tmpstring(8, cnt) = AllQuestions(8, i)
+            If (Not AllQuestions(7, i) = seq) Or (Not AllQuestions(0, i) = setname) Then
+                remaining(0, cnt) = AllQuestions(0, i)
+                remaining(1, cnt) = AllQuestions(1, i)
+                remaining(2, cnt) = AllQuestions(2, i)
+                remaining(3, cnt) = AllQuestions(3, i)
+                remaining(4, cnt) = AllQuestions(4, i)
+                remaining(5, cnt) = AllQuestions(5, i)
+                remaining(6, cnt) = AllQuestions(6, i)
+                remaining(7, cnt) = AllQuestions(7, i)
+                remaining(8, cnt) = AllQuestions(8, i)
                 cnt = cnt + 1
             End If
         Next
 
-        ReDim Preserve tmpstring(8, cnt - 1)
+        ReDim Preserve remaining(8, cnt - 1)
         Array.Clear(AllQuestions, 0, AllQuestions.Length)
 
         Row2 = 0
         cnt = 0
         ' Writes the remaining questions back, so the chosen picture is not offered again later.
-        For i As Integer = 0 To ((tmpstring.Length / 9) - 1)
-            AllQuestions(0, Row2) = tmpstring(0, Row2)
-            AllQuestions(1, Row2) = tmpstring(1, Row2)
-            AllQuestions(2, Row2) = tmpstring(2, Row2)
-            AllQuestions(3, Row2) = tmpstring(3, Row2)
-            AllQuestions(4, Row2) = tmpstring(4, Row2)
-            AllQuestions(5, Row2) = tmpstring(5, Row2)
-            AllQuestions(6, Row2) = tmpstring(6, Row2)
-            AllQuestions(7, Row2) = tmpstring(7, Row2)
-            AllQuestions(8, Row2) = tmpstring(8, Row2)
+        For i As Integer = 0 To ((remaining.Length / 9) - 1)
+            AllQuestions(0, Row2) = remaining(0, Row2)
+            AllQuestions(1, Row2) = remaining(1, Row2)
+            AllQuestions(2, Row2) = remaining(2, Row2)
+            AllQuestions(3, Row2) = remaining(3, Row2)
+            AllQuestions(4, Row2) = remaining(4, Row2)
+            AllQuestions(5, Row2) = remaining(5, Row2)
+            AllQuestions(6, Row2) = remaining(6, Row2)
+            AllQuestions(7, Row2) = remaining(7, Row2)
+            AllQuestions(8, Row2) = remaining(8, Row2)
             cnt = cnt + 1
             Row2 = Row2 + 1
         Next
 
         ReDim Preserve AllQuestions(8, cnt - 1)
-        Array.Clear(tmpstring, 0, tmpstring.Length)
+        Array.Clear(remaining, 0, remaining.Length)
 
 
         Dim oc As System.Data.OleDb.OleDbConnection
@@ -535,7 +516,7 @@ Partial Public Class bonus
         Try
             ' The set name picks the Jet database file <name>.qz under the application's
             ' DataDirectory.
-            oc.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\" & dim2 & ".qz;"
+            oc.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\" & setname & ".qz;"
             oc.Open()
             cmd = oc.CreateCommand()
             cmd.CommandText = "SELECT clip FROM questions WHERE seq =" & seq
@@ -547,7 +528,7 @@ Partial Public Class bonus
                 Pic = CreateThumbnail(bytes)
             End If
         Catch
-            MsgBox("Error opening bonus picture from question set " & dim2, MsgBoxStyle.Information, "Bonus picture error...")
+            MsgBox("Error opening bonus picture from question set " & setname, MsgBoxStyle.Information, "Bonus picture error...")
             If dr IsNot Nothing Then dr.Close()
             oc.Close()
             If cmd IsNot Nothing Then cmd.Dispose()

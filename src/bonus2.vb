@@ -211,16 +211,15 @@ Public Class bonus2
         LabelWord.Text = ""
         LabelLettersUsed.Text = ""
         LabelClue.Text = ""
-        Dim BONUS_CNT As Integer = 0
         Dim ctr As Integer = 0
         Dim BONUSARRAY(3, 9999) As Object
         'build an array of nominated bonus types
         For q As Integer = 0 To AllQuestions.Length / 9 - 1
             If AllQuestions(1, q) = "Conundrum" Then  'real time
-                BONUSARRAY(0, ctr) = AllQuestions(0, q) 'category
-                BONUSARRAY(1, ctr) = AllQuestions(7, q) 'answer
-                BONUSARRAY(2, ctr) = AllQuestions(2, q) 'letters
-                BONUSARRAY(3, ctr) = AllQuestions(3, q) 'question
+                BONUSARRAY(0, ctr) = AllQuestions(0, q) 'set name
+                BONUSARRAY(1, ctr) = AllQuestions(7, q) 'seq
+                BONUSARRAY(2, ctr) = AllQuestions(2, q) 'clue
+                BONUSARRAY(3, ctr) = AllQuestions(3, q) 'word
                 ctr = ctr + 1
             End If
         Next
@@ -235,14 +234,13 @@ Public Class bonus2
         Dim r As New Random
         'random bonus question
         Dim bonusques As Integer = r.Next(0, ctr)
-        Dim tID As String = ""
-        Dim tCategory As Integer = 0
+        Dim setname As String = ""
+        Dim seq As Integer = 0
         'get vars
-        tCategory = BONUSARRAY(1, bonusques)
-        tID = BONUSARRAY(0, bonusques)
+        seq = BONUSARRAY(1, bonusques)
+        setname = BONUSARRAY(0, bonusques)
         hangmanclue = BONUSARRAY(2, bonusques)
         hangmanquestion = Trim(BONUSARRAY(3, bonusques))
-        Dim rem_ctr As Integer = 0
         Dim ctr1 As Integer = 0
         ' The second bound is the element count, nine times the row count, so this is oversized
         ' until trimmed after the loop.
@@ -251,7 +249,7 @@ Public Class bonus2
         For q As Integer = 0 To AllQuestions.Length / 9 - 1
             ' A row is dropped only when both column 7 and column 0 match the chosen puzzle. Any
             ' duplicate of it goes too.
-            If Not AllQuestions(7, q) = tCategory Or Not AllQuestions(0, q) = tID Then
+            If Not AllQuestions(7, q) = seq Or Not AllQuestions(0, q) = setname Then
                 TempQuestions(0, ctr1) = AllQuestions(0, q)
                 TempQuestions(1, ctr1) = AllQuestions(1, q)
                 TempQuestions(2, ctr1) = AllQuestions(2, q)
@@ -268,7 +266,6 @@ Public Class bonus2
         ReDim Preserve TempQuestions(8, ctr1 - 1)
         'resize Allquestions()
         Array.Clear(AllQuestions, 0, AllQuestions.Length)
-        Dim ctr3 As Integer = 0
         Dim ctr4 As Integer = 0
         'rebuild allquestions() with non chosen bonus from those not chosen above
         For q1 As Integer = 0 To TempQuestions.Length / 9 - 1
@@ -287,10 +284,9 @@ Public Class bonus2
         ReDim Preserve AllQuestions(8, ctr4 - 1)
         'resize Allquestions()
         Array.Clear(TempQuestions, 0, TempQuestions.Length)
-        LabelClue.Text = StrConv(tID, VbStrConv.ProperCase) + ": " + hangmanclue
-        ' This sets the number of WordArray slots. Characters are read back by 1-based position
-        ' with Mid.
-        numberofletters = Trim(hangmanquestion).Length
+        LabelClue.Text = StrConv(setname, VbStrConv.ProperCase) + ": " + hangmanclue
+        ' This sets the number of WordArray slots.
+        numberofletters = hangmanquestion.Length
         ReDim WordArray(numberofletters - 1)
         Dim tChar As String = ""
         For z As Integer = 0 To WordArray.Length - 1
@@ -305,7 +301,6 @@ Public Class bonus2
         Next
         Dim wordctr1 As Integer = 0
         Dim wordctr2 As Integer = 0
-        Dim tWord As Integer = 0
         ' Layout rule: a word longer than 3 characters ends its line, and two short words share a
         ' line. For example, "THE CAT SAT DOWN" shows as "THE CAT" / "SAT DOWN". The same loop is
         ' in checkletter, so keep both in step.
@@ -350,26 +345,23 @@ Public Class bonus2
         Dim Pos As Integer = 0
         Dim ctr As Integer = 0
         Dim TempChar As String = ""
-        Dim ctr1 As Integer = 0
-        Dim kk As Boolean = False
+        Dim letterfound As Boolean = False
         'make all chars lower case
         LabelWord.Text = ""
         ' letr is always lowercase, so a lowercased copy lets one comparison match both cases in
         ' the question.
-        Dim TstrLowerText As String = LCase(hangmanquestion)
-        Pos = 0
-        Dim y As Integer
-        Dim kj As Boolean = False
+        Dim lowerquestion As String = LCase(hangmanquestion)
+        Dim wordcomplete As Boolean = False
         'look up the pressed char
-        Pos = InStr(TstrLowerText, letr, CompareMethod.Text)
+        Pos = InStr(lowerquestion, letr, CompareMethod.Text)
         'if char in question then
         If Pos <> 0 Then
             For ctr = 0 To WordArray.Length - 1
-                TempChar = Mid(TstrLowerText, ctr + 1, 1)
+                TempChar = Mid(lowerquestion, ctr + 1, 1)
                 If TempChar = letr Then
                     ' Stored uppercase, which is what the completion check below compares against.
                     WordArray(ctr) = UCase(letr)
-                    kk = True
+                    letterfound = True
                     Bass.BASS_ChannelStop(quizmain.BassStreamOther)
                     quizmain.PlayIt("beep.wav", False, "BassStreamOther")
                 End If
@@ -378,15 +370,15 @@ Public Class bonus2
             ' This list also serves as the repeat-guess check above.
             LabelLettersUsed.Text = LabelLettersUsed.Text & "  " & UCase(letr)
         End If
-        kj = True
+        wordcomplete = True
         For x As Integer = 0 To WordArray.Length - 1
-            TempChar = Mid(TstrLowerText, x + 1, 1)
-            ' A space slot always matches because UCase(" ") is " ". Any slot still "_" makes kj
+            TempChar = Mid(lowerquestion, x + 1, 1)
+            ' A space slot always matches because UCase(" ") is " ". Any slot still "_" makes wordcomplete
             ' False.
-            If Not UCase(TempChar) = WordArray(x) Then kj = False
+            If Not UCase(TempChar) = WordArray(x) Then wordcomplete = False
         Next
         'word is found
-        If kj = True Then
+        If wordcomplete = True Then
             PictureBox1.Image = My.Resources.Image9
             Bass.BASS_ChannelStop(quizmain.BassStreamOther)
             quizmain.PlayIt("runaway.wav", False, "BassStreamOther")
@@ -402,7 +394,6 @@ Public Class bonus2
 
         Dim wordctr1 As Integer = 0
         Dim wordctr2 As Integer = 0
-        Dim tWord As Integer = 0
         For ctr = 0 To WordArray.Length - 1
             If WordArray(ctr) = " " Then
                 If wordctr2 > 3 Then
@@ -423,7 +414,7 @@ Public Class bonus2
             End If
         Next
         'draw matching bits of hangman picture on each wrong letter
-        If kk = False Then
+        If letterfound = False Then
             pic_cnt = pic_cnt + 1
             If pic_cnt = 2 Then
                 PictureBox1.Image = My.Resources.Image2
@@ -464,10 +455,10 @@ Public Class bonus2
                 ' Removes the 6-character "Button" prefix. Only letter and digit keys match letr,
                 ' so HYPHEN, STOP, COMMA and AND are never recoloured.
                 If LCase(Mid(ctrl.Name, 7, 10)) = letr Then
-                    If kk = False Then
+                    If letterfound = False Then
                         ctrl.ForeColor = Color.Red
                     End If
-                    If kk = True Then
+                    If letterfound = True Then
                         ctrl.ForeColor = Color.Blue
                     End If
                 End If

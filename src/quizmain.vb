@@ -19,7 +19,7 @@ Friend Class quizmain
     Public BassStreamTicToc, BassStreamDbSound, BassStreamOther, BassStreamClockSound As Integer
 
     Dim _hGCFile, _hGCFileOther As System.Runtime.InteropServices.GCHandle
-    Shared ClickSound() As Byte
+    Shared SoundBuffer() As Byte
     Public FFFheader As String
     ''' <summary>
     ''' True once a player has buzzed in on the current question. It is reset when each question is
@@ -27,7 +27,7 @@ Friend Class quizmain
     ''' </summary>
     Public pressed As Boolean
     Public App As System.Reflection.Assembly
-    Public s As System.IO.Stream
+    Public soundstream As System.IO.Stream
     ''' <summary>
     ''' Which bonus dialog was shown last. "A" and "B" alternate.
     ''' </summary>
@@ -39,15 +39,15 @@ Friend Class quizmain
     ''' closing.
     ''' </summary>
     Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
-        Dim sure As MsgBoxResult
+        Dim sure As DialogResult
         If quizfinished = False Then
             sure = MessageBox.Show("Are you sure you wish to end the quiz?", "Quiz not finished...", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-            If sure = MsgBoxResult.No Then Exit Sub
+            If sure = DialogResult.No Then Exit Sub
         End If
         If quizfinished = True Then
             If resultsshown = False Then
                 sure = MessageBox.Show("Show the results before exiting?", "Results not viewed...", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-                If sure = MsgBoxResult.Yes Then
+                If sure = DialogResult.Yes Then
                     If PLAYMODE = "FFF" Then
                         ' Maximum-score caption. Bonus points are 12 per four questions, rounded
                         ' with Math.Round's to-even rule. With 10 questions per team and 3
@@ -82,24 +82,22 @@ Friend Class quizmain
     ''' </summary>
     Public Sub PlayIt(ByVal filetoplay As String, ByVal loopit As Boolean, ByVal StreamName As String)
 
-        s = App.GetManifestResourceStream(Me.GetType(), filetoplay)
-        ' ReDim takes an upper bound, so the array is one byte longer than the resource. BASS is
-        ' given only s.Length bytes.
-        ReDim ClickSound(s.Length)
-        s.Read(ClickSound, 0, Int(s.Length)) ' copy it in here
+        soundstream = App.GetManifestResourceStream(Me.GetType(), filetoplay)
+        ReDim SoundBuffer(soundstream.Length)
+        soundstream.Read(SoundBuffer, 0, soundstream.Length) ' copy it in here
 
         'Lock memory (pinned) so the Garbage Collector doesn't move it.
-        _hGCFileOther = System.Runtime.InteropServices.GCHandle.Alloc(ClickSound, Runtime.InteropServices.GCHandleType.Pinned)
+        _hGCFileOther = System.Runtime.InteropServices.GCHandle.Alloc(SoundBuffer, Runtime.InteropServices.GCHandleType.Pinned)
         If loopit = True Then
             If StreamName = "BassStreamTicToc" Then
-                BassStreamTicToc = BASS_StreamCreateFile(_hGCFileOther.AddrOfPinnedObject(), 0, s.Length, BASSFlag.BASS_SAMPLE_LOOP)
+                BassStreamTicToc = BASS_StreamCreateFile(_hGCFileOther.AddrOfPinnedObject(), 0, soundstream.Length, BASSFlag.BASS_SAMPLE_LOOP)
             End If
         Else
             If StreamName = "BassStreamOther" Then
-                BassStreamOther = BASS_StreamCreateFile(_hGCFileOther.AddrOfPinnedObject(), 0, s.Length, BASSFlag.BASS_SAMPLE_FLOAT)
+                BassStreamOther = BASS_StreamCreateFile(_hGCFileOther.AddrOfPinnedObject(), 0, soundstream.Length, BASSFlag.BASS_SAMPLE_FLOAT)
             End If
             If StreamName = "BassStreamClockSound" Then
-                BassStreamClockSound = BASS_StreamCreateFile(_hGCFileOther.AddrOfPinnedObject(), 0, s.Length, BASSFlag.BASS_SAMPLE_FLOAT)
+                BassStreamClockSound = BASS_StreamCreateFile(_hGCFileOther.AddrOfPinnedObject(), 0, soundstream.Length, BASSFlag.BASS_SAMPLE_FLOAT)
             End If
         End If
         If StreamName = "BassStreamOther" Then
@@ -111,7 +109,7 @@ Friend Class quizmain
         If StreamName = "BassStreamTicToc" Then
             BASS_ChannelPlay(BassStreamTicToc, True)
         End If
-        s.Close()
+        soundstream.Close()
 
     End Sub
     ''' <summary>
@@ -356,7 +354,7 @@ Friend Class quizmain
     ''' </summary>
     Private Sub DoFFFheader()
 
-        Dim tn, nr, np As Integer
+        Dim gap, playercount, buttonwidth As Integer
 
 
         If Team.Length / 3 = 2 Then
@@ -386,18 +384,18 @@ Friend Class quizmain
             player2buzzer.BackColor = buzzcolor
             player1buzzer.Height = 55
             player2buzzer.Height = 55
-            nr = Team.Length / 3
+            playercount = Team.Length / 3
             ' The buttons auto-size to their text, so all are widened to the widest to keep the
             ' spacing even.
-            np = player1buzzer.Width
-            If player2buzzer.Width > np Then np = player2buzzer.Width
-            player1buzzer.Width = np
-            player2buzzer.Width = np
+            buttonwidth = player1buzzer.Width
+            If player2buzzer.Width > buttonwidth Then buttonwidth = player2buzzer.Width
+            player1buzzer.Width = buttonwidth
+            player2buzzer.Width = buttonwidth
             ' The gap between and around the buttons. With Width 740, 3 buttons of width 100 give
-            ' tn = (740 - 300) / 4 = 110, placing them at x = 110, 320 and 530.
-            tn = CInt((Width - (np * nr)) / (nr + 1))
-            player1buzzer.Location = New Point(tn, 5)
-            player2buzzer.Location = New Point((tn * nr) + np, 5)
+            ' gap = (740 - 300) / 4 = 110, placing them at x = 110, 320 and 530.
+            gap = CInt((Width - (buttonwidth * playercount)) / (playercount + 1))
+            player1buzzer.Location = New Point(gap, 5)
+            player2buzzer.Location = New Point((gap * playercount) + buttonwidth, 5)
             player1buzzer.Visible = True
             player2buzzer.Visible = True
         End If
@@ -416,17 +414,17 @@ Friend Class quizmain
             player1buzzer.Height = 55
             player2buzzer.Height = 55
             player3buzzer.Height = 55
-            nr = Team.Length / 3
-            np = player1buzzer.Width
-            If player2buzzer.Width > np Then np = player2buzzer.Width
-            If player3buzzer.Width > np Then np = player3buzzer.Width
-            player1buzzer.Width = np
-            player2buzzer.Width = np
-            player3buzzer.Width = np
-            tn = CInt((Width - (np * nr)) / (nr + 1))
-            player1buzzer.Location = New Point(tn, 5)
-            player2buzzer.Location = New Point((tn * (nr - 1)) + np, 5)
-            player3buzzer.Location = New Point((tn * nr) + np * 2, 5)
+            playercount = Team.Length / 3
+            buttonwidth = player1buzzer.Width
+            If player2buzzer.Width > buttonwidth Then buttonwidth = player2buzzer.Width
+            If player3buzzer.Width > buttonwidth Then buttonwidth = player3buzzer.Width
+            player1buzzer.Width = buttonwidth
+            player2buzzer.Width = buttonwidth
+            player3buzzer.Width = buttonwidth
+            gap = CInt((Width - (buttonwidth * playercount)) / (playercount + 1))
+            player1buzzer.Location = New Point(gap, 5)
+            player2buzzer.Location = New Point((gap * (playercount - 1)) + buttonwidth, 5)
+            player3buzzer.Location = New Point((gap * playercount) + buttonwidth * 2, 5)
             player1buzzer.Visible = True
             player2buzzer.Visible = True
             player3buzzer.Visible = True
@@ -449,23 +447,23 @@ Friend Class quizmain
             player2buzzer.Height = 55
             player3buzzer.Height = 55
             player4buzzer.Height = 55
-            nr = Team.Length / 3
-            np = player1buzzer.Width
-            If player2buzzer.Width > np Then np = player2buzzer.Width
-            If player3buzzer.Width > np Then np = player3buzzer.Width
-            If player4buzzer.Width > np Then np = player4buzzer.Width
-            player1buzzer.Width = np
-            player2buzzer.Width = np
-            player3buzzer.Width = np
-            player4buzzer.Width = np
-            tn = CInt((Width - (np * nr)) / (nr + 1))
-            player1buzzer.Location = New Point(tn, 5)
-            player2buzzer.Location = New Point((tn * (nr - 2)) + np, 5)
+            playercount = Team.Length / 3
+            buttonwidth = player1buzzer.Width
+            If player2buzzer.Width > buttonwidth Then buttonwidth = player2buzzer.Width
+            If player3buzzer.Width > buttonwidth Then buttonwidth = player3buzzer.Width
+            If player4buzzer.Width > buttonwidth Then buttonwidth = player4buzzer.Width
+            player1buzzer.Width = buttonwidth
+            player2buzzer.Width = buttonwidth
+            player3buzzer.Width = buttonwidth
+            player4buzzer.Width = buttonwidth
+            gap = CInt((Width - (buttonwidth * playercount)) / (playercount + 1))
+            player1buzzer.Location = New Point(gap, 5)
+            player2buzzer.Location = New Point((gap * (playercount - 2)) + buttonwidth, 5)
 
 
-            player3buzzer.Location = New Point((tn * (nr - 1)) + np * 2, 5)
+            player3buzzer.Location = New Point((gap * (playercount - 1)) + buttonwidth * 2, 5)
 
-            player4buzzer.Location = New Point((tn * nr) + np * 3, 5)
+            player4buzzer.Location = New Point((gap * playercount) + buttonwidth * 3, 5)
             player1buzzer.Visible = True
             player2buzzer.Visible = True
             player3buzzer.Visible = True
@@ -627,7 +625,6 @@ Friend Class quizmain
                     Dim SingleLetters() As Char
                     Dim w, A As Integer
                     Dim jumbleword As System.Text.StringBuilder
-                    Dim reformattedword As String
 
 
                     Label2.Text = StrConv(RandQuestions(0, CurrentQ), vbProperCase) & " - Solve the Conundrum."
@@ -671,8 +668,7 @@ Friend Class quizmain
 
                     Next
                     'make the jumbled word all one string
-                    reformattedword = jumbleword.ToString
-                    conundrumtext.Text = reformattedword
+                    conundrumtext.Text = jumbleword.ToString
                     jumbleword = Nothing
                     TextBox1.Focus()
                     Timer4.Enabled = True
@@ -701,7 +697,7 @@ Friend Class quizmain
                     ' Offsets the clock so it shows this fixed time with seconds at 00, starting
                     ' the hand at zero. For example, at 09:05:10 UTC the offset is 8 h, 15 min,
                     ' -10 s.
-                    cdt = CDate("#17:20:00#")
+                    cdt = #5:20:00 PM#
                     utcDt = DateTime.UtcNow
                     Clock1.UtcOffset = New TimeSpan(0, cdt.Hour - utcDt.Hour, cdt.Minute - utcDt.Minute, cdt.Second - utcDt.Second)
 
@@ -725,7 +721,6 @@ Friend Class quizmain
                         conn.Open()
                         cmd = conn.CreateCommand()
                         cmd.CommandText = "SELECT clip FROM questions WHERE seq = ?"
-                        ' OleDb parameters bind by position, so "?" as a name has no effect.
                         ' Column 7 is the row's seq number.
                         cmd.Parameters.AddWithValue("?", CInt(RandQuestions(7, CurrentQ)))
                         reader = cmd.ExecuteReader()
@@ -748,8 +743,6 @@ Friend Class quizmain
 
                     Catch
                         MsgBox("Error opening Spell question from question set " & RandQuestions(0, CurrentQ) & vbCrLf & RandQuestions(2, CurrentQ), MsgBoxStyle.Information, "Faulty question Set...")
-                        ' Any of reader and cmd may not exist yet if the failure came early, hence
-                        ' the null checks.
                         If reader IsNot Nothing Then reader.Close()
                         conn.Close()
                         If cmd IsNot Nothing Then cmd.Dispose()
@@ -1087,7 +1080,7 @@ Friend Class quizmain
 
                 ' check for bonuses
 
-                Dim bonusflag As Integer = 0
+                Dim scoringplayer As Integer = 0
                 ' In buzz-in mode a player who pressed their key and scored nothing loses 4
                 ' points. Because qpoints is then negative, the streak reset further down also
                 ' applies.
@@ -1100,15 +1093,15 @@ Friend Class quizmain
                     If PlayerAnswering = -1 Then
                         GoTo CheckEnd
                     End If
-                    bonusflag = PlayerAnswering
+                    scoringplayer = PlayerAnswering
                 End If
-                If PLAYMODE = "ALT" Then bonusflag = CurrentTeam
+                If PLAYMODE = "ALT" Then scoringplayer = CurrentTeam
                 ' Team holds three rows per player: name (0), running score (1) and run of correct
                 ' answers (2). Team.Length / 3 is therefore the player count throughout this form.
                 For t As Integer = 0 To Team.Length / 3 - 1
                     ' Players are matched by name. If two players share a name, the first row with
                     ' that name takes the points.
-                    If Team(0, bonusflag) = Team(0, t) Then
+                    If Team(0, scoringplayer) = Team(0, t) Then
 
                         ' The streak counts consecutive scoring answers. Any answer worth 0 or
                         ' less clears it below.
@@ -1119,7 +1112,7 @@ Friend Class quizmain
                         ' the streak at 0. This happens before the question's own points are added
                         ' to the score.
                         If CDbl(Team(2, t)) >= 4 Then
-                            Team(2, t) = CStr(0)
+                            Team(2, t) = "0"
 
                             ' Bonus rounds alternate between the two dialogs. LastBonus starts at
                             ' "B", so the first bonus of the quiz uses bonus and the next uses
@@ -1135,7 +1128,7 @@ Friend Class quizmain
                         Team(1, t) = CStr(CDbl(Team(1, t)) + qpoints)
 
                         If qpoints <= 0 Then
-                            Team(2, t) = CStr(0)
+                            Team(2, t) = "0"
                         End If
                         Exit For
                     End If
@@ -1161,9 +1154,9 @@ CheckEnd:
 
 
                     Dim oldscore As Integer = -999
-                    Dim rankscore As String = ""
+                    Dim ranktext As String = ""
                     Dim rankcount As Integer = 0
-                    Dim labelrank As String = ""
+                    Dim jointtext As String = ""
                     Label1.ForeColor = Color.Black
                     Label1.Text = "Final scores" & vbCrLf
 
@@ -1174,45 +1167,45 @@ CheckEnd:
                         ' the later tied entries carry "Joint". oldscore starts at -999, so the
                         ' first entry is never joint.
                         If scores(pos) = oldscore Then
-                            labelrank = "Joint "
+                            jointtext = "Joint "
                         Else
                             rankcount = rankcount + 1
-                            labelrank = ""
+                            jointtext = ""
                         End If
                         ' A last digit of 0 or 4 to 9 gives "th", for example 4 gives "4th" and 20
                         ' gives "20th". The lines below override 1 to 3 and the teens 11 to 13 for
                         ' each tens group up to 93.
-                        If Microsoft.VisualBasic.Right(CStr(rankcount), 1) > 3 Or Microsoft.VisualBasic.Right(CStr(rankcount), 1) = 0 Then rankscore = labelrank & CStr(rankcount) & "th "
-                        If rankcount = 1 Then rankscore = labelrank & "1st "
-                        If rankcount = 2 Then rankscore = labelrank & "2nd "
-                        If rankcount = 3 Then rankscore = labelrank & "3rd "
-                        If rankcount = 11 Then rankscore = labelrank & "11th "
-                        If rankcount = 12 Then rankscore = labelrank & "12th "
-                        If rankcount = 13 Then rankscore = labelrank & "13th "
-                        If rankcount = 21 Then rankscore = labelrank & "21st "
-                        If rankcount = 22 Then rankscore = labelrank & "22nd "
-                        If rankcount = 23 Then rankscore = labelrank & "23rd "
-                        If rankcount = 31 Then rankscore = labelrank & "31st "
-                        If rankcount = 32 Then rankscore = labelrank & "32nd "
-                        If rankcount = 33 Then rankscore = labelrank & "33rd "
-                        If rankcount = 41 Then rankscore = labelrank & "41st "
-                        If rankcount = 42 Then rankscore = labelrank & "42nd "
-                        If rankcount = 43 Then rankscore = labelrank & "43rd "
-                        If rankcount = 51 Then rankscore = labelrank & "51st "
-                        If rankcount = 52 Then rankscore = labelrank & "52nd "
-                        If rankcount = 53 Then rankscore = labelrank & "53rd "
-                        If rankcount = 61 Then rankscore = labelrank & "61st "
-                        If rankcount = 62 Then rankscore = labelrank & "62nd "
-                        If rankcount = 63 Then rankscore = labelrank & "63rd "
-                        If rankcount = 71 Then rankscore = labelrank & "71st "
-                        If rankcount = 72 Then rankscore = labelrank & "72nd "
-                        If rankcount = 73 Then rankscore = labelrank & "73rd "
-                        If rankcount = 81 Then rankscore = labelrank & "81st "
-                        If rankcount = 82 Then rankscore = labelrank & "82nd "
-                        If rankcount = 83 Then rankscore = labelrank & "83rd "
-                        If rankcount = 91 Then rankscore = labelrank & "91st "
-                        If rankcount = 92 Then rankscore = labelrank & "92nd "
-                        If rankcount = 93 Then rankscore = labelrank & "93rd "
+                        If Microsoft.VisualBasic.Right(CStr(rankcount), 1) > 3 Or Microsoft.VisualBasic.Right(CStr(rankcount), 1) = 0 Then ranktext = jointtext & CStr(rankcount) & "th "
+                        If rankcount = 1 Then ranktext = jointtext & "1st "
+                        If rankcount = 2 Then ranktext = jointtext & "2nd "
+                        If rankcount = 3 Then ranktext = jointtext & "3rd "
+                        If rankcount = 11 Then ranktext = jointtext & "11th "
+                        If rankcount = 12 Then ranktext = jointtext & "12th "
+                        If rankcount = 13 Then ranktext = jointtext & "13th "
+                        If rankcount = 21 Then ranktext = jointtext & "21st "
+                        If rankcount = 22 Then ranktext = jointtext & "22nd "
+                        If rankcount = 23 Then ranktext = jointtext & "23rd "
+                        If rankcount = 31 Then ranktext = jointtext & "31st "
+                        If rankcount = 32 Then ranktext = jointtext & "32nd "
+                        If rankcount = 33 Then ranktext = jointtext & "33rd "
+                        If rankcount = 41 Then ranktext = jointtext & "41st "
+                        If rankcount = 42 Then ranktext = jointtext & "42nd "
+                        If rankcount = 43 Then ranktext = jointtext & "43rd "
+                        If rankcount = 51 Then ranktext = jointtext & "51st "
+                        If rankcount = 52 Then ranktext = jointtext & "52nd "
+                        If rankcount = 53 Then ranktext = jointtext & "53rd "
+                        If rankcount = 61 Then ranktext = jointtext & "61st "
+                        If rankcount = 62 Then ranktext = jointtext & "62nd "
+                        If rankcount = 63 Then ranktext = jointtext & "63rd "
+                        If rankcount = 71 Then ranktext = jointtext & "71st "
+                        If rankcount = 72 Then ranktext = jointtext & "72nd "
+                        If rankcount = 73 Then ranktext = jointtext & "73rd "
+                        If rankcount = 81 Then ranktext = jointtext & "81st "
+                        If rankcount = 82 Then ranktext = jointtext & "82nd "
+                        If rankcount = 83 Then ranktext = jointtext & "83rd "
+                        If rankcount = 91 Then ranktext = jointtext & "91st "
+                        If rankcount = 92 Then ranktext = jointtext & "92nd "
+                        If rankcount = 93 Then ranktext = jointtext & "93rd "
 
                         oldscore = scores(pos)
                         If PLAYMODE = "FFF" Then
@@ -1223,22 +1216,22 @@ CheckEnd:
                             ' A percentage is shown only for positive scores. Zero or negative
                             ' scores, which buzz-in penalties make possible, get points only.
                             If scores(pos) > 0 Then
-                                winnertextarray(pos) = rankscore & strTeamName(pos) & " with " & scores(pos) & " points. " & Math.Round(scores(pos) / ((questions_per_team * 4) * (Team.Length / 3) + maxbonuspoints) * 100, 0) & "%"
+                                winnertextarray(pos) = ranktext & strTeamName(pos) & " with " & scores(pos) & " points. " & Math.Round(scores(pos) / ((questions_per_team * 4) * (Team.Length / 3) + maxbonuspoints) * 100, 0) & "%"
                             Else
-                                winnertextarray(pos) = rankscore & strTeamName(pos) & " with " & scores(pos) & " points."
+                                winnertextarray(pos) = ranktext & strTeamName(pos) & " with " & scores(pos) & " points."
                             End If
                         Else
                             maxbonuspoints = Math.Round((questions_per_team / 4), 0) * 12
                             If scores(pos) > 0 Then
-                                winnertextarray(pos) = rankscore & strTeamName(pos) & " with " & scores(pos) & " points. " & Math.Round((scores(pos) / ((questions_per_team * 4) + maxbonuspoints)) * 100, 0) & "%"
+                                winnertextarray(pos) = ranktext & strTeamName(pos) & " with " & scores(pos) & " points. " & Math.Round((scores(pos) / ((questions_per_team * 4) + maxbonuspoints)) * 100, 0) & "%"
                             Else
-                                winnertextarray(pos) = rankscore & strTeamName(pos) & " with " & scores(pos) & " points."
+                                winnertextarray(pos) = ranktext & strTeamName(pos) & " with " & scores(pos) & " points."
                             End If
                         End If
 
                         ReDim Preserve winnertextarray(Team.Length / 3 - 1)
                     Next
-                    If PLAYMODE = "FFF" And pressed = False Then Label2.Text = "No points scored." Else Label2.Text = Team(0, bonusflag) & " scored " & qpoints & " points (total " & Team(1, bonusflag) & ")"
+                    If PLAYMODE = "FFF" And pressed = False Then Label2.Text = "No points scored." Else Label2.Text = Team(0, scoringplayer) & " scored " & qpoints & " points (total " & Team(1, scoringplayer) & ")"
 
                     Button2.Text = "Results"
                     Button4.Visible = True
@@ -1248,21 +1241,21 @@ CheckEnd:
 
                     If PLAYMODE = "FFF" Then
                         If pressed = True Then
-                            Label2.Text = Team(0, bonusflag) & " scored " & qpoints & " points (total " & Team(1, bonusflag) & ")"
+                            Label2.Text = Team(0, scoringplayer) & " scored " & qpoints & " points (total " & Team(1, scoringplayer) & ")"
                         Else
                             Label2.Text = "No points scored."
                         End If
                     End If
-                    If PLAYMODE = "ALT" Then Label2.Text = Team(0, bonusflag) & " scored " & qpoints & " points (total " & Team(1, bonusflag) & ")"
+                    If PLAYMODE = "ALT" Then Label2.Text = Team(0, scoringplayer) & " scored " & qpoints & " points (total " & Team(1, scoringplayer) & ")"
 
                     CurrentQ = CurrentQ + 1
 
                     Button2.Text = "Next Question"
                     If PLAYMODE = "ALT" Then
                         ' Turn order wraps. With 3 players, player index 2 is followed by index 0.
-                        If bonusflag + 1 > Team.Length / 3 - 1 Then bonusflag = -1
-                        Label1.Text = Team(0, bonusflag + 1) & ", your turn next, click Next Question."
-                        CurrentTeam = bonusflag + 1
+                        If scoringplayer + 1 > Team.Length / 3 - 1 Then scoringplayer = -1
+                        Label1.Text = Team(0, scoringplayer + 1) & ", your turn next, click Next Question."
+                        CurrentTeam = scoringplayer + 1
                     End If
                 End If
             End If
@@ -1276,11 +1269,11 @@ CheckEnd:
     ''' form.
     ''' </summary>
     Private Sub Button4_Click_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button4.Click
-        Dim suress As MsgBoxResult
+        Dim sure As DialogResult
         If quizfinished = True Then
             If resultsshown = False Then
-                suress = MessageBox.Show("Show the results before playing another round?", "Results not viewed...", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-                If suress = MsgBoxResult.Yes Then
+                sure = MessageBox.Show("Show the results before playing another round?", "Results not viewed...", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+                If sure = DialogResult.Yes Then
                     If PLAYMODE = "FFF" Then
                         maxbonuspoints = Math.Round((questions_per_team * (Team.Length / 3) / 4), 0) * 12
                         winners.Text = "Mega Quiz Results [Out of a maximum of " & (questions_per_team * 4) * (Team.Length / 3) + maxbonuspoints & " points]"
@@ -1365,7 +1358,7 @@ CheckEnd:
             Timer1.Enabled = False
 
             ' Parks the clock at 30 seconds past the start time so the hand rests at the limit.
-            cdt = CDate("#17:20:30#")
+            cdt = #5:20:30 PM#
             utcDt = DateTime.UtcNow
             Clock1.UtcOffset = New TimeSpan(0, cdt.Hour - utcDt.Hour, cdt.Minute - utcDt.Minute,
                                             cdt.Second - utcDt.Second)
@@ -1420,7 +1413,7 @@ CheckEnd:
     ''' </summary>
     Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
         If BASS_ChannelIsActive(BassStreamDbSound) = BASSActive.BASS_ACTIVE_STOPPED Then
-            cdt = CDate("#17:20:00#")
+            cdt = #5:20:00 PM#
             utcDt = DateTime.UtcNow
             Clock1.UtcOffset = New TimeSpan(0, cdt.Hour - utcDt.Hour, cdt.Minute - utcDt.Minute, cdt.Second - utcDt.Second)
             Clock1.Running = True
