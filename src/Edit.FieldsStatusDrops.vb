@@ -415,14 +415,10 @@ Partial Public Class Edit
             If QuestionsDataGridView.RowCount > 0 Then QuestionsDataGridView.CurrentCell = QuestionsDataGridView(1, 0)
             Cursor = Cursors.Default
             drag_results.Show()
-            ' The results window is shown first and its text set afterwards, so it is created
-            ' before its text box is filled.
             drag_results.RichTextBox1.Text = imagemodtext
             displayDBsize()
             ' The list box is hidden after each drop.
             ListBox2.Visible = False
-            ' Called directly with no sender or event arguments, so that handler must work with
-            ' both set to Nothing.
             ToolStripButton1_Click(Nothing, Nothing)
         End If
     End Sub

@@ -23,7 +23,6 @@ Partial Public Class Edit
                 Dim cmPix As OleDbCommand
                 Dim rdrPix As OleDbDataReader
                 Dim bytes As Byte()
-                Dim myimg As Bitmap
 
                 cnPix.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\" & setopen
                 cnPix.Open()
@@ -38,9 +37,8 @@ Partial Public Class Edit
                     bytes = CType(rdrPix(0), Byte())
                     rdrPix.Close() : cnPix.Close() ' a picture that fails to load below leaves the set file free
                     Dim s As New MemoryStream(bytes)
-                    myimg = New Bitmap(s)
                     ' s stays open: the bitmap reads from it for as long as it is shown.
-                    PictureBox1.Image = myimg
+                    PictureBox1.Image = New Bitmap(s)
                 Else
                     rdrPix.Close()
                     cnPix.Close()
@@ -91,12 +89,12 @@ Partial Public Class Edit
     Sub displayDBsize()
         If setopen <> "" Then
             Dim size As String
-            Dim fileExsit As Object
-            fileExsit = CreateObject("Scripting.FileSystemObject")
-            fileExsit = fileExsit.GetFile(My.Application.Info.DirectoryPath & "\" & setopen)
+            Dim setfile As Object
+            setfile = CreateObject("Scripting.FileSystemObject")
+            setfile = setfile.GetFile(My.Application.Info.DirectoryPath & "\" & setopen)
             ' Rounded to whole KB first, then to MB with two decimals. For example, 2,621,440
             ' bytes gives 2560 KB, shown as "2.5 Mb", and 500,000 bytes gives "488 KB".
-            size = Math.Round(fileExsit.Size / 1024, 0)
+            size = Math.Round(setfile.Size / 1024, 0)
             If size < 1024 Then size = size & " KB" Else size = Math.Round(size / 1024, 2) : size = size & " Mb"
             Me.Text = "Quiz Editor" & " - " & setopen & "    [" & size & "]"
         End If
@@ -106,12 +104,12 @@ Partial Public Class Edit
         'add the images chosen to the database
         Dim filein As String = dropfile
         Dim extfile As String
-        Dim sliceit As String
-        Dim picsize As Integer
+        Dim filename As String
+        Dim sizekb As Integer
         Dim resized As Boolean = False
-        Dim brightened As Boolean = False
-        Dim filebyte As FileStream
-        Dim bytefile() As Byte
+        Dim qualityreduced As Boolean = False
+        Dim dropstream As FileStream
+        Dim dropbytes() As Byte
         Dim nrow As DataRow
 
         nrow = Blank_setDataSet.Tables("questions").NewRow
@@ -129,20 +127,20 @@ Partial Public Class Edit
         ' image over 13 KB is first resized if larger than 238 x 182, then given one quality pass.
         ' It is skipped only when both steps have run and it is still over the limit.
         Do
-            filebyte = New FileStream(dropfile, FileMode.Open, FileAccess.Read, FileShare.Read)
-            ReDim bytefile(filebyte.Length - 1)
-            filebyte.Read(bytefile, 0, bytefile.Length)
+            dropstream = New FileStream(dropfile, FileMode.Open, FileAccess.Read, FileShare.Read)
+            ReDim dropbytes(dropstream.Length - 1)
+            dropstream.Read(dropbytes, 0, dropbytes.Length)
             ' The limit test uses whole rounded KB, so a 13,823 byte file (13.499 KB) counts as 13
             ' and passes.
-            picsize = Math.Round(filebyte.Length / 1024)
-            filebyte.Close()
+            sizekb = Math.Round(dropstream.Length / 1024)
+            dropstream.Close()
             If extfile <> ".jpg" Then Exit Do 'sounds are not resized
             If myimage IsNot Nothing Then myimage.Dispose()
             myimage = Image.FromFile(dropfile)
-            If resized = False And brightened = False Then tempimagetext = "Fixed resolution " & myimage.Width & " x " & myimage.Height & ", size " & FormatNumber(picsize, 0) & " KB. "
-            If picsize <= 13 Then Exit Do 'image size ok, it's within the limit
-            If resized = True And brightened = True Then
-                imagemodtext = imagemodtext & "Skipped image '" & My.Computer.FileSystem.GetName(filein) & "' " & myimage.Width & " x " & myimage.Height & ", size " & FormatNumber(picsize, 0) & " KB" & ControlChars.CrLf
+            If resized = False And qualityreduced = False Then originalimagetext = "Fixed resolution " & myimage.Width & " x " & myimage.Height & ", size " & FormatNumber(sizekb, 0) & " KB. "
+            If sizekb <= 13 Then Exit Do 'image size ok, it's within the limit
+            If resized = True And qualityreduced = True Then
+                imagemodtext = imagemodtext & "Skipped image '" & My.Computer.FileSystem.GetName(filein) & "' " & myimage.Width & " x " & myimage.Height & ", size " & FormatNumber(sizekb, 0) & " KB" & ControlChars.CrLf
                 myimage.Dispose()
                 Exit Sub 'image still too big
             End If
@@ -156,53 +154,53 @@ Partial Public Class Edit
                     Continue Do 'jump loop to start of loop from here so the newly resized image can again be checked for the size.
                 End If
             End If
-            If brightened = True Then Exit Do
+            If qualityreduced = True Then Exit Do
             VaryQualityLevel(dropfile)
             dropfile = System.IO.Path.GetTempPath & "MQ_tmp" & resizecnt
-            brightened = True 'already brightened
+            qualityreduced = True 'already reduced in quality
         Loop
 
         If extfile = ".jpg" Then
             ' The original resolution line is only reported when the image was changed.
-            If resized = True Or brightened = True Then imagemodtext = imagemodtext & tempimagetext
-            imagemodtext = imagemodtext & "Added image '" & My.Computer.FileSystem.GetName(filein) & "' " & myimage.Width & " x " & myimage.Height & ", size " & FormatNumber(picsize, 0) & " KB" & ControlChars.CrLf
+            If resized = True Or qualityreduced = True Then imagemodtext = imagemodtext & originalimagetext
+            imagemodtext = imagemodtext & "Added image '" & My.Computer.FileSystem.GetName(filein) & "' " & myimage.Width & " x " & myimage.Height & ", size " & FormatNumber(sizekb, 0) & " KB" & ControlChars.CrLf
             myimage.Dispose()
         End If
         'finished process on each selected file so now add to database
         If extfile = ".wav" Or extfile = ".mp3" Or extfile = ".ogg" Then
             ' Sounds are never shrunk, so any over 100 KB are turned away here.
-            If picsize > 100 Then
-                imagemodtext = imagemodtext & "Skipped sound '" & My.Computer.FileSystem.GetName(filein) & "', size " & FormatNumber(picsize, 0) & " KB (Add via 'Add Sound' to edit)" & ControlChars.CrLf
+            If sizekb > 100 Then
+                imagemodtext = imagemodtext & "Skipped sound '" & My.Computer.FileSystem.GetName(filein) & "', size " & FormatNumber(sizekb, 0) & " KB (Add via 'Add Sound' to edit)" & ControlChars.CrLf
                 Exit Sub
             Else
-                imagemodtext = imagemodtext & "Added sound '" & My.Computer.FileSystem.GetName(filein) & "', size " & FormatNumber(picsize, 0) & " KB" & ControlChars.CrLf
+                imagemodtext = imagemodtext & "Added sound '" & My.Computer.FileSystem.GetName(filein) & "', size " & FormatNumber(sizekb, 0) & " KB" & ControlChars.CrLf
             End If
         End If
 
-        ' bytefile holds the last file read in the loop, so a shrunk image stores its reduced
+        ' dropbytes holds the last file read in the loop, so a shrunk image stores its reduced
         ' bytes.
-        nrow("clip") = bytefile
+        nrow("clip") = dropbytes
         If extfile = ".jpg" Then nrow("type") = "Picture"
         If extfile = ".wav" Then nrow("type") = "Sound"
         If extfile = ".mp3" Then nrow("type") = "Sound"
         If extfile = ".ogg" Then nrow("type") = "Sound"
         'assume image dropped into editor is the question and no extra necessary information, so this name is the question
-        sliceit = My.Computer.FileSystem.GetName(filein)
+        filename = My.Computer.FileSystem.GetName(filein)
         ' Every accepted extension is four characters including the dot, so cutting four leaves
         ' the bare name, e.g. "cat.jpg" gives "cat".
-        nrow("question") = Microsoft.VisualBasic.Left(sliceit, sliceit.Length - 4)
+        nrow("question") = Microsoft.VisualBasic.Left(filename, filename.Length - 4)
         Blank_setDataSet.Tables("questions").Rows.Add(nrow)
 
-        filebyte.Close()
-        filebyte.Dispose()
+        dropstream.Close()
+        dropstream.Dispose()
         Application.DoEvents()
 
     End Sub
 
     Private Sub QuestionsDataGridView_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles QuestionsDataGridView.DragDrop
         ' option to drag in images and sounds and make the filename the question text
-        Dim ar As String()
-        Dim onefile As Integer
+        Dim files As String()
+        Dim i As Integer
 
         Me.Activate()
         If Me.Text = "Mega Quiz Editor" Then MsgBox("You must have a set opened to be able to drag sounds and images into.", MsgBoxStyle.Information, "Error no set...") : Exit Sub
@@ -214,11 +212,11 @@ Partial Public Class Edit
         imagemodtext = ""
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
 
-            ar = e.Data.GetData(DataFormats.FileDrop)
+            files = e.Data.GetData(DataFormats.FileDrop)
 
-            For onefile = 0 To ar.Length - 1
-                adddropped(ar(onefile))
-            Next onefile
+            For i = 0 To files.Length - 1
+                adddropped(files(i))
+            Next i
 
             ' Saved once after the whole batch rather than per file.
             SaveDb()
@@ -282,9 +280,7 @@ Partial Public Class Edit
                 Continue Do
             End If
 
-            ' Peels one character off the front each pass. For "ab", pass 1 tests "a" and leaves
-            ' "b", and pass 2 tests "b" and leaves "". Continue Do leaves the For and asks for a
-            ' new name.
+            ' Peels one character off the front each pass.
             For poschar = 1 To charlen
                 MyChar = Microsoft.VisualBasic.Left(SetIn, 1)
                 SetIn = Microsoft.VisualBasic.Right(SetIn, charlen - poschar)
@@ -385,8 +381,8 @@ Partial Public Class Edit
         Dim cmPix As OleDbCommand
         Dim rdrPix As OleDbDataReader
         Dim bytes As Byte()
-        Dim temp As [Byte]()
-        Dim lenfile As Long
+        Dim clipbytes As Byte()
+        Dim cliplength As Long
 
         Try
             If QuestionsDataGridView("type", Me.QuestionsDataGridView.CurrentRow.Index).Value = "Sound" Or QuestionsDataGridView("type", Me.QuestionsDataGridView.CurrentRow.Index).Value = "Spell" Then
@@ -403,20 +399,20 @@ Partial Public Class Edit
                     If rdrPix.Read Then
                         bytes = CType(rdrPix(0), Byte())
                         stream = New IO.MemoryStream(bytes)
-                        lenfile = stream.Length
+                        cliplength = stream.Length
                         ' The clip is copied into a separate array, and that array is the one
                         ' pinned and handed to BASS.
-                        temp = New Byte(lenfile - 1) {}
+                        clipbytes = New Byte(cliplength - 1) {}
 
-                        stream.Read(temp, 0, lenfile)
+                        stream.Read(clipbytes, 0, cliplength)
                         stream.Close()
                         ' the last clip played is let go first, then the byte array is pinned in memory
                         Bass.BASS_StreamFree(BassStream) : If _hGCFile.IsAllocated Then _hGCFile.Free()
-                        _hGCFile = GCHandle.Alloc(temp, GCHandleType.Pinned)
+                        _hGCFile = GCHandle.Alloc(clipbytes, GCHandleType.Pinned)
                         ' BASS reads the clip straight from this memory address while it plays, so
                         ' the copied array is pinned to stop the garbage collector moving it
                         ' mid-stream; the handle is kept in a field so it outlives this method.
-                        BassStream = Bass.BASS_StreamCreateFile(_hGCFile.AddrOfPinnedObject, 0, lenfile, BASSFlag.BASS_SAMPLE_FLOAT)
+                        BassStream = Bass.BASS_StreamCreateFile(_hGCFile.AddrOfPinnedObject, 0, cliplength, BASSFlag.BASS_SAMPLE_FLOAT)
                         Bass.BASS_ChannelPlay(BassStream, False)
                     End If
 
@@ -431,8 +427,6 @@ Partial Public Class Edit
             End If
 
         Catch
-            ' Any failure in the lookup or in creating the stream lands here and names the
-            ' question.
             MsgBox("Error opening Sound for question:" & ControlChars.CrLf & QuestionsDataGridView("question", Me.QuestionsDataGridView.CurrentRow.Index).Value, MsgBoxStyle.Information, "Faulty sound...")
             Exit Sub
         End Try

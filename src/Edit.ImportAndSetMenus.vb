@@ -80,10 +80,6 @@ Partial Public Class Edit
 
 #Region " Status Panel Triggers "
 
-    ''' <summary>
-    ''' The status arrows call the menu handlers with Nothing for sender and e. This works only
-    ''' while those handlers do not read them.
-    ''' </summary>
     Private Sub status_arrow1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles status_arrow1.Click
 
         OpenSetToolStripMenuItem_Click(Nothing, Nothing)
@@ -126,8 +122,8 @@ Partial Public Class Edit
             Exit Sub
         End If
 
-        Dim POS1, INTcountseq, CWW As Integer
-        Dim CWX, MSG1 As String
+        Dim markpos, fieldnumber, blocklinecount As Integer
+        Dim linestart, lastchar As String
         Dim FileLine As Integer
 
         format.ShowDialog()
@@ -154,27 +150,27 @@ Partial Public Class Edit
         ' Lets the form repaint where the dialog was before the file is read.
         My.Application.DoEvents()
 
-        Dim yahoo As String
-        yahoo = LCase(System.IO.Path.GetExtension(openFileDialog1.FileName))
+        Dim fileextension As String
+        fileextension = LCase(System.IO.Path.GetExtension(openFileDialog1.FileName))
         ' The filter does not stop a typed name with another extension, so the extension is
         ' checked here, ignoring case.
-        If yahoo <> ".txt" Then
-            MsgBox(yahoo & " is not the correct file type. (.txt required)", MsgBoxStyle.Information, "Wrong file type...")
+        If fileextension <> ".txt" Then
+            MsgBox(fileextension & " is not the correct file type. (.txt required)", MsgBoxStyle.Information, "Wrong file type...")
             Exit Sub
         End If
 
         Dim filecontents As IO.StreamReader
         filecontents = New IO.StreamReader(openFileDialog1.FileName)
 
-        POS1 = 0
-        CWX = ""
+        markpos = 0
+        linestart = ""
         Dim currentline As String = ""
-        MSG1 = ""
-        INTcountseq = 0
-        CWW = 0
+        lastchar = ""
+        fieldnumber = 0
+        blocklinecount = 0
         FileLine = 0
         Dim FIELDCOUNT As Integer = 0
-        answerRAND = 0
+        answerslot = 0
 
         GroupBox1.Enabled = True
 
@@ -185,7 +181,7 @@ Partial Public Class Edit
 
             currentline = ""
             temp = ""
-            CWX = ""
+            linestart = ""
 
             thisline = filecontents.ReadLine()
 
@@ -215,21 +211,21 @@ Partial Public Class Edit
 
             'check for blank lines, if this is a 3 option import, when we reach it we may not have read 2 lines
             If temp.Length = 0 Then
-                ' A blank line ends the current block. CWW above zero means the block ended before
+                ' A blank line ends the current block. blocklinecount above zero means the block ended before
                 ' all ImportFormat + 1 lines were read.
                 FIELDCOUNT = 0
-                If CWW > 0 Then
+                If blocklinecount > 0 Then
                     Dim tempstring As String = ""
                     tempstring += "Import file not in correct format, inconsistent number of lines per question"
                     tempstring += " at line " & FileLine & " for the question:"
                     tempstring += vbCrLf & "'" & QuestionTextBox.Text & "'"
                     tempstring += vbCrLf & vbCrLf & "Was expecting the next line to contain"
-                    ' INTcountseq holds the last field read, so the message names the one after
+                    ' fieldnumber holds the last field read, so the message names the one after
                     ' it.
-                    If INTcountseq = 1 Then tempstring += " the Answer"
-                    If INTcountseq = 2 Then tempstring += If(ImportFormat = 2, " the Explanation", " Alternative Answer1")
-                    If INTcountseq = 3 Then tempstring += " Alternative Answer2"
-                    If INTcountseq = 4 Then tempstring += " the Explanation"
+                    If fieldnumber = 1 Then tempstring += " the Answer"
+                    If fieldnumber = 2 Then tempstring += If(ImportFormat = 2, " the Explanation", " Alternative Answer1")
+                    If fieldnumber = 3 Then tempstring += " Alternative Answer2"
+                    If fieldnumber = 4 Then tempstring += " the Explanation"
                     tempstring += ", but line was blank."
                     tempstring += vbCrLf & vbCrLf & "We required " & ImportFormat + 1 & " lines per question"
                     tempstring += vbCrLf & "Import terminated."
@@ -269,42 +265,42 @@ Partial Public Class Edit
                     Exit Sub
                 End If
 
-                ' CWW counts lines of the current block and returns to 0 after the last one, so
+                ' blocklinecount counts lines of the current block and returns to 0 after the last one, so
                 ' blank lines between complete blocks are accepted.
-                CWW += 1
+                blocklinecount += 1
 
                 ' Text up to and including the first '.' in the first five characters is dropped,
                 ' e.g. '12. Paris' becomes ' Paris', unless that '.' ends the line, as in 'Rome.'.
-                CWX = Strings.Left(temp, 5)
-                POS1 = InStr(CWX, ".", CompareMethod.Text)
-                If POS1 > 0 And POS1 < temp.Length Then currentline = Mid(temp, POS1 + 1) Else currentline = temp
+                linestart = Strings.Left(temp, 5)
+                markpos = InStr(linestart, ".", CompareMethod.Text)
+                If markpos > 0 And markpos < temp.Length Then currentline = Mid(temp, markpos + 1) Else currentline = temp
 
-                ' INTcountseq wraps from ImportFormat + 1 back to 1 and is not reset by blank
+                ' fieldnumber wraps from ImportFormat + 1 back to 1 and is not reset by blank
                 ' lines. It stays in step only because an incomplete block stops the import.
-                INTcountseq += 1
-                If INTcountseq > ImportFormat + 1 Then INTcountseq = 1
+                fieldnumber += 1
+                If fieldnumber > ImportFormat + 1 Then fieldnumber = 1
 
                 ' The same is done for '-', ')' and ']' within the first five characters, then '.'
                 ' within the first two. For example, '1. a) Paris' ends as 'Paris' after the trim.
-                CWX = Strings.Left(currentline, 5)
-                POS1 = InStr(CWX, "-", CompareMethod.Text)
-                If POS1 > 0 Then currentline = Mid(currentline, POS1 + 1)
+                linestart = Strings.Left(currentline, 5)
+                markpos = InStr(linestart, "-", CompareMethod.Text)
+                If markpos > 0 Then currentline = Mid(currentline, markpos + 1)
 
-                CWX = Strings.Left(currentline, 5)
-                POS1 = InStr(CWX, ")", CompareMethod.Text)
-                If POS1 > 0 Then currentline = Mid(currentline, POS1 + 1)
+                linestart = Strings.Left(currentline, 5)
+                markpos = InStr(linestart, ")", CompareMethod.Text)
+                If markpos > 0 Then currentline = Mid(currentline, markpos + 1)
 
-                CWX = Strings.Left(currentline, 5)
-                POS1 = InStr(CWX, "]", CompareMethod.Text)
-                If POS1 > 0 Then currentline = Mid(currentline, POS1 + 1)
+                linestart = Strings.Left(currentline, 5)
+                markpos = InStr(linestart, "]", CompareMethod.Text)
+                If markpos > 0 Then currentline = Mid(currentline, markpos + 1)
 
-                CWX = Strings.Left(currentline, 2)
-                POS1 = InStr(CWX, ".", CompareMethod.Text)
-                If POS1 > 0 Then currentline = Mid(currentline, POS1 + 1)
+                linestart = Strings.Left(currentline, 2)
+                markpos = InStr(linestart, ".", CompareMethod.Text)
+                If markpos > 0 Then currentline = Mid(currentline, markpos + 1)
 
                 currentline = Trim(currentline)
 
-                MSG1 = Strings.Right(currentline, 1)
+                lastchar = Strings.Right(currentline, 1)
                 ' A line left empty once its markers are removed still uses up its field position,
                 ' so that field gets no text.
                 If currentline.Length <> 0 Then
@@ -312,12 +308,12 @@ Partial Public Class Edit
                     ' The question always ends in one '?'. A final ', ., ! or , is replaced,
                     ' otherwise one is added, and the replaces below drop marks left before it.
                     ' For example, 'Why...' becomes 'Why..?' and then 'Why?'.
-                    If INTcountseq = 1 Then
-                        If MSG1 = "'" Or MSG1 = "." Or MSG1 = "!" Or MSG1 = "," Then
+                    If fieldnumber = 1 Then
+                        If lastchar = "'" Or lastchar = "." Or lastchar = "!" Or lastchar = "," Then
                             currentline = Mid(currentline, 1, currentline.Length - 1) & "?"
                         Else
-                            MSG1 = Strings.Right(currentline, 1)
-                            If Not (MSG1 = "?") Then currentline = currentline & "?"
+                            lastchar = Strings.Right(currentline, 1)
+                            If Not (lastchar = "?") Then currentline = currentline & "?"
                         End If
                         currentline = Replace(currentline, "  ?", "?")
                         currentline = Replace(currentline, " ?", "?")
@@ -330,15 +326,15 @@ Partial Public Class Edit
 
                         addrow(currentline, 1)  'put it in the question field
 
-                    ElseIf INTcountseq = 2 Then
+                    ElseIf fieldnumber = 2 Then
                         ' Answer lines lose one trailing '.', '!' or ','.
-                        If MSG1 = "." Or MSG1 = "!" Or MSG1 = "," Then currentline = Mid(currentline, 1, currentline.Length - 1)
+                        If lastchar = "." Or lastchar = "!" Or lastchar = "," Then currentline = Mid(currentline, 1, currentline.Length - 1)
 
-                        ' we need to put answer into the correct field, so work out which INTcountseq we are on...
+                        ' we need to put answer into the correct field, so work out which fieldnumber we are on...
                         addrow(currentline, 2) 'Put the row into the db
 
-                    ElseIf INTcountseq = 3 Then
-                        If MSG1 = "." Or MSG1 = "!" Or MSG1 = "," Then currentline = Mid(currentline, 1, currentline.Length - 1)
+                    ElseIf fieldnumber = 3 Then
+                        If lastchar = "." Or lastchar = "!" Or lastchar = "," Then currentline = Mid(currentline, 1, currentline.Length - 1)
 
                         ' With ImportFormat 2 a block is question, answer, explanation. The third
                         ' line therefore goes to the same field as line five of longer blocks.
@@ -348,14 +344,14 @@ Partial Public Class Edit
                             addrow(currentline, 3) 'Put the row into the database
                         End If
 
-                    ElseIf INTcountseq = 4 Then
-                        If MSG1 = "." Or MSG1 = "!" Or MSG1 = "," Then currentline = Mid(currentline, 1, currentline.Length - 1)
+                    ElseIf fieldnumber = 4 Then
+                        If lastchar = "." Or lastchar = "!" Or lastchar = "," Then currentline = Mid(currentline, 1, currentline.Length - 1)
 
                         addrow(currentline, 4) 'Put the row into the database
 
-                    ElseIf INTcountseq = 5 Then
+                    ElseIf fieldnumber = 5 Then
                         'this is the explanation
-                        If MSG1 = "." Or MSG1 = "!" Or MSG1 = "," Then currentline = Mid(currentline, 1, currentline.Length - 1)
+                        If lastchar = "." Or lastchar = "!" Or lastchar = "," Then currentline = Mid(currentline, 1, currentline.Length - 1)
 
                         addrow(currentline, 5) 'Put the row into the database
 
@@ -364,8 +360,8 @@ Partial Public Class Edit
             End If
             ' Restarts the block count after its last line, so the next non-blank line begins a
             ' new question.
-            If CWW >= ImportFormat + 1 Then
-                CWW = 0
+            If blocklinecount >= ImportFormat + 1 Then
+                blocklinecount = 0
             End If
         Loop While Not thisline Is Nothing
 
@@ -378,7 +374,6 @@ Partial Public Class Edit
 
         Me.ListBox2.Visible = False
 
-        ' Passing Nothing relies on the handler not reading sender or e.
         ToolStripButton1_Click(Nothing, Nothing)
         QuestionTextBox.Focus()
 

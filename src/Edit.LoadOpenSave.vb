@@ -174,7 +174,6 @@ Partial Public Class Edit
 
         hasvalidationerror = True
         compresseddone = False
-        ' Handlers called with Nothing for sender and e must not use those arguments.
         ToolStripButton1_Click(Nothing, Nothing)
 
         myposition = -9 ' Reset cursor control back to the questions grid

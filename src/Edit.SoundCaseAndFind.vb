@@ -3,13 +3,9 @@ Partial Public Class Edit
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         'Add a sound clip to the selected question
-        Dim size01 As Integer '01: size of file
-        'byte array 01:byte array of file
-        Dim file01() As Byte
-        'flow01: open file to read size
-        Dim flow01 As FileStream
-        'fileInfo01: info the file
-        Dim fileInfo01 As FileInfo
+        Dim clipsize As Integer 'KB
+        Dim clipbytes() As Byte
+        Dim clipstream As FileStream
 
         ' CurrentRow is read below, so there must be a row and an open set before going on.
         If QuestionsBindingSource.Count = 0 Then Exit Sub '------------------------------------------------->>>
@@ -35,8 +31,7 @@ Partial Public Class Edit
         ' finds a clip made in this run. A failed delete is ignored.
         If My.Computer.FileSystem.FileExists(Path.GetTempPath() & "MQ_tmp.mp3") = True Then
             Try
-                fileInfo01 = New FileInfo(Path.GetTempPath() & "MQ_tmp.mp3")
-                fileInfo01.Delete()
+                File.Delete(Path.GetTempPath() & "MQ_tmp.mp3")
             Catch
             End Try
         End If
@@ -51,32 +46,28 @@ Partial Public Class Edit
             Exit Sub '------------------------------------------------------------------------------------------------------------>>>
         End If
 
-        flow01 = New FileStream(Path.GetTempPath() & "MQ_tmp.mp3", FileMode.Open, FileAccess.Read, FileShare.Read)
-        ' The upper bound is one less than the length, so the array holds exactly as many bytes as
-        ' the file.
-        ReDim file01(flow01.Length - 1)
-        flow01.Read(file01, 0, file01.Length)
+        clipstream = New FileStream(Path.GetTempPath() & "MQ_tmp.mp3", FileMode.Open, FileAccess.Read, FileShare.Read)
+        ReDim clipbytes(clipstream.Length - 1)
+        clipstream.Read(clipbytes, 0, clipbytes.Length)
 
         ' Dividing by 1024 gives a Double, and assigning it to an Integer rounds rather than
         ' truncates. So 102,900 bytes is 100.49 and becomes 100, which passes, while 103,000 bytes
         ' is 100.59 and becomes 101, which is refused.
-        size01 = flow01.Length / 1024 'KB
-        flow01.Close()
-        If size01 > 100 Then
+        clipsize = clipstream.Length / 1024 'KB
+        clipstream.Close()
+        If clipsize > 100 Then
             MsgBox("The sound file size is to large reduce the sound length." & vbNewLine & vbNewLine & _
-                  "File size: " & FormatNumber(size01, 0) & " KB, limit 100 KB", _
+                  "File size: " & FormatNumber(clipsize, 0) & " KB, limit 100 KB", _
                   MsgBoxStyle.Information, "File to large...")
             Exit Sub '--------------------------------------------------------------------------------------------------------------->>>
         End If
 
         ' The clip is stored only after the size check, so a clip over the limit never reaches the
         ' row.
-        QuestionsDataGridView.Item("clip", QuestionsDataGridView.CurrentRow.Index).Value = file01
+        QuestionsDataGridView.Item("clip", QuestionsDataGridView.CurrentRow.Index).Value = clipbytes
 
         SaveDb()
         myposition = -9
-        ' The handler is called directly with no sender or event args, so it must not rely on
-        ' either.
         QuestionsDataGridView_CurrentCellChanged(Nothing, Nothing)
 
         Button2.Visible = True
@@ -109,7 +100,7 @@ Partial Public Class Edit
 
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
         'Proper Case Selected Rows
-        Dim thischar As String = ""
+        Dim lastchar As String = ""
 
         ' Only the selected rows are changed. Button5 does the same for every row.
         For Each row As DataGridViewRow In QuestionsDataGridView.SelectedRows
@@ -119,26 +110,26 @@ Partial Public Class Edit
 
             If Not IsDBNull(row.Cells("q1").Value) Then
                 row.Cells("q1").Value = ProperCase(row.Cells("q1").Value, True, False)
-                thischar = Strings.Right(row.Cells("q1").Value, 1)
+                lastchar = Strings.Right(row.Cells("q1").Value, 1)
                 ' Only one trailing mark is removed, so "Paris!" becomes "Paris" but "Paris.."
                 ' becomes "Paris.". An empty answer has no last character and is left as it is.
-                If thischar = "." Or thischar = "!" Or thischar = "?" Or thischar = "," Or thischar = ":" Or thischar = ";" Or thischar = "-" Then
+                If lastchar = "." Or lastchar = "!" Or lastchar = "?" Or lastchar = "," Or lastchar = ":" Or lastchar = ";" Or lastchar = "-" Then
                     row.Cells("q1").Value = Mid(row.Cells("q1").Value, 1, row.Cells("q1").Value.length - 1)
                 End If
             End If
 
             If Not IsDBNull(row.Cells("q2").Value) Then
                 row.Cells("q2").Value = ProperCase(row.Cells("q2").Value, True, False)
-                thischar = Strings.Right(row.Cells("q2").Value, 1)
-                If thischar = "." Or thischar = "!" Or thischar = "?" Or thischar = "," Or thischar = ":" Or thischar = ";" Or thischar = "-" Then
+                lastchar = Strings.Right(row.Cells("q2").Value, 1)
+                If lastchar = "." Or lastchar = "!" Or lastchar = "?" Or lastchar = "," Or lastchar = ":" Or lastchar = ";" Or lastchar = "-" Then
                     row.Cells("q2").Value = Mid(row.Cells("q2").Value, 1, row.Cells("q2").Value.length - 1)
                 End If
             End If
 
             If Not IsDBNull(row.Cells("q3").Value) Then
                 row.Cells("q3").Value = ProperCase(row.Cells("q3").Value, True, False)
-                thischar = Strings.Right(row.Cells("q3").Value, 1)
-                If thischar = "." Or thischar = "!" Or thischar = "?" Or thischar = "," Or thischar = ":" Or thischar = ";" Or thischar = "-" Then
+                lastchar = Strings.Right(row.Cells("q3").Value, 1)
+                If lastchar = "." Or lastchar = "!" Or lastchar = "?" Or lastchar = "," Or lastchar = ":" Or lastchar = ";" Or lastchar = "-" Then
                     row.Cells("q3").Value = Mid(row.Cells("q3").Value, 1, row.Cells("q3").Value.length - 1)
                 End If
             End If
@@ -152,7 +143,7 @@ Partial Public Class Edit
 
     Private Sub Button5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.Click
         'Proper Case All Rows
-        Dim thischar As String = ""
+        Dim lastchar As String = ""
 
         ' Columns are reached here by index: 1 is the question, 2 to 4 are the answers and 6 is
         ' the explanation. These indices must stay in step with the named columns Button4 uses.
@@ -161,24 +152,24 @@ Partial Public Class Edit
 
             If Not IsDBNull(row.Cells(2).Value) Then
                 row.Cells(2).Value = ProperCase(row.Cells(2).FormattedValue, True, False)
-                thischar = Strings.Right(row.Cells(2).Value, 1)
-                If thischar = "." Or thischar = "!" Or thischar = "?" Or thischar = "," Or thischar = ":" Or thischar = ";" Or thischar = "-" Then
+                lastchar = Strings.Right(row.Cells(2).Value, 1)
+                If lastchar = "." Or lastchar = "!" Or lastchar = "?" Or lastchar = "," Or lastchar = ":" Or lastchar = ";" Or lastchar = "-" Then
                     row.Cells(2).Value = Mid(row.Cells(2).Value, 1, row.Cells(2).Value.length - 1)
                 End If
             End If
 
             If Not IsDBNull(row.Cells(3).Value) Then
                 row.Cells(3).Value = ProperCase(row.Cells(3).FormattedValue, True, False)
-                thischar = Strings.Right(row.Cells(3).Value, 1)
-                If thischar = "." Or thischar = "!" Or thischar = "?" Or thischar = "," Or thischar = ":" Or thischar = ";" Or thischar = "-" Then
+                lastchar = Strings.Right(row.Cells(3).Value, 1)
+                If lastchar = "." Or lastchar = "!" Or lastchar = "?" Or lastchar = "," Or lastchar = ":" Or lastchar = ";" Or lastchar = "-" Then
                     row.Cells(3).Value = Mid(row.Cells(3).Value, 1, row.Cells(3).Value.length - 1)
                 End If
             End If
 
             If Not IsDBNull(row.Cells(4).Value) Then
                 row.Cells(4).Value = ProperCase(row.Cells(4).FormattedValue, True, False)
-                thischar = Strings.Right(row.Cells(4).Value, 1)
-                If thischar = "." Or thischar = "!" Or thischar = "?" Or thischar = "," Or thischar = ":" Or thischar = ";" Or thischar = "-" Then
+                lastchar = Strings.Right(row.Cells(4).Value, 1)
+                If lastchar = "." Or lastchar = "!" Or lastchar = "?" Or lastchar = "," Or lastchar = ":" Or lastchar = ";" Or lastchar = "-" Then
                     row.Cells(4).Value = Mid(row.Cells(4).Value, 1, row.Cells(4).Value.length - 1)
                 End If
             End If
@@ -191,8 +182,8 @@ Partial Public Class Edit
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
 
-        Dim n1 As Integer
-        Dim n2 As Integer
+        Dim itemindex As Integer
+        Dim rowindex As Integer
 
         'Make a wordlist
 
@@ -204,41 +195,41 @@ Partial Public Class Edit
             ListBox2.Items.Clear()
         End If
 
-        For n2 = 0 To QuestionsDataGridView.Rows.Count - 1
+        For rowindex = 0 To QuestionsDataGridView.Rows.Count - 1
 
             'Answer 1
-            If Not IsDBNull(QuestionsDataGridView.Item("q1", n2).Value) Then
+            If Not IsDBNull(QuestionsDataGridView.Item("q1", rowindex).Value) Then
                 ' Blank or space-only answers are left out. Other answers are added untrimmed, so
                 ' "Red" and "Red " are both listed.
-                If Not Trim(QuestionsDataGridView.Item("q1", n2).Value) = "" Then
-                    For n1 = 0 To ListBox2.Items.Count - 1
+                If Not Trim(QuestionsDataGridView.Item("q1", rowindex).Value) = "" Then
+                    For itemindex = 0 To ListBox2.Items.Count - 1
                         ' A duplicate skips only this answer and goes on to the next one. Answers
                         ' Red, Blue, Red give a list of Red, Blue.
-                        If ListBox2.Items.Item(n1) = QuestionsDataGridView.Item("q1", n2).Value Then GoTo Answer2 ' duplicate entry omit
+                        If ListBox2.Items.Item(itemindex) = QuestionsDataGridView.Item("q1", rowindex).Value Then GoTo Answer2 ' duplicate entry omit
                     Next
-                    ListBox2.Items.Add(QuestionsDataGridView.Item("q1", n2).Value)
+                    ListBox2.Items.Add(QuestionsDataGridView.Item("q1", rowindex).Value)
                 End If
             End If
 
 Answer2:
             'Answer 2
-            If Not IsDBNull(QuestionsDataGridView.Item("q2", n2).Value) Then
-                If Not Trim(QuestionsDataGridView.Item("q2", n2).Value) = "" Then
-                    For n1 = 0 To ListBox2.Items.Count - 1
-                        If ListBox2.Items.Item(n1) = QuestionsDataGridView.Item("q2", n2).Value Then GoTo Answer3 ' duplicate entry omit
+            If Not IsDBNull(QuestionsDataGridView.Item("q2", rowindex).Value) Then
+                If Not Trim(QuestionsDataGridView.Item("q2", rowindex).Value) = "" Then
+                    For itemindex = 0 To ListBox2.Items.Count - 1
+                        If ListBox2.Items.Item(itemindex) = QuestionsDataGridView.Item("q2", rowindex).Value Then GoTo Answer3 ' duplicate entry omit
                     Next
-                    If Not Trim(QuestionsDataGridView.Item("q2", n2).Value) = "" Then ListBox2.Items.Add(QuestionsDataGridView.Item("q2", n2).Value)
+                    If Not Trim(QuestionsDataGridView.Item("q2", rowindex).Value) = "" Then ListBox2.Items.Add(QuestionsDataGridView.Item("q2", rowindex).Value)
                 End If
             End If
 
 Answer3:
             'Answer 3
-            If Not IsDBNull(QuestionsDataGridView.Item("q3", n2).Value) Then
-                If Not Trim(QuestionsDataGridView.Item("q3", n2).Value) = "" Then
-                    For n1 = 0 To ListBox2.Items.Count - 1
-                        If ListBox2.Items.Item(n1) = QuestionsDataGridView.Item("q3", n2).Value Then GoTo NextRow ' duplicate entry omit
+            If Not IsDBNull(QuestionsDataGridView.Item("q3", rowindex).Value) Then
+                If Not Trim(QuestionsDataGridView.Item("q3", rowindex).Value) = "" Then
+                    For itemindex = 0 To ListBox2.Items.Count - 1
+                        If ListBox2.Items.Item(itemindex) = QuestionsDataGridView.Item("q3", rowindex).Value Then GoTo NextRow ' duplicate entry omit
                     Next
-                    If Not Trim(QuestionsDataGridView.Item("q3", n2).Value) = "" Then ListBox2.Items.Add(QuestionsDataGridView.Item("q3", n2).Value)
+                    If Not Trim(QuestionsDataGridView.Item("q3", rowindex).Value) = "" Then ListBox2.Items.Add(QuestionsDataGridView.Item("q3", rowindex).Value)
                 End If
             End If
 

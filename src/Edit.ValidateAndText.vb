@@ -24,7 +24,7 @@ Partial Public Class Edit
 
 
     Private Sub ValidateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ValidateToolStripMenuItem.Click
-        Dim conundrum As Integer, hasimage As Integer
+        Dim conundrumcount As Integer, picturecount As Integer
 
         ' An empty setopen means no set is loaded, so there is nothing to check.
         If setopen = "" Then
@@ -43,151 +43,151 @@ Partial Public Class Edit
 
             ListBox4.Items.Clear()
 
-            Dim rowcount As DataGridViewRow
-            Dim gt As Object
-            hasimage = 0
-            conundrum = 0
+            Dim row As DataGridViewRow
+            Dim cliptype As Object
+            picturecount = 0
+            conundrumcount = 0
 
             hasvalidationerror = False
 
             ' Column order is 0 type, 1 question, 2 to 4 answers 1 to 3, 5 correct answer number,
             ' 6 explanation and 7 binary data.
-            For Each rowcount In QuestionsDataGridView.Rows
+            For Each row In QuestionsDataGridView.Rows
                 'no question
-                If rowcount.Cells(1).FormattedValue = "" Then
+                If row.Cells(1).FormattedValue = "" Then
                     hasvalidationerror = True
-                    ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "No Question")
+                    ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "No Question")
                 End If
 
-                If rowcount.Cells(1).FormattedValue.length > 142 Then
+                If row.Cells(1).FormattedValue.length > 142 Then
                     hasvalidationerror = True
-                    ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Question to long " & rowcount.Cells(1).FormattedValue.length & " (Max 142)")
+                    ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Question to long " & row.Cells(1).FormattedValue.length & " (Max 142)")
                 End If
 
                 ' no question type
-                If rowcount.Cells(0).FormattedValue = "" Then
+                If row.Cells(0).FormattedValue = "" Then
                     hasvalidationerror = True
-                    ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "No question type")
+                    ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "No question type")
                 End If
 
                 'no answer1
-                If rowcount.Cells(2).FormattedValue = "" Then
+                If row.Cells(2).FormattedValue = "" Then
                     hasvalidationerror = True
-                    ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "No answer 1")
+                    ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "No answer 1")
                 End If
 
                 'no answer2
-                If rowcount.Cells(3).FormattedValue = "" Then
+                If row.Cells(3).FormattedValue = "" Then
                     ' Conundrum and Spell questions may leave answers 2 and 3 empty.
-                    If rowcount.Cells(0).FormattedValue <> "Conundrum" And rowcount.Cells(0).FormattedValue <> "Spell" Then 'conundrums have one answer only
+                    If row.Cells(0).FormattedValue <> "Conundrum" And row.Cells(0).FormattedValue <> "Spell" Then 'conundrums have one answer only
                         hasvalidationerror = True
-                        ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "No answer 2")
+                        ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "No answer 2")
                     End If
                 End If
 
                 'no answer3
-                If rowcount.Cells(4).FormattedValue = "" Then
-                    If rowcount.Cells(0).FormattedValue <> "Conundrum" And rowcount.Cells(0).FormattedValue <> "Spell" Then 'conundrums have one answer only
+                If row.Cells(4).FormattedValue = "" Then
+                    If row.Cells(0).FormattedValue <> "Conundrum" And row.Cells(0).FormattedValue <> "Spell" Then 'conundrums have one answer only
                         hasvalidationerror = True
-                        ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "No answer 3")
+                        ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "No answer 3")
                     End If
                 End If
 
                 'answers to long
-                If rowcount.Cells(0).FormattedValue = "Conundrum" Then 'conundrums
-                    If rowcount.Cells(2).FormattedValue.length > 30 Then
+                If row.Cells(0).FormattedValue = "Conundrum" Then 'conundrums
+                    If row.Cells(2).FormattedValue.length > 30 Then
                         hasvalidationerror = True
-                        ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Conundrum Answer to long " & rowcount.Cells(2).FormattedValue.length & " (Max 30)")
+                        ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Conundrum Answer to long " & row.Cells(2).FormattedValue.length & " (Max 30)")
                     End If
                 Else
-                    If rowcount.Cells(2).FormattedValue.length > 112 Then
+                    If row.Cells(2).FormattedValue.length > 112 Then
                         hasvalidationerror = True
-                        ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Answer1 to long " & rowcount.Cells(2).FormattedValue.length & " (Max 112)")
+                        ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Answer1 to long " & row.Cells(2).FormattedValue.length & " (Max 112)")
                     End If
 
                 End If
-                If rowcount.Cells(3).FormattedValue.length > 112 Then
+                If row.Cells(3).FormattedValue.length > 112 Then
                     hasvalidationerror = True
-                    ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Answer2 to long " & rowcount.Cells(3).FormattedValue.length & " (Max 112)")
+                    ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Answer2 to long " & row.Cells(3).FormattedValue.length & " (Max 112)")
                 End If
-                If rowcount.Cells(4).FormattedValue.length > 112 Then
+                If row.Cells(4).FormattedValue.length > 112 Then
                     hasvalidationerror = True
-                    ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Answer3 to long " & rowcount.Cells(4).FormattedValue.length & " (Max 112)")
+                    ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Answer3 to long " & row.Cells(4).FormattedValue.length & " (Max 112)")
                 End If
 
 
                 'answer no 1
-                If rowcount.Cells(5).FormattedValue <> "1" And rowcount.Cells(5).FormattedValue <> "2" And rowcount.Cells(5).FormattedValue <> "3" Then
+                If row.Cells(5).FormattedValue <> "1" And row.Cells(5).FormattedValue <> "2" And row.Cells(5).FormattedValue <> "3" Then
                     hasvalidationerror = True
-                    ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Correct Answer# not 1,2 or 3")
+                    ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Correct Answer# not 1,2 or 3")
                 End If
 
                 'if conundrum answer can only be in slot 1
-                If rowcount.Cells(5).FormattedValue <> "1" Then
-                    If rowcount.Cells(0).FormattedValue = "Conundrum" Then
+                If row.Cells(5).FormattedValue <> "1" Then
+                    If row.Cells(0).FormattedValue = "Conundrum" Then
                         hasvalidationerror = True
-                        ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Conundrum but correct answer# is not 1")
+                        ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Conundrum but correct answer# is not 1")
                     End If
                 End If
 
                 'if spell answer can only be in slot 1
-                If rowcount.Cells(5).FormattedValue <> "1" Then
-                    If rowcount.Cells(0).FormattedValue = "Spell" Then
+                If row.Cells(5).FormattedValue <> "1" Then
+                    If row.Cells(0).FormattedValue = "Spell" Then
                         hasvalidationerror = True
-                        ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Spelling but correct answer# is not 1")
+                        ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Spelling but correct answer# is not 1")
                     End If
                 End If
 
                 'explanation
-                If rowcount.Cells(6).FormattedValue.length > 142 Then
+                If row.Cells(6).FormattedValue.length > 142 Then
                     hasvalidationerror = True
-                    ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Explanation to long " & rowcount.Cells(6).FormattedValue.length & " (Max 142)")
+                    ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Explanation to long " & row.Cells(6).FormattedValue.length & " (Max 142)")
                 End If
 
                 ' Any value whose type name is not Byte[] counts as having no binary data, so the
                 ' type checks below compare names rather than values.
-                gt = rowcount.Cells(7).Value.GetType
+                cliptype = row.Cells(7).Value.GetType
 
                 'if type not picture or sound or spell then must have no bytes object
-                If gt.name = "Byte[]" And rowcount.Cells(0).FormattedValue <> "Picture" And rowcount.Cells(0).FormattedValue <> "Sound" And _
-                                  rowcount.Cells(0).FormattedValue <> "Spell" Then
+                If cliptype.name = "Byte[]" And row.Cells(0).FormattedValue <> "Picture" And row.Cells(0).FormattedValue <> "Sound" And _
+                                  row.Cells(0).FormattedValue <> "Spell" Then
                     hasvalidationerror = True
-                    ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Has binary data but wrong question type")
+                    ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Has binary data but wrong question type")
                 Else
-                    If rowcount.Cells(0).FormattedValue = "Picture" And gt.name = "Byte[]" Then
-                        hasimage = hasimage + 1
+                    If row.Cells(0).FormattedValue = "Picture" And cliptype.name = "Byte[]" Then
+                        picturecount = picturecount + 1
                     End If
                 End If
 
-                If rowcount.Cells(0).FormattedValue = "Conundrum" Then conundrum = conundrum + 1
-                If rowcount.Cells(0).FormattedValue = "Picture" And gt.name <> "Byte[]" Then
+                If row.Cells(0).FormattedValue = "Conundrum" Then conundrumcount = conundrumcount + 1
+                If row.Cells(0).FormattedValue = "Picture" And cliptype.name <> "Byte[]" Then
                     hasvalidationerror = True
-                    ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Has Type Picture but no image data")
+                    ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Has Type Picture but no image data")
                 End If
 
-                If rowcount.Cells(0).FormattedValue = "Sound" And gt.name <> "Byte[]" Then
+                If row.Cells(0).FormattedValue = "Sound" And cliptype.name <> "Byte[]" Then
                     hasvalidationerror = True
-                    ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Has Type Sound but no sound data")
+                    ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Has Type Sound but no sound data")
                 End If
 
-                If rowcount.Cells(0).FormattedValue = "Spell" And gt.name <> "Byte[]" Then
+                If row.Cells(0).FormattedValue = "Spell" And cliptype.name <> "Byte[]" Then
                     hasvalidationerror = True
-                    ListBox4.Items.Add("Q" & rowcount.Index + 1 & ". " & "Has Type Spell but no sound data")
+                    ListBox4.Items.Add("Q" & row.Index + 1 & ". " & "Has Type Spell but no sound data")
                 End If
 
             Next
 
             'due to pattern there must be minimum of x% pictures
 
-            If hasimage < Math.Round(QuestionsDataGridView.Rows.Count / 8, 0) Then
+            If picturecount < Math.Round(QuestionsDataGridView.Rows.Count / 8, 0) Then
                 hasvalidationerror = True
-                ListBox4.Items.Add(Math.Round(QuestionsDataGridView.Rows.Count / 8, 0) - hasimage & " more pictures required")
+                ListBox4.Items.Add(Math.Round(QuestionsDataGridView.Rows.Count / 8, 0) - picturecount & " more pictures required")
             End If
 
             ' Conundrums use the same one-in-eight minimum as pictures, so 16 rows need 2.
-            If conundrum < Math.Round(QuestionsDataGridView.Rows.Count / 8, 0) Then
+            If conundrumcount < Math.Round(QuestionsDataGridView.Rows.Count / 8, 0) Then
                 hasvalidationerror = True
-                ListBox4.Items.Add(Math.Round(QuestionsDataGridView.Rows.Count / 8, 0) - conundrum & " more conundrums required")
+                ListBox4.Items.Add(Math.Round(QuestionsDataGridView.Rows.Count / 8, 0) - conundrumcount & " more conundrums required")
             End If
 
 
@@ -243,28 +243,28 @@ Partial Public Class Edit
 
     Private Function RemoveSpecial(ByVal evalstr As String) As String
         Dim result As String
-        Dim firstchar As Char
+        Dim character As Char
         result = ""
         ' Only characters 32 to 122 and "~" are kept. This drops "{", "|", "}", line breaks and
         ' all accented letters, so "Café{}" becomes "Caf".
-        For Each firstchar In evalstr
+        For Each character In evalstr
             Dim charasint As Integer
             Try
                 ' Convert.ToInt16 overflows for characters above 32767. The empty Catch then drops
                 ' that character instead of failing the whole string.
-                charasint = Convert.ToInt16(firstchar)
+                charasint = Convert.ToInt16(character)
                 ' evaluates ASCII value of char
                 If charasint >= Asc(" ") And charasint <= 122 Then
-                    result = result & firstchar ' Any character between 32 and 122 retained
+                    result = result & character ' Any character between 32 and 122 retained
                 End If
                 If charasint = Asc("~") Then
-                    result = result & firstchar
+                    result = result & character
                 End If
             Catch
             End Try
-        Next firstchar
+        Next character
         ' Store 'parsed' value as result
-        Return (result.ToString())
+        Return result
 
     End Function
 
@@ -334,36 +334,36 @@ Partial Public Class Edit
         End If
 
         If RowType = 1 Then 'question is always first row because sorted by type
-            Dim DRExistingNew As DataRow
-            DRExistingNew = Blank_setDataSet.Tables("questions").NewRow
-            DRExistingNew("type") = "Question"
+            Dim newrow As DataRow
+            newrow = Blank_setDataSet.Tables("questions").NewRow
+            newrow("type") = "Question"
             ' The new row is stored through the adapter before Find, so the binding source can
             ' move to it by the seq value in the row's first column. The text boxes then edit this
             ' row.
-            Blank_setDataSet.Tables("questions").Rows.Add(DRExistingNew)
+            Blank_setDataSet.Tables("questions").Rows.Add(newrow)
             QuestionsTableAdapter.Update(Blank_setDataSet.questions)
-            QuestionsBindingSource.Position = QuestionsBindingSource.Find("seq", DRExistingNew.ItemArray(0))
+            QuestionsBindingSource.Position = QuestionsBindingSource.Find("seq", newrow.ItemArray(0))
             QuestionTextBox.Text = mytext
-            ' answerRAND cycles 1, 2, 3, 1… so the correct answer's slot rotates from one imported
+            ' answerslot cycles 1, 2, 3, 1… so the correct answer's slot rotates from one imported
             ' question to the next. Starting from 0, the first question puts it in slot 1.
-            answerRAND = answerRAND + 1
-            If answerRAND = 4 Then
-                answerRAND = 1
+            answerslot = answerslot + 1
+            If answerslot = 4 Then
+                answerslot = 1
             End If
         End If
 
-        ' The correct answer goes into the slot answerRAND names, and the answer number is set to
+        ' The correct answer goes into the slot answerslot names, and the answer number is set to
         ' match. Dots are removed from every answer.
         If RowType = 2 Then 'answer is alaways second row because sorted by type desc
-            If answerRAND = 1 Then
+            If answerslot = 1 Then
                 Q1TextBox.Text = Replace(mytext, ".", "")
                 AnswerComboBox.Text = 1
             Else
-                If answerRAND = 2 Then
+                If answerslot = 2 Then
                     Q2TextBox.Text = Replace(mytext, ".", "")
                     AnswerComboBox.Text = 2
                 Else
-                    If answerRAND = 3 Then
+                    If answerslot = 3 Then
                         Q3TextBox.Text = Replace(mytext, ".", "")
                         AnswerComboBox.Text = 3
                     End If
@@ -371,29 +371,29 @@ Partial Public Class Edit
             End If
         End If
 
-        ' Types 3 and 4 fill the two slots the correct answer left free. For answerRAND 1 they go
+        ' Types 3 and 4 fill the two slots the correct answer left free. For answerslot 1 they go
         ' to 2 and 3, for 2 to 1 and 3, and for 3 to 1 and 2.
         If RowType = 3 Then
-            If answerRAND = 1 Then
+            If answerslot = 1 Then
                 Q2TextBox.Text = Replace(mytext, ".", "")
             Else
-                If answerRAND = 2 Then
+                If answerslot = 2 Then
                     Q1TextBox.Text = Replace(mytext, ".", "")
                 Else
-                    If answerRAND = 3 Then
+                    If answerslot = 3 Then
                         Q1TextBox.Text = Replace(mytext, ".", "")
                     End If
                 End If
             End If
         End If
         If RowType = 4 Then
-            If answerRAND = 1 Then
+            If answerslot = 1 Then
                 Q3TextBox.Text = Replace(mytext, ".", "")
             Else
-                If answerRAND = 2 Then
+                If answerslot = 2 Then
                     Q3TextBox.Text = Replace(mytext, ".", "")
                 Else
-                    If answerRAND = 3 Then
+                    If answerslot = 3 Then
                         Q2TextBox.Text = Replace(mytext, ".", "")
                     End If
                 End If

@@ -5,32 +5,19 @@ Imports System.Runtime.InteropServices
 Partial Public Class Edit
     Inherits System.Windows.Forms.Form
 
-    Public tempimagetext As String
+    Public originalimagetext As String
     Public imagemodtext As String
     Public NewSet As Boolean
     Public hasvalidationerror As Boolean
     Public compresseddone As Boolean
     Public myposition As Integer
-    Public answerRAND As Integer = 0
+    Public answerslot As Integer = 0
     Public BassStream As Integer
-    ''' <summary>
-    ''' Field initializers run before the constructor body, so this stream already exists before
-    ''' InitializeComponent runs and before any control event can fire.
-    ''' </summary>
     Public stream As MemoryStream = New MemoryStream()
-    ''' <summary>
-    ''' A GCHandle left at its default value is not allocated, and calling Free on it throws
-    ''' InvalidOperationException, so check IsAllocated before freeing. An allocated handle keeps
-    ''' its target alive, and a pinned one also keeps it from moving, until Free is called.
-    ''' </summary>
     Private _hGCFile As GCHandle
     Private _hGCFileOther As GCHandle
     Public cancelit As Boolean
 
-    ''' <summary>
-    ''' Every WithEvents control field stays Nothing until InitializeComponent runs, so no code in
-    ''' the constructor may touch a control before this call.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -38,11 +25,7 @@ Partial Public Class Edit
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' The Finally makes sure the base form still releases its window handle and child controls
-        ' even if disposing the component container throws.
         Try
-            ' When disposing is False the call comes from the finalizer, and other managed objects
-            ' may already be finalized, so the container is only disposed on an explicit Dispose.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
