@@ -602,7 +602,7 @@ nextone:
                 If CInt(TextBox6.Text) > 0 Then
                     required_q_c = ListBox1.Items.Count * CInt(TextBox6.Text)
                     If required_q_c > 0 Then
-                        required_q_s = CStr(required_q_c) & " questions required "
+                        required_q_s = required_q_c & " questions required "
                         Label5.Text = required_q_s
                     End If
                 End If

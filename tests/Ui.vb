@@ -25,7 +25,7 @@ Public Module Ui
     Public Sub Run(ByVal body As Action)
         SyncLock gate
             If uiThread Is Nothing Then
-                uiThread = New Thread(AddressOf Loop1)
+                uiThread = New Thread(AddressOf UiLoop)
                 uiThread.SetApartmentState(ApartmentState.STA)
                 uiThread.IsBackground = True
                 uiThread.Start()
@@ -52,7 +52,7 @@ Public Module Ui
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
-    Private Sub Loop1()
+    Private Sub UiLoop()
         closer = New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
         AddHandler Application.ThreadException, Sub(s, e) failures.Add(e.Exception)
         For Each item In work.GetConsumingEnumerable()
