@@ -182,7 +182,7 @@ Public Class bonus2
         ' Every round end disables the panel, and KeyPress also checks it, so it must start
         ' enabled.
         Panel1.Enabled = True
-        SmoothProgressBar1.Value = 60
+        SmoothProgressBar1.Value = SmoothProgressBar1.Maximum
         ' Other play modes keep the designer title "Bonus".
         If PLAYMODE = "FFF" Then
             Me.Text = Team(0, PlayerAnswering) + " bonus puzzle..."
@@ -327,7 +327,7 @@ Public Class bonus2
         pic_cnt = 1
         PictureBox1.Image = My.Resources.Image1
 
-        timecnt = 60
+        timecnt = SmoothProgressBar1.Maximum
         Timer1.Enabled = True
 
     End Sub
