@@ -184,7 +184,7 @@ Partial Public Class bonus
         Return Thumbnail
     End Function
 
-    Protected Sub Randomize()
+    Protected Sub ShuffleTiles()
         rand = New Random()
         ' Shuffling moves the blank tile one random step per tick instead of placing tiles at
         ' random, so the puzzle always stays solvable. The budget is ten ticks per cell: 3x3 gives
@@ -331,7 +331,7 @@ Partial Public Class bonus
         tmplasttile = tile(nRows - 1, nCols - 1)
         tmplasttile.Visible = False
         tile(nRows - 1, nCols - 1).Visible = False
-        Randomize()
+        ShuffleTiles()
     End Sub
 
     Private Sub menu3X3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menu3X3.Click
